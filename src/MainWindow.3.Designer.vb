@@ -1,0 +1,53 @@
+Partial Class MainWindow
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BrowseBackupFolderDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents MainCollView As quaranex.GameCollectionView
+    Friend WithEvents EditGameLabel As System.Windows.Forms.Label
+    Friend WithEvents doneEditGameBttn As System.Windows.Forms.Button
+    Friend WithEvents cancelBttn As System.Windows.Forms.Button
+    Friend WithEvents nextStepBttn As System.Windows.Forms.Button
+    Friend WithEvents CompleteLists As quaranex.GameCollectionView
+    Friend WithEvents BackupCollView As quaranex.GameCollectionView
+    Friend WithEvents RestoreCollView As quaranex.GameCollectionView
+    Friend WithEvents backupGameDataBttn As System.Windows.Forms.Button
+    Friend WithEvents RestoreGameListFromBackupWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackupDataSingleLarge As System.Windows.Forms.Button
+    Friend WithEvents BackupDataMultiMed As System.Windows.Forms.Button
+    Friend WithEvents BackupDataRadioLarge As System.Windows.Forms.Button
+    Friend WithEvents BackupMulti As System.Windows.Forms.Button
+    Friend WithEvents backupGameDataZip As System.Windows.Forms.PictureBox
+    Friend WithEvents SearchGameListBox As System.Windows.Forms.TextBox
+    Friend WithEvents GameManagerTips As System.Windows.Forms.Label
+    Friend WithEvents ConfigEditorProgress As System.Windows.Forms.Label
+    Friend WithEvents UpdateConfigWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents UpdateConfigProgress As System.Windows.Forms.Label
+    Friend WithEvents SearchGameListBttn As System.Windows.Forms.Button
+    Friend WithEvents RestoreBackupBttn As System.Windows.Forms.Button
+    Friend WithEvents CurrentGamePic As System.Windows.Forms.PictureBox
+    Friend WithEvents BackupCreationProgress As System.Windows.Forms.Label
+    Friend WithEvents BackupCreationPic As System.Windows.Forms.PictureBox
+    Friend WithEvents AbortGameUpdate As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents BackupStatLabel As System.Windows.Forms.Label
+    Friend WithEvents CancelBackupPic As System.Windows.Forms.PictureBox
+    Friend WithEvents BackupModeRadioBttns As System.Windows.Forms.GroupBox
+    Friend WithEvents BackupSubOptions As System.Windows.Forms.GroupBox
+    Friend WithEvents BackupDataDDS As System.Windows.Forms.CheckBox
+    Friend WithEvents backupDataTexture As System.Windows.Forms.CheckBox
+    Friend WithEvents BackupDataDefault As System.Windows.Forms.CheckBox
+    Friend WithEvents backupDataGeneric As System.Windows.Forms.CheckBox
+    Friend WithEvents backupDataDebug As System.Windows.Forms.CheckBox
+    Friend WithEvents AutoResumeBackupsBox As System.Windows.Forms.CheckBox
+    Friend WithEvents BackupDataAudio As System.Windows.Forms.CheckBox
+    Friend WithEvents BackupDataVideo As System.Windows.Forms.CheckBox
+    Friend WithEvents BackupDataShaders As System.Windows.Forms.CheckBox
+    Friend WithEvents BackupTypeGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents BackupTypeSel As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents BackupManagerTips As System.Windows.Forms.ToolTip
+    Friend WithEvents GameBackupSelTabs As quaranex.ButtonHideTabControl
+    Friend WithEvents imageList2 As System.Windows.Forms.ImageList
+End Class

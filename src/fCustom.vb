@@ -1,0 +1,110 @@
+Option Strict On
+Option Explicit On
+Option Infer Off
+Imports System.Windows.Forms
+
+Public Class fCustom
+    Dim LVSorter As New ColumnSorter
+
+    Private Sub fCustom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Icon = Images.AppIcon
+        NativeWindow.MakeListViewThemed(alvCustom.Handle, "explorer", Nothing)
+        ' Set before the list is loaded, so sorting uses this sorter from the first item.
+        alvCustom.ListViewItemSorter = LVSorter
+        Messages.LoadLanguage()
+        PathHelper.LoadIaPosition()
+        ItemLibrary.LoadListView()
+        Persistence.UpdatePrimaryStatus()
+    End Sub
+
+    Private Sub fCustom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        PathHelper.SaveIaPosition()
+        ItemLibrary.SaveListView()
+        ' Cleared only after saving, or the save would see an empty list.
+        ItemLibrary.ListedEntries.Clear()
+        Me.Dispose()
+    End Sub
+
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        AppState.CustomServerLoad = "Load"
+        AppContext.Forms.fCustomUserCreator.ShowDialog(Me)
+    End Sub
+
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
+        AppState.CustomServerLoad = "Edit"
+        ' Edit is enabled only while an item is selected, and the double-click handler checks
+        ' first, so index 0 exists here.
+        Dim lvComputer As ListViewItem = alvCustom.SelectedItems(0)
+        AppState.CustomServerName = lvComputer.Text
+        ' Entries are keyed by the item's text, so an item and its entry must keep the same name.
+        AppContext.Forms.fCustomUserCreator.editNameTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).ServerName
+        AppContext.Forms.fCustomUserCreator.editPathTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).ServerPath
+        ' Version and product text carry display prefixes; stripping them puts only the bare value
+        ' in the edit boxes.
+        AppContext.Forms.fCustomUserCreator.editVersionTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).VersionText.Replace("Version: ", String.Empty)
+        AppContext.Forms.fCustomUserCreator.editProductTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).ProductText.Replace("Product ID: ", String.Empty)
+        AppContext.Forms.fCustomUserCreator.editFixedVersionTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).FixedVersion
+        AppContext.Forms.fCustomUserCreator.editFlagTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).Flag
+        AppContext.Forms.fCustomUserCreator.ShowDialog(Me)
+    End Sub
+
+    Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
+        Dim msgRemove As Integer = MessageBox.Show(Messages.CustomSixthText, Messages.CustomSeventhText, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+        If msgRemove = DialogResult.Yes Then
+            If alvCustom.SelectedIndices.Count > 0 Then
+                Dim lviToRemove As ListViewItem = alvCustom.SelectedItems(0)
+                ' Drop the entry and the list item together so the list and the entries stay in
+                ' sync.
+                ItemLibrary.ListedEntries.Remove(lviToRemove.Text)
+                alvCustom.Items.RemoveAt(alvCustom.SelectedIndices(0))
+            End If
+            ' Runs on Yes even when nothing was selected.
+            Persistence.UpdatePrimaryStatus()
+        End If
+    End Sub
+
+    Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
+        Dim msgRemove As Integer = MessageBox.Show(Messages.CustomFifthText, Messages.CustomSeventhText, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+        If msgRemove = DialogResult.Yes Then
+            ItemLibrary.ListedEntries.Clear()
+            alvCustom.Items.Clear()
+            Persistence.UpdatePrimaryStatus()
+            btnRemove.Enabled = False
+            btnEdit.Enabled = False
+        End If
+    End Sub
+
+    Private Sub alvCustom_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles alvCustom.DoubleClick
+        If alvCustom.SelectedIndices.Count > 0 Then
+            btnEdit_Click(alvCustom, e)
+        End If
+    End Sub
+
+    Private Sub alvCustom_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles alvCustom.SelectedIndexChanged
+        If alvCustom.SelectedIndices.Count > 0 Then
+            btnEdit.Enabled = True
+            btnRemove.Enabled = True
+        Else
+            btnEdit.Enabled = False
+            btnRemove.Enabled = False
+        End If
+    End Sub
+
+    Private Sub alvCustom_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles alvCustom.ColumnClick
+        Dim clickedCol As ColumnClickEventArgs = CType(e, ColumnClickEventArgs)
+        ' Clicking the column already sorted on flips the order; any other column starts
+        ' ascending. Sort() uses LVSorter, installed as the sorter on load.
+        If clickedCol.Column = LVSorter.SortColumn Then
+            If LVSorter.Order = SortOrder.Ascending Then
+                LVSorter.Order = SortOrder.Descending
+            Else
+                LVSorter.Order = SortOrder.Ascending
+            End If
+        Else
+            LVSorter.SortColumn = e.Column
+            LVSorter.Order = SortOrder.Ascending
+        End If
+        alvCustom.Sort()
+    End Sub
+
+End Class

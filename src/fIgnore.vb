@@ -1,0 +1,187 @@
+Public Class fIgnore
+
+    Private oModule As ListViewColumnSorter = New ListViewColumnSorter()
+    Private oIgnore As ListViewColumnSorter = New ListViewColumnSorter()
+
+    Public Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Me.Icon = IconLibrary.Icon
+        NativeWindow.SetWindowTheme(alvCurrent.Handle, StringTable.GetValue(-2049132756), Nothing)
+        NativeWindow.SetWindowTheme(alvIgnored.Handle, StringTable.GetValue(-2049132756), Nothing)
+
+        ' Each list has its own sorter, so sorting one never changes the column or direction of
+        ' the other.
+        alvCurrent.ListViewItemSorter = oModule
+        alvIgnored.ListViewItemSorter = oIgnore
+
+        Localizer.LoadLanguage()
+        WindowSettings.LoadIdPosition()
+
+        ' The ignored list is filled first so the loop below can leave out names that are already
+        ' ignored.
+        For Each sSearchName As String In ListFileStorage.CachedLines
+            alvIgnored.Items.Add(sSearchName)
+        Next
+
+        For Each oModMod As ListViewItem In FormHost.Forms.frmMain.lvProjects.Items
+            If Not ListViewPopulator.ContainsItem(alvIgnored, oModMod.Text) Then
+                alvCurrent.Items.Add(oModMod.Text)
+            End If
+        Next
+
+        ListViewPopulator.RefreshListStates()
+
+        alvCurrent.Select()
+
+    End Sub
+
+    Private Sub Form_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+
+        WindowSettings.SaveIdPosition()
+        ListFileStorage.ExportListItems()
+        ListFileStorage.LoadLines()
+
+        ' Each ignored name is removed from the main window's list only if that list still shows
+        ' it.
+        For Each oNuke As ListViewItem In alvIgnored.Items
+
+            If ListViewPopulator.ContainsItem(FormHost.Forms.frmMain.lvProjects, oNuke.Text) Then
+
+                ' This loop variable hides the field of the same name for the rest of the loop, so
+                ' the ignored list's sorter is not touched here.
+                For Each oIgnore As ListViewItem In FormHost.Forms.frmMain.lvProjects.Items
+                    If oIgnore.Text = oNuke.Text Then
+                        FormHost.Forms.frmMain.lvProjects.Items.Remove(oIgnore)
+                        ' Removed by text, so this collection stays in step with the main window's
+                        ' list.
+                        PageListing.ProjectEntries.Remove(oIgnore.Text)
+                        ' Leaving right after the removal keeps the loop from going on over a
+                        ' collection it has just changed, and drops only the first entry with that
+                        ' text.
+                        Exit For
+                    End If
+                Next
+
+            End If
+        Next
+
+        ListFileStorage.UpdateStatusLabel()
+        Me.Dispose()
+    End Sub
+
+    Private Sub btnAddIgnore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddIgnore.Click
+
+        For Each oNukeItem As ListViewItem In alvCurrent.CheckedItems
+            ' A new item is built from the text alone, so it arrives unchecked in the other list.
+            alvIgnored.Items.Add(oNukeItem.Text)
+            alvCurrent.Items.Remove(oNukeItem)
+        Next
+
+        ListViewPopulator.RefreshListStates()
+        alvCurrent.Select()
+    End Sub
+
+    Private Sub btnRemoveIgnore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveIgnore.Click
+
+        For Each oNukeItem As ListViewItem In alvIgnored.CheckedItems
+            ' A new item is built from the text alone, so it arrives unchecked in the other list.
+            alvCurrent.Items.Add(oNukeItem.Text)
+            alvIgnored.Items.Remove(oNukeItem)
+        Next
+
+        ListViewPopulator.RefreshListStates()
+        alvIgnored.Select()
+    End Sub
+
+    Private Sub btnCurrentSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCurrentSelectAll.Click
+
+
+        For Each oNukeItem As ListViewItem In alvCurrent.Items
+            oNukeItem.Checked = True
+        Next
+
+        alvCurrent.Select()
+
+    End Sub
+
+    Private Sub btnCurrentSelectNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCurrentSelectNone.Click
+
+
+        For Each oNukeItem As ListViewItem In alvCurrent.Items
+            oNukeItem.Checked = False
+        Next
+
+        alvCurrent.Select()
+
+    End Sub
+
+    Private Sub btnIgnoredSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIgnoredSelectAll.Click
+
+        For Each oNukeItem As ListViewItem In alvIgnored.Items
+            oNukeItem.Checked = True
+        Next
+
+        alvCurrent.Select()
+    End Sub
+
+    Private Sub btnIgnoredSelectNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIgnoredSelectNone.Click
+
+        For Each oNukeItem As ListViewItem In alvIgnored.Items
+            oNukeItem.Checked = False
+        Next
+
+        alvCurrent.Select()
+    End Sub
+
+    Private Sub alvCurrent_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles alvCurrent.ColumnClick
+
+        ' Determine whether the column is the same as the last column clicked.
+        With e
+            ' Clicking the same column again flips the direction, and a new column always starts
+            ' ascending.
+            If .Column = oModule.SortColumn Then
+                ' Reverse the current sort direction for this column.
+                If oModule.Order = SortOrder.Ascending Then
+                    oModule.Order = SortOrder.Descending
+                Else
+                    oModule.Order = SortOrder.Ascending
+                End If
+            Else
+                ' Set the column number that is to be sorted; default to ascending.
+                oModule.SortColumn = e.Column
+                oModule.Order = SortOrder.Ascending
+            End If
+        End With
+
+        ' Perform the sort with these new sort options.
+        alvCurrent.Sort()
+    End Sub
+
+    Private Sub alvIgnored_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles alvIgnored.ColumnClick
+
+        With e
+            If .Column = oIgnore.SortColumn Then
+                ' Reverse the current sort direction for this column.
+                If oIgnore.Order = SortOrder.Ascending Then
+                    oIgnore.Order = SortOrder.Descending
+                Else
+                    oIgnore.Order = SortOrder.Ascending
+                End If
+            Else
+                ' Set the column number that is to be sorted; default to ascending.
+                oIgnore.SortColumn = e.Column
+                oIgnore.Order = SortOrder.Ascending
+            End If
+        End With
+
+        ' Perform the sort with these new sort options.
+        alvIgnored.Sort()
+    End Sub
+End Class
