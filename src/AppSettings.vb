@@ -49,10 +49,10 @@ Module AppSettings
     ' Sets the inital main form settings
     Public Sub LoadMainWindowLayout()
 
-        FileUtilities.EnsureStorageDirectories()
+        ArchiveChecker.EnsureStorageDirectories()
 
-        MainWindowLeft = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770504), 0)
-        MainWindowTop = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770524), 0)
+        MainWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770504), 0)
+        MainWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770524), 0)
 
         ' Zero is the read default and means "not stored", so a position is applied only when both
         ' coordinates are non-zero. For example, a stored Left of 0 with Top 120 leaves the form
@@ -62,8 +62,8 @@ Module AppSettings
             My.Forms.fMain.Top = MainWindowTop
         End If
 
-        MainWindowHeight = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770512), 0)
-        MainWindowWidth = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770532), 0)
+        MainWindowHeight = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770512), 0)
+        MainWindowWidth = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770532), 0)
 
         ' Same zero rule for size: a missing height or width keeps the designer size for both.
         If MainWindowHeight <> 0 AndAlso MainWindowWidth <> 0 Then
@@ -71,7 +71,7 @@ Module AppSettings
             My.Forms.fMain.Width = MainWindowWidth
         End If
 
-        MainWindowState = AppState2.Settings.ReadString(StringResources.LookupString(45770722), StringResources.LookupString(45770552), StringResources.LookupString(45770570))
+        MainWindowState = AppState.Config.ReadString(StringResources.LookupString(45770722), StringResources.LookupString(45770552), StringResources.LookupString(45770570))
 
         ' Only the maximized state is restored; any other stored state leaves the form in its
         ' default state.
@@ -79,97 +79,97 @@ Module AppSettings
             My.Forms.fMain.WindowState = FormWindowState.Maximized
         End If
 
-        LocalizedText.RefreshProfileList()
-        Dim profileName As String = AppState2.Settings.ReadString(StringResources.LookupString(45761546), StringResources.LookupString(45761607), StringResources.LookupString(45770264))
+        Localizer.RefreshProfileList()
+        Dim profileName As String = AppState.Config.ReadString(StringResources.LookupString(45761546), StringResources.LookupString(45761607), StringResources.LookupString(45770264))
         ' The stored profile is selected only if its file exists under the startup folder.
         ' Otherwise the default profile is chosen, so the combo never points at a deleted profile.
         If File.Exists(Application.StartupPath & StringResources.LookupString(45763810) & profileName & StringResources.LookupString(45772962)) Then
-            My.Forms.fMain.GetProfileComboBox().SelectedItem = profileName
+            My.Forms.fMain.o_cmbLanguage.SelectedItem = profileName
         Else
-            My.Forms.fMain.GetProfileComboBox().SelectedItem = StringResources.LookupString(45770264)
+            My.Forms.fMain.o_cmbLanguage.SelectedItem = StringResources.LookupString(45770264)
         End If
 
-        LastSavedPath = AppState2.Settings.ReadString(StringResources.LookupString(45761546), StringResources.LookupString(45760647), LocalizedText.DefaultProfileName)
+        LastSavedPath = AppState.Config.ReadString(StringResources.LookupString(45761546), StringResources.LookupString(45760647), Localizer.DefaultPathText)
         ' The text box is filled only when the folder is writable; LastSavedPath still keeps the
         ' stored value either way.
-        If FileUtilities.IsDirectoryWritable(LastSavedPath) Then My.Forms.fMain.GetSavePathBox().Text = FileUtilities.NormalizePath(LastSavedPath)
+        If ArchiveChecker.IsValidPath(LastSavedPath) Then My.Forms.fMain.txtBackupPath.Text = ArchiveChecker.NormalizePath(LastSavedPath)
 
-        AppendCounterSuffix = AppState2.Settings.ReadBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760710), False)
-        My.Forms.fMain.GetCounterSuffixCheckBox().Checked = AppendCounterSuffix
+        AppendCounterSuffix = AppState.Config.ReadBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760710), False)
+        My.Forms.fMain.o_chkNoBackupOverwrite.Checked = AppendCounterSuffix
 
-        AppendDateSuffix = AppState2.Settings.ReadBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760750), False)
-        My.Forms.fMain.GetDateSuffixCheckBox().Checked = AppendDateSuffix
+        AppendDateSuffix = AppState.Config.ReadBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760750), False)
+        My.Forms.fMain.o_chkAddDatestamp.Checked = AppendDateSuffix
 
         ' With no stored setting, the second column is shown and the third to fifth are hidden.
-        ShowSecondColumn = AppState2.Settings.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45760874), True)
-        My.Forms.fMain.GetSecondColumnCheckBox().Checked = ShowSecondColumn
+        ShowSecondColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45760874), True)
+        My.Forms.fMain.cxmDataPath.Checked = ShowSecondColumn
 
-        ShowThirdColumn = AppState2.Settings.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45766945), False)
-        My.Forms.fMain.GetThirdColumnCheckBox().Checked = ShowThirdColumn
+        ShowThirdColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45766945), False)
+        My.Forms.fMain.cxmMask.Checked = ShowThirdColumn
 
-        ShowFourthColumn = AppState2.Settings.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45761169), False)
-        My.Forms.fMain.GetFourthColumnCheckBox().Checked = ShowFourthColumn
+        ShowFourthColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45761169), False)
+        My.Forms.fMain.cxmRegPath.Checked = ShowFourthColumn
 
-        ShowFifthColumn = AppState2.Settings.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45767011), False)
-        My.Forms.fMain.GetFifthColumnCheckBox().Checked = ShowFifthColumn
+        ShowFifthColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45767011), False)
+        My.Forms.fMain.cxmNote.Checked = ShowFifthColumn
 
-        UseAlternateLayout = AppState2.Settings.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), True)
-        My.Forms.fMain.GetAlternateLayoutCheckBox().Checked = UseAlternateLayout
+        UseAlternateLayout = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), True)
+        My.Forms.fMain.o_chkDetectCustomDB.Checked = UseAlternateLayout
 
-        EnableSubOptions = AppState2.Settings.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), True)
-        My.Forms.fMain.GetSubOptionsCheckBox().Checked = EnableSubOptions
+        EnableSubOptions = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), True)
+        My.Forms.fMain.o_chkDetectStandardDB.Checked = EnableSubOptions
 
         ' The sub-option boxes are disabled here but still get their stored values below, so
         ' enabling them again shows the saved choices.
         If Not EnableSubOptions Then
-            My.Forms.fMain.GetSubOptionOneCheckBox().Enabled = False
-            My.Forms.fMain.GetSubOptionTwoCheckBox().Enabled = False
-            My.Forms.fMain.GetSubOptionThreeCheckBox().Enabled = False
-            My.Forms.fMain.GetSubOptionFourCheckBox().Enabled = False
-            My.Forms.fMain.GetSubOptionFiveCheckBox().Enabled = False
+            My.Forms.fMain.o_chkDetectApplications.Enabled = False
+            My.Forms.fMain.o_chkDetectFlash.Enabled = False
+            My.Forms.fMain.o_chkDetectCache.Enabled = False
+            My.Forms.fMain.o_chkDetectCloud.Enabled = False
+            My.Forms.fMain.o_chkDetectGames.Enabled = False
         End If
 
-        SubOptionOne = AppState2.Settings.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), True)
-        My.Forms.fMain.GetSubOptionOneCheckBox().Checked = SubOptionOne
+        SubOptionOne = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), True)
+        My.Forms.fMain.o_chkDetectApplications.Checked = SubOptionOne
 
-        SubOptionTwo = AppState2.Settings.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), False)
-        My.Forms.fMain.GetSubOptionTwoCheckBox().Checked = SubOptionTwo
+        SubOptionTwo = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), False)
+        My.Forms.fMain.o_chkDetectFlash.Checked = SubOptionTwo
 
-        SubOptionThree = AppState2.Settings.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), True)
-        My.Forms.fMain.GetSubOptionThreeCheckBox().Checked = SubOptionThree
+        SubOptionThree = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), True)
+        My.Forms.fMain.o_chkDetectCache.Checked = SubOptionThree
 
-        SubOptionFour = AppState2.Settings.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), True)
-        My.Forms.fMain.GetSubOptionFourCheckBox().Checked = SubOptionFour
+        SubOptionFour = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), True)
+        My.Forms.fMain.o_chkDetectCloud.Checked = SubOptionFour
 
-        SubOptionFive = AppState2.Settings.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), True)
-        My.Forms.fMain.GetSubOptionFiveCheckBox().Checked = SubOptionFive
+        SubOptionFive = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), True)
+        My.Forms.fMain.o_chkDetectGames.Checked = SubOptionFive
 
     End Sub
 
     ' Sets the preview option on the main form
     Public Sub LoadPreviewSetting()
 
-        PreviewEnabled = AppState2.Settings.ReadBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), False)
-        My.Forms.fMain.GetPreviewCheckBox().Checked = PreviewEnabled
+        PreviewEnabled = AppState.Config.ReadBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), False)
+        My.Forms.fMain.o_chkAutoUpdate.Checked = PreviewEnabled
 
     End Sub
 
     ' Saves the main form settings
     Public Sub SaveMainWindowLayout()
 
-        FileUtilities.EnsureStorageDirectories()
+        ArchiveChecker.EnsureStorageDirectories()
 
         ' Position and size are written only in the Normal state, so maximized or minimized bounds
         ' never replace the stored normal bounds. The state itself is always written.
         If My.Forms.fMain.WindowState = FormWindowState.Normal Then
-            AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770504), My.Forms.fMain.Left)
-            AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770524), My.Forms.fMain.Top)
-            AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770512), My.Forms.fMain.Height)
-            AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770532), My.Forms.fMain.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770504), My.Forms.fMain.Left)
+            AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770524), My.Forms.fMain.Top)
+            AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770512), My.Forms.fMain.Height)
+            AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770532), My.Forms.fMain.Width)
         End If
 
         ' Stored as the enum name, for example "Maximized".
-        AppState2.Settings.WriteString(StringResources.LookupString(45770722), StringResources.LookupString(45770552), My.Forms.fMain.WindowState.ToString)
+        AppState.Config.WriteString(StringResources.LookupString(45770722), StringResources.LookupString(45770552), My.Forms.fMain.WindowState.ToString)
 
         ' Save values for list-view headers
         ListViewManager.SaveLeftColumnWidths()
@@ -182,8 +182,8 @@ Module AppSettings
     ' Sets the inital custom form position
     Public Sub LoadSecondaryWindowPosition()
 
-        SecondaryWindowLeft = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770601), 0)
-        SecondaryWindowTop = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770623), 0)
+        SecondaryWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770601), 0)
+        SecondaryWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770623), 0)
 
         ' Same rule as the main form: a zero in either stored coordinate keeps the default
         ' position.
@@ -197,8 +197,8 @@ Module AppSettings
     ' Saves the custom form position
     Public Sub SaveSecondaryWindowPosition()
 
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770601), My.Forms.fCustom.Left)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770623), My.Forms.fCustom.Top)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770601), My.Forms.fCustom.Left)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770623), My.Forms.fCustom.Top)
 
     End Sub
 
@@ -209,13 +209,13 @@ Module AppSettings
     ' Sets the inital details form position
     Public Sub LoadPrimaryWindowPosition()
 
-        PrimaryWindowLeft = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768845), 0)
-        PrimaryWindowTop = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768834), 0)
+        PrimaryWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768845), 0)
+        PrimaryWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768834), 0)
 
         ' Both coordinates must be non-zero before the details form is moved.
         If PrimaryWindowLeft <> 0 AndAlso PrimaryWindowTop <> 0 Then
-            My.Forms.fDetails.Left = PrimaryWindowLeft
-            My.Forms.fDetails.Top = PrimaryWindowTop
+            My.Forms.fCustom_AE.Left = PrimaryWindowLeft
+            My.Forms.fCustom_AE.Top = PrimaryWindowTop
         End If
 
     End Sub
@@ -223,8 +223,8 @@ Module AppSettings
     ' Saves the details form position
     Public Sub SavePrimaryWindowPosition()
 
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768845), My.Forms.fDetails.Left)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768834), My.Forms.fDetails.Top)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768845), My.Forms.fCustom_AE.Left)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768834), My.Forms.fCustom_AE.Top)
 
     End Sub
 
@@ -235,22 +235,22 @@ Module AppSettings
     ' Sets the inital filter form settings
     Public Sub LoadThirdWindowLayout()
 
-        ThirdWindowLeft = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768851), 0)
-        ThirdWindowTop = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768867), 0)
+        ThirdWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768851), 0)
+        ThirdWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768867), 0)
 
         ' The position and size checks are separate, so a stored size can apply without a stored
         ' position, and the other way round.
         If ThirdWindowLeft <> 0 AndAlso ThirdWindowTop <> 0 Then
-            My.Forms.fFilter.Left = ThirdWindowLeft
-            My.Forms.fFilter.Top = ThirdWindowTop
+            My.Forms.fErrorLog.Left = ThirdWindowLeft
+            My.Forms.fErrorLog.Top = ThirdWindowTop
         End If
 
-        ThirdWindowHeight = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768883), 0)
-        ThirdWindowWidth = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768899), 0)
+        ThirdWindowHeight = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768883), 0)
+        ThirdWindowWidth = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768899), 0)
 
         If ThirdWindowHeight <> 0 AndAlso ThirdWindowWidth <> 0 Then
-            My.Forms.fFilter.Height = ThirdWindowHeight
-            My.Forms.fFilter.Width = ThirdWindowWidth
+            My.Forms.fErrorLog.Height = ThirdWindowHeight
+            My.Forms.fErrorLog.Width = ThirdWindowWidth
         End If
 
     End Sub
@@ -258,10 +258,10 @@ Module AppSettings
     ' Saves the filter form settings
     Public Sub SaveThirdWindowLayout()
 
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768851), My.Forms.fFilter.Left)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768867), My.Forms.fFilter.Top)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768883), My.Forms.fFilter.Height)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768899), My.Forms.fFilter.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768851), My.Forms.fErrorLog.Left)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768867), My.Forms.fErrorLog.Top)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768883), My.Forms.fErrorLog.Height)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768899), My.Forms.fErrorLog.Width)
 
     End Sub
 
@@ -272,8 +272,8 @@ Module AppSettings
     ' Sets the inital ignore form position
     Public Sub LoadFourthWindowPosition()
 
-        FourthWindowLeft = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768915), 0)
-        FourthWindowTop = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768929), 0)
+        FourthWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768915), 0)
+        FourthWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768929), 0)
 
         ' A position that was never stored reads as zero, and the form keeps its default position.
         If FourthWindowLeft <> 0 AndAlso FourthWindowTop <> 0 Then
@@ -286,8 +286,8 @@ Module AppSettings
     ' Saves the ignore form position
     Public Sub SaveFourthWindowPosition()
 
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768915), My.Forms.fIgnore.Left)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768929), My.Forms.fIgnore.Top)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768915), My.Forms.fIgnore.Left)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768929), My.Forms.fIgnore.Top)
 
     End Sub
 
@@ -298,25 +298,25 @@ Module AppSettings
 
         Dim counter As Integer
         ' SelectedKey must be a key in ListRecords before this is called.
-        Dim record As AppState2.ListRecord = RecordCatalog.ListRecords(AppState2.SelectedKey)
-        AppState2.OutputName = record.Name.Replace(StringResources.LookupString(45760686), StringResources.LookupString(45764660))
+        Dim record As PageListing.PageEntry = PageListing.ProjectEntries(AppState.SelectedKey)
+        AppState.OutputName = record.Name.Replace(StringResources.LookupString(45760686), StringResources.LookupString(45764660))
 
         If AppendDateSuffix Then
             ' Date parts are not zero-padded: month 3 and day 5 give "3" and "5", not "03" and
             ' "05". Names from different months therefore do not sort in date order as text.
-            AppState2.OutputName = AppState2.OutputName & StringResources.LookupString(45774154) & DateTime.Now.Year & StringResources.LookupString(45761368) & DateTime.Now.Month & StringResources.LookupString(45761368) & DateTime.Now.Day & StringResources.LookupString(45763663)
+            AppState.OutputName = AppState.OutputName & StringResources.LookupString(45774154) & DateTime.Now.Year & StringResources.LookupString(45761368) & DateTime.Now.Month & StringResources.LookupString(45761368) & DateTime.Now.Day & StringResources.LookupString(45763663)
         End If
 
         If AppendCounterSuffix Then
             ' The counter is used only when the base name is already taken, so the first file
             ' keeps the plain name.
-            If Not File.Exists(AppState2.OutputFolder & StringResources.LookupString(45760662) & AppState2.OutputName & StringResources.LookupString(45760673)) Then Exit Sub
+            If Not File.Exists(AppState.TargetPath & StringResources.LookupString(-2049138052) & AppState.OutputName & StringResources.LookupString(-2049138067)) Then Exit Sub
             ' Numbers 2 to 999 are tried in order and the first free one is used. For example, if
             ' the base name and 2 both exist, 3 is appended. If all of them exist, OutputName
             ' stays without a counter.
             For counter = 2 To 999
-                If Not File.Exists(AppState2.OutputFolder & StringResources.LookupString(45760662) & AppState2.OutputName & StringResources.LookupString(45761343) & counter & StringResources.LookupString(45768951)) Then
-                    AppState2.OutputName = AppState2.OutputName & StringResources.LookupString(45761343) & counter & StringResources.LookupString(45763663)
+                If Not File.Exists(AppState.TargetPath & StringResources.LookupString(-2049138052) & AppState.OutputName & StringResources.LookupString(45761343) & counter & StringResources.LookupString(45768951)) Then
+                    AppState.OutputName = AppState.OutputName & StringResources.LookupString(45761343) & counter & StringResources.LookupString(45763663)
                     Exit For
                 End If
             Next
@@ -329,14 +329,14 @@ Module AppSettings
     ' Sets the inital options form position
     Public Sub LoadFifthWindowPosition()
 
-        FifthWindowLeft = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768708), 0)
-        FifthWindowTop = AppState2.Settings.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768727), 0)
+        FifthWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768708), 0)
+        FifthWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768727), 0)
 
         ' Zero in either coordinate counts as "not stored", and the options form keeps its default
         ' position.
         If FifthWindowLeft <> 0 AndAlso FifthWindowTop <> 0 Then
-            My.Forms.fOptions.Left = FifthWindowLeft
-            My.Forms.fOptions.Top = FifthWindowTop
+            My.Forms.fOverrides.Left = FifthWindowLeft
+            My.Forms.fOverrides.Top = FifthWindowTop
         End If
 
     End Sub
@@ -344,8 +344,8 @@ Module AppSettings
     ' Saves the options form position
     Public Sub SaveFifthWindowPosition()
 
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768708), My.Forms.fOptions.Left)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768727), My.Forms.fOptions.Top)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768708), My.Forms.fOverrides.Left)
+        AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768727), My.Forms.fOverrides.Top)
 
     End Sub
 

@@ -20,14 +20,14 @@ Module ListViewManager
     Public Sub LoadLeftColumnWidths()
 
         ' Sets width for first column
-        Dim chkBoxInt As Integer = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), -2)
+        Dim chkBoxInt As Integer = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), -2)
         ' The default of -2 sizes the column to its header text when no width has been stored yet.
         LeftColumnOne.Width = chkBoxInt
         ' Gets saved width of remaining columns
-        LeftColumnTwo.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), -2)
-        LeftColumnThree.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), -2)
-        LeftColumnFour.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), -2)
-        LeftColumnFive.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), -2)
+        LeftColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), -2)
+        LeftColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), -2)
+        LeftColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), -2)
+        LeftColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), -2)
 
     End Sub
 
@@ -36,13 +36,13 @@ Module ListViewManager
 
         ' An empty list saves nothing, so an unfilled list never overwrites widths stored from an
         ' earlier session.
-        If My.Forms.fMain.GetLeftListView().Items.Count = 0 Then Exit Sub
+        If My.Forms.fMain.b_alvDetected.Items.Count = 0 Then Exit Sub
 
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), LeftColumnOne.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), LeftColumnTwo.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), LeftColumnThree.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), LeftColumnFour.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), LeftColumnFive.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), LeftColumnOne.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), LeftColumnTwo.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), LeftColumnThree.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), LeftColumnFour.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), LeftColumnFive.Width)
 
     End Sub
 
@@ -50,27 +50,27 @@ Module ListViewManager
     Public Sub LoadRightColumnWidths()
 
         ' Sets width for first column
-        Dim chkBoxInt As Integer = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770332), -2)
+        Dim chkBoxInt As Integer = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770332), -2)
         RightColumnOne.Width = chkBoxInt
         ' Gets saved width of remaining columns
-        RightColumnOne.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), -2)
-        RightColumnTwo.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), -2)
-        RightColumnThree.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), -2)
-        RightColumnFour.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), -2)
-        RightColumnFive.Width = AppState2.Settings.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), -2)
+        RightColumnOne.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), -2)
+        RightColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), -2)
+        RightColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), -2)
+        RightColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), -2)
+        RightColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), -2)
 
     End Sub
 
     ' Saves the column widths of the right list
     Public Sub SaveRightColumnWidths()
 
-        If My.Forms.fMain.GetRightListView().Items.Count = 0 Then Exit Sub
+        If My.Forms.fMain.r_alvDetected.Items.Count = 0 Then Exit Sub
 
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), RightColumnOne.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), RightColumnTwo.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), RightColumnThree.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), RightColumnFour.Width)
-        AppState2.Settings.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), RightColumnFive.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), RightColumnOne.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), RightColumnTwo.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), RightColumnThree.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), RightColumnFour.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), RightColumnFive.Width)
 
     End Sub
 
@@ -78,21 +78,21 @@ Module ListViewManager
     Public Sub ConfigureLeftColumns()
 
         ' Clear and Add Lists
-        My.Forms.fMain.GetLeftListView().Clear()
+        My.Forms.fMain.b_alvDetected.Clear()
         ' Clear removes the columns as well as the items, which is why every column is added again
         ' below.
-        My.Forms.fMain.GetLeftListView().BeginUpdate()
+        My.Forms.fMain.b_alvDetected.BeginUpdate()
 
         ' The first column is always added. The others follow the visibility flags in a fixed
         ' order that PopulateLeftList repeats when adding subitems, so each subitem lines up under
         ' its column.
-        My.Forms.fMain.GetLeftListView().Columns.Add(LeftColumnOne)
-        If ShowSecondColumn Then My.Forms.fMain.GetLeftListView().Columns.Add(LeftColumnTwo)
-        If ShowThirdColumn Then My.Forms.fMain.GetLeftListView().Columns.Add(LeftColumnThree)
-        If ShowFourthColumn Then My.Forms.fMain.GetLeftListView().Columns.Add(LeftColumnFour)
-        If ShowFifthColumn Then My.Forms.fMain.GetLeftListView().Columns.Add(LeftColumnFive)
+        My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnOne)
+        If ShowSecondColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnTwo)
+        If ShowThirdColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnThree)
+        If ShowFourthColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnFour)
+        If ShowFifthColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnFive)
 
-        My.Forms.fMain.GetLeftListView().EndUpdate()
+        My.Forms.fMain.b_alvDetected.EndUpdate()
 
     End Sub
 
@@ -100,56 +100,56 @@ Module ListViewManager
     Public Sub ConfigureRightColumns()
 
         ' Clear and Add Lists
-        My.Forms.fMain.GetRightListView().Clear()
-        My.Forms.fMain.GetRightListView().BeginUpdate()
+        My.Forms.fMain.r_alvDetected.Clear()
+        My.Forms.fMain.r_alvDetected.BeginUpdate()
 
         ' Same order and flags as PopulateRightList uses for subitems; changing one side requires
         ' changing the other.
-        My.Forms.fMain.GetRightListView().Columns.Add(RightColumnOne)
-        If ShowSecondColumn Then My.Forms.fMain.GetRightListView().Columns.Add(RightColumnTwo)
-        If ShowThirdColumn Then My.Forms.fMain.GetRightListView().Columns.Add(RightColumnThree)
-        If ShowFourthColumn Then My.Forms.fMain.GetRightListView().Columns.Add(RightColumnFour)
-        If ShowFifthColumn Then My.Forms.fMain.GetRightListView().Columns.Add(RightColumnFive)
+        My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnOne)
+        If ShowSecondColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnTwo)
+        If ShowThirdColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnThree)
+        If ShowFourthColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnFour)
+        If ShowFifthColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnFive)
 
-        My.Forms.fMain.GetRightListView().EndUpdate()
+        My.Forms.fMain.r_alvDetected.EndUpdate()
 
     End Sub
 
     ' Fills the left list from the record catalog
     Public Sub PopulateLeftList()
 
-        Bootstrap2.LoadRecords()
+        DataLoader.Reload()
         ' The current widths are saved before ConfigureLeftColumns clears the columns, and they
         ' are read back after the items are added. Swapping these steps would store or apply
         ' widths on a rebuilt, empty header set.
         SaveLeftColumnWidths()
         ConfigureLeftColumns()
         ' Each refill resets sorting to the first column, ascending.
-        AppState2.LeftSorter.SetColumn(0)
-        AppState2.LeftSorter.SetOrder(SortOrder.Ascending)
+        AppState.LeftSorter.SortColumn = 0
+        AppState.LeftSorter.Order = SortOrder.Ascending
 
-        For Each listEntry As KeyValuePair(Of String, AppState2.ListRecord) In RecordCatalog.ListRecords
+        For Each listEntry As KeyValuePair(Of String, PageListing.PageEntry) In PageListing.ProjectEntries
 
-            Dim record As AppState2.ListRecord = listEntry.Value
+            Dim record As PageListing.PageEntry = listEntry.Value
 
             Dim tempListIt As New ListViewItem
             tempListIt.Text = record.Name
             ' Subitems are added under the same flags as the columns. A hidden column adds no
             ' subitem, so later values move left by one position.
             If ShowSecondColumn Then tempListIt.SubItems.Add(record.Location)
-            If ShowThirdColumn Then tempListIt.SubItems.Add(record.Size)
-            If ShowFourthColumn Then tempListIt.SubItems.Add(record.Modified)
-            If ShowFifthColumn Then tempListIt.SubItems.Add(record.ErrorText)
+            If ShowThirdColumn Then tempListIt.SubItems.Add(record.Revision)
+            If ShowFourthColumn Then tempListIt.SubItems.Add(record.Summary)
+            If ShowFifthColumn Then tempListIt.SubItems.Add(record.Warning)
 
             ' Colors items with an error text that is not shown
-            If record.ErrorText <> String.Empty AndAlso Not ShowFifthColumn Then
+            If record.Warning <> String.Empty AndAlso Not ShowFifthColumn Then
                 tempListIt.ForeColor = Color.FromName(StringResources.LookupString(45762422))
             End If
 
             ' Updates checkbox status from the last stored value
-            tempListIt.Checked = AppState2.CheckStates.ReadBoolean(StringResources.LookupString(45770347), tempListIt.Text, True)
+            tempListIt.Checked = AppState.CheckStates.ReadBoolean(StringResources.LookupString(45770347), tempListIt.Text, True)
 
-            My.Forms.fMain.GetLeftListView().Items.Add(tempListIt)
+            My.Forms.fMain.b_alvDetected.Items.Add(tempListIt)
 
         Next   ' End looping through dictionary
 
@@ -164,27 +164,27 @@ Module ListViewManager
 
         SaveRightColumnWidths()
         ConfigureRightColumns()
-        AppState2.RightSorter.SetColumn(0)
-        AppState2.RightSorter.SetOrder(SortOrder.Ascending)
+        AppState.RightSorter.SortColumn = 0
+        AppState.RightSorter.Order = SortOrder.Ascending
 
         ' Unlike the left list, no check state is restored for these items.
-        For Each listEntry As KeyValuePair(Of String, AppState2.ArchiveRecord) In RecordCatalog.ArchiveRecords
+        For Each listEntry As KeyValuePair(Of String, PageListing.PageEntry) In PageListing.ArchivedEntries
 
-            Dim record As AppState2.ArchiveRecord = listEntry.Value
+            Dim record As PageListing.PageEntry = listEntry.Value
 
             Dim tempListIt As New ListViewItem
             tempListIt.Text = record.Name
             If ShowSecondColumn Then tempListIt.SubItems.Add(record.Location)
-            If ShowThirdColumn Then tempListIt.SubItems.Add(record.Size)
-            If ShowFourthColumn Then tempListIt.SubItems.Add(record.Modified)
-            If ShowFifthColumn Then tempListIt.SubItems.Add(record.ErrorText)
+            If ShowThirdColumn Then tempListIt.SubItems.Add(record.Revision)
+            If ShowFourthColumn Then tempListIt.SubItems.Add(record.Summary)
+            If ShowFifthColumn Then tempListIt.SubItems.Add(record.Warning)
 
             ' Colors items with an error text that is not shown
-            If record.ErrorText <> String.Empty AndAlso Not ShowFifthColumn Then
+            If record.Warning <> String.Empty AndAlso Not ShowFifthColumn Then
                 tempListIt.ForeColor = Color.FromName(StringResources.LookupString(45762422))
             End If
 
-            My.Forms.fMain.GetRightListView().Items.Add(tempListIt)
+            My.Forms.fMain.r_alvDetected.Items.Add(tempListIt)
 
         Next   ' End looping through dictionary
 
@@ -197,14 +197,14 @@ Module ListViewManager
         With My.Forms.fCustom
             ' On the last column, -2 fills the remaining width of the list; the next line keeps
             ' the column 2 pixels short of that width.
-            .GetCustomColumn().Width = -2
-            .GetCustomColumn().Width -= 2
-            .GetCustomColumn().Text = LocalizedText.CustomIntroText & StringResources.LookupString(45766648) & .GetCustomListView().Items.Count
+            .colCustom.Width = -2
+            .colCustom.Width -= 2
+            .colCustom.Text = Localizer.CustomIntroText & StringResources.LookupString(45766648) & .alvCustom.Items.Count
             ' Clear All is enabled only while the custom list has items.
-            If .GetCustomListView().Items.Count > 0 Then
-                .GetClearAllButton().Enabled = True
+            If .alvCustom.Items.Count > 0 Then
+                .btnClearAll.Enabled = True
             Else
-                .GetClearAllButton().Enabled = False
+                .btnClearAll.Enabled = False
             End If
         End With
     End Sub
@@ -214,31 +214,31 @@ Module ListViewManager
         With My.Forms.fIgnore
             ' Each column is first sized with -2 and then made 2 pixels narrower, the same as on
             ' the custom form.
-            .GetCurrentColumn().Width = -2
-            .GetCurrentColumn().Width -= 2
-            .GetIgnoredColumn().Width = -2
-            .GetIgnoredColumn().Width -= 2
+            .colCurrent.Width = -2
+            .colCurrent.Width -= 2
+            .colIgnored.Width = -2
+            .colIgnored.Width -= 2
             ' Each side's buttons follow its own item count, so an empty list cannot be acted on.
-            If .GetCurrentListView().Items.Count > 0 Then
-                .GetAddIgnoreButton().Enabled = True
-                .GetCurrentSelectAllButton().Enabled = True
-                .GetCurrentSelectNoneButton().Enabled = True
+            If .alvCurrent.Items.Count > 0 Then
+                .btnAddIgnore.Enabled = True
+                .btnCurrentSelectAll.Enabled = True
+                .btnCurrentSelectNone.Enabled = True
             Else
-                .GetAddIgnoreButton().Enabled = False
-                .GetCurrentSelectAllButton().Enabled = False
-                .GetCurrentSelectNoneButton().Enabled = False
+                .btnAddIgnore.Enabled = False
+                .btnCurrentSelectAll.Enabled = False
+                .btnCurrentSelectNone.Enabled = False
             End If
-            If .GetIgnoredListView().Items.Count > 0 Then
-                .GetRemoveIgnoreButton().Enabled = True
-                .GetIgnoredSelectAllButton().Enabled = True
-                .GetIgnoredSelectNoneButton().Enabled = True
+            If .alvIgnored.Items.Count > 0 Then
+                .btnRemoveIgnore.Enabled = True
+                .btnIgnoredSelectAll.Enabled = True
+                .btnIgnoredSelectNone.Enabled = True
             Else
-                .GetRemoveIgnoreButton().Enabled = False
-                .GetIgnoredSelectAllButton().Enabled = False
-                .GetIgnoredSelectNoneButton().Enabled = False
+                .btnRemoveIgnore.Enabled = False
+                .btnIgnoredSelectAll.Enabled = False
+                .btnIgnoredSelectNone.Enabled = False
             End If
-            .GetCurrentColumn().Text = LocalizedText.IgnoreHintOne & StringResources.LookupString(45766648) & .GetCurrentListView().Items.Count
-            .GetIgnoredColumn().Text = LocalizedText.IgnoreHintTwo & StringResources.LookupString(45766648) & .GetIgnoredListView().Items.Count
+            .colCurrent.Text = Localizer.IgnoreHintOne & StringResources.LookupString(45766648) & .alvCurrent.Items.Count
+            .colIgnored.Text = Localizer.IgnoreHintTwo & StringResources.LookupString(45766648) & .alvIgnored.Items.Count
         End With
     End Sub
 

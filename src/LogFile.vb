@@ -10,7 +10,7 @@ Module LogFile
 
     ' Saves the Ignore list to a text file
     Public Sub ExportLogToFile()
-        FileUtilities.EnsureStorageDirectories()
+        ArchiveChecker.EnsureStorageDirectories()
         Try
             ' Opened with append set to False, so each export replaces the whole file rather than
             ' adding to it.
@@ -18,7 +18,7 @@ Module LogFile
             With sw
                 .BaseStream.Seek(0, SeekOrigin.End)
                 ' Writes one line per entry in the ignore form's list, using only the item text.
-                For Each item As ListViewItem In My.Forms.fIgnore.GetIgnoredListView().Items
+                For Each item As ListViewItem In My.Forms.fIgnore.alvIgnored.Items
                     sw.Write(item.Text)
                     sw.WriteLine()
                 Next
@@ -45,9 +45,9 @@ Module LogFile
 
     ' Updates the count label on the main form
     Public Sub UpdateStatusLabel()
-        My.Forms.fMain.GetStatusLabel().Text = LocalizedText.ProfileCountPrefix & StringResources.LookupString(45766648) & My.Forms.fMain.GetLeftListView().Items.Count
+        My.Forms.fMain.b_lblDetected.Text = Localizer.ProfileCountPrefix & StringResources.LookupString(45766648) & My.Forms.fMain.b_alvDetected.Items.Count
         ' The ignored count is added to the label only when the list holds at least one entry.
-        If _lines.Count > 0 Then My.Forms.fMain.GetStatusLabel().Text &= StringResources.LookupString(45774154) & _lines.Count & StringResources.LookupString(45766648) & LocalizedText.ConfirmText & StringResources.LookupString(45763663)
+        If _lines.Count > 0 Then My.Forms.fMain.b_lblDetected.Text &= StringResources.LookupString(45774154) & _lines.Count & StringResources.LookupString(45766648) & Localizer.ConfirmText & StringResources.LookupString(45763663)
     End Sub
 
 End Module

@@ -8,18 +8,18 @@ Module MainFormLayout
         Dim oForm As quaranex.fMain = My.Forms.fMain
         ' Every page takes the selected tab's size. This needs a selected tab, or SelectedTab is
         ' Nothing.
-        Dim iWidth As Integer = oForm.GetTabs().SelectedTab.Width
-        Dim iHeight As Integer = oForm.GetTabs().SelectedTab.Height
+        Dim iWidth As Integer = oForm.tabMain.SelectedTab.Width
+        Dim iHeight As Integer = oForm.tabMain.SelectedTab.Height
 
-        oForm.GetRecords().Width = iWidth
-        oForm.GetCache().Width = iWidth
-        oForm.GetQueue().Width = iWidth
-        oForm.GetBuffer().Width = iWidth
+        oForm.tabMain_Backup.Width = iWidth
+        oForm.tabMain_Restore.Width = iWidth
+        oForm.tabMain_Options.Width = iWidth
+        oForm.tabMain_About.Width = iWidth
 
-        oForm.GetRecords().Height = iHeight
-        oForm.GetCache().Height = iHeight
-        oForm.GetQueue().Height = iHeight
-        oForm.GetBuffer().Height = iHeight
+        oForm.tabMain_Backup.Height = iHeight
+        oForm.tabMain_Restore.Height = iHeight
+        oForm.tabMain_Options.Height = iHeight
+        oForm.tabMain_About.Height = iHeight
 
         oForm = Nothing
 
@@ -33,8 +33,8 @@ Module MainFormLayout
         Dim oForm As quaranex.fMain = My.Forms.fMain
         ' Minimum width is the first four tab header widths plus 185. For example, headers of 80,
         ' 90, 70 and 100 give 525. The control must have at least four tabs.
-        Dim iMinWidth As Integer = oForm.GetTabs().GetTabRect(0).Width + oForm.GetTabs().GetTabRect(1).Width + oForm.GetTabs().GetTabRect(2).Width +
-                                   oForm.GetTabs().GetTabRect(3).Width + 185
+        Dim iMinWidth As Integer = oForm.tabMain.GetTabRect(0).Width + oForm.tabMain.GetTabRect(1).Width + oForm.tabMain.GetTabRect(2).Width +
+                                   oForm.tabMain.GetTabRect(3).Width + 185
         ' The floor keeps narrow headers from shrinking the window too far. For example, headers
         ' totalling 200 give 385, which is raised to 458.
         If iMinWidth < 458 Then
@@ -70,12 +70,12 @@ Module MainFormLayout
         Dim sngMax As Single = 0
 
         'Grab the string sizes
-        sngHelp = oForm.GetHelpButton().CreateGraphics().MeasureString(oForm.GetHelpButton().Text, oForm.GetHelpButton().Font).Width
-        sngClear = oForm.GetClearButton().CreateGraphics().MeasureString(oForm.GetClearButton().Text, oForm.GetClearButton().Font).Width
-        sngReset = oForm.GetResetButton().CreateGraphics().MeasureString(oForm.GetResetButton().Text, oForm.GetResetButton().Font).Width
-        sngRefresh = oForm.GetRefreshButton().CreateGraphics().MeasureString(oForm.GetRefreshButton().Text, oForm.GetRefreshButton().Font).Width
-        sngStop = oForm.GetStopButton().CreateGraphics().MeasureString(oForm.GetStopButton().Text, oForm.GetStopButton().Font).Width
-        sngStart = oForm.GetStartButton().CreateGraphics().MeasureString(oForm.GetStartButton().Text, oForm.GetStartButton().Font).Width
+        sngHelp = oForm.b_btnRefresh.CreateGraphics().MeasureString(oForm.b_btnRefresh.Text, oForm.b_btnRefresh.Font).Width
+        sngClear = oForm.b_btnBackup.CreateGraphics().MeasureString(oForm.b_btnBackup.Text, oForm.b_btnBackup.Font).Width
+        sngReset = oForm.r_btnRestore.CreateGraphics().MeasureString(oForm.r_btnRestore.Text, oForm.r_btnRestore.Font).Width
+        sngRefresh = oForm.b_btnStop.CreateGraphics().MeasureString(oForm.b_btnStop.Text, oForm.b_btnStop.Font).Width
+        sngStop = oForm.b_btnSelectAll.CreateGraphics().MeasureString(oForm.b_btnSelectAll.Text, oForm.b_btnSelectAll.Font).Width
+        sngStart = oForm.b_btnSelectNone.CreateGraphics().MeasureString(oForm.b_btnSelectNone.Text, oForm.b_btnSelectNone.Font).Width
 
         'Find the largest string size
         If sngHelp > sngMax Then sngMax = sngHelp
@@ -95,18 +95,18 @@ Module MainFormLayout
         'Add extra padding
         sngMax = sngMax + 28
 
-        oForm.GetHelpButton().Width = sngMax
-        oForm.GetClearButton().Width = sngMax
-        oForm.GetRefreshButton().Width = sngMax
-        oForm.GetStopButton().Width = sngMax
-        oForm.GetStartButton().Width = sngMax
+        oForm.b_btnRefresh.Width = sngMax
+        oForm.b_btnBackup.Width = sngMax
+        oForm.b_btnStop.Width = sngMax
+        oForm.b_btnSelectAll.Width = sngMax
+        oForm.b_btnSelectNone.Width = sngMax
 
         'Match up the second tab's buttons
-        oForm.GetOpenButton().Size = oForm.GetHelpButton().Size
-        oForm.GetResetButton().Size = oForm.GetClearButton().Size
-        oForm.GetCancelButton().Size = oForm.GetRefreshButton().Size
-        oForm.GetSaveButton().Size = oForm.GetStopButton().Size
-        oForm.GetBrowseButton().Size = oForm.GetStartButton().Size
+        oForm.r_btnRefresh.Size = oForm.b_btnRefresh.Size
+        oForm.r_btnRestore.Size = oForm.b_btnBackup.Size
+        oForm.r_btnStop.Size = oForm.b_btnStop.Size
+        oForm.r_btnSelectAll.Size = oForm.b_btnSelectAll.Size
+        oForm.r_btnSelectNone.Size = oForm.b_btnSelectNone.Size
 
         oForm = Nothing
 
@@ -133,16 +133,16 @@ Module MainFormLayout
         Dim sngMax As Single = 0
 
         'Grab the string sizes
-        sngIncludeHidden = oForm.GetIncludeHidden().CreateGraphics().MeasureString(oForm.GetIncludeHidden().Text, oForm.GetIncludeHidden().Font).Width
-        sngRecursive = oForm.GetRecursive().CreateGraphics().MeasureString(oForm.GetRecursive().Text, oForm.GetRecursive().Font).Width
-        sngReadOnly = oForm.GetReadOnlyFiles().CreateGraphics().MeasureString(oForm.GetReadOnlyFiles().Text, oForm.GetReadOnlyFiles().Font).Width
-        sngIncludeSubfolders = oForm.GetIncludeSubfolders().CreateGraphics().MeasureString(oForm.GetIncludeSubfolders().Text, oForm.GetIncludeSubfolders().Font).Width
-        sngSkipEmpty = oForm.GetSkipEmpty().CreateGraphics().MeasureString(oForm.GetSkipEmpty().Text, oForm.GetSkipEmpty().Font).Width
-        sngPreserveDates = oForm.GetPreserveDates().CreateGraphics().MeasureString(oForm.GetPreserveDates().Text, oForm.GetPreserveDates().Font).Width
-        sngOverwrite = oForm.GetOverwriteExisting().CreateGraphics().MeasureString(oForm.GetOverwriteExisting().Text, oForm.GetOverwriteExisting().Font).Width
-        sngNotify = oForm.GetNotifyOnFinish().CreateGraphics().MeasureString(oForm.GetNotifyOnFinish().Text, oForm.GetNotifyOnFinish().Font).Width
-        sngCompress = oForm.GetCompressOutput().CreateGraphics().MeasureString(oForm.GetCompressOutput().Text, oForm.GetCompressOutput().Font).Width
-        sngVerify = oForm.GetVerifyChecksums().CreateGraphics().MeasureString(oForm.GetVerifyChecksums().Text, oForm.GetVerifyChecksums().Font).Width
+        sngIncludeHidden = oForm.o_chkDetectCustomDB.CreateGraphics().MeasureString(oForm.o_chkDetectCustomDB.Text, oForm.o_chkDetectCustomDB.Font).Width
+        sngRecursive = oForm.o_chkDetectStandardDB.CreateGraphics().MeasureString(oForm.o_chkDetectStandardDB.Text, oForm.o_chkDetectStandardDB.Font).Width
+        sngReadOnly = oForm.o_chkDetectApplications.CreateGraphics().MeasureString(oForm.o_chkDetectApplications.Text, oForm.o_chkDetectApplications.Font).Width
+        sngIncludeSubfolders = oForm.o_chkAutoUpdate.CreateGraphics().MeasureString(oForm.o_chkAutoUpdate.Text, oForm.o_chkAutoUpdate.Font).Width
+        sngSkipEmpty = oForm.o_chkDetectCache.CreateGraphics().MeasureString(oForm.o_chkDetectCache.Text, oForm.o_chkDetectCache.Font).Width
+        sngPreserveDates = oForm.o_chkNoBackupOverwrite.CreateGraphics().MeasureString(oForm.o_chkNoBackupOverwrite.Text, oForm.o_chkNoBackupOverwrite.Font).Width
+        sngOverwrite = oForm.o_chkDetectCloud.CreateGraphics().MeasureString(oForm.o_chkDetectCloud.Text, oForm.o_chkDetectCloud.Font).Width
+        sngNotify = oForm.o_chkAddDatestamp.CreateGraphics().MeasureString(oForm.o_chkAddDatestamp.Text, oForm.o_chkAddDatestamp.Font).Width
+        sngCompress = oForm.o_chkDetectFlash.CreateGraphics().MeasureString(oForm.o_chkDetectFlash.Text, oForm.o_chkDetectFlash.Font).Width
+        sngVerify = oForm.o_chkDetectGames.CreateGraphics().MeasureString(oForm.o_chkDetectGames.Text, oForm.o_chkDetectGames.Font).Width
 
         'Find the largest string size
         If sngIncludeHidden > sngMax Then sngMax = sngIncludeHidden
@@ -160,16 +160,16 @@ Module MainFormLayout
         sngMax = sngMax + 28
 
         'Ensure doesn't screw up other buttons
-        If (sngMax + oForm.GetSettingsGroup().Width + 20) > oForm.GetQueue().Width Then
+        If (sngMax + oForm.o_grpLanguage.Width + 20) > oForm.tabMain_Options.Width Then
             ' This cap keeps the groups, the settings group and 20 px inside the Queue page. For
             ' example, a page 500 wide with a settings group 300 wide caps the width at 180.
-            sngMax = oForm.GetQueue().Width - oForm.GetSettingsGroup().Width - 20
+            sngMax = oForm.tabMain_Options.Width - oForm.o_grpLanguage.Width - 20
         End If
 
         'Set widths
-        oForm.OptionsGroup().Width = sngMax
-        oForm.GetScopeGroup().Width = sngMax
-        oForm.GetFilterGroup().Width = sngMax
+        oForm.o_grpStartup.Width = sngMax
+        oForm.o_grpBackup.Width = sngMax
+        oForm.o_grpDetection.Width = sngMax
 
         oForm = Nothing
     End Sub
@@ -182,34 +182,34 @@ Module MainFormLayout
         Dim oForm As quaranex.fMain = My.Forms.fMain
 
         'Set list width
-        oForm.PrimaryListView().Width = oForm.GetRecords().Width - oForm.GetHelpButton().Width - 16
+        oForm.b_alvDetected.Width = oForm.tabMain_Backup.Width - oForm.b_btnRefresh.Width - 16
 
         'Set right-hand button locations
         ' Relies on -
         '   - tp width
         '   - list width
         '   - 9 px buffer
-        oForm.GetHelpButton().Location = New System.Drawing.Point(oForm.PrimaryListView().Width + 9, 22)
-        oForm.GetClearButton().Location = New System.Drawing.Point(oForm.PrimaryListView().Width + 9, 106)
-        oForm.GetRefreshButton().Location = New System.Drawing.Point(oForm.PrimaryListView().Width + 9, 148)
-        oForm.GetStopButton().Location = New System.Drawing.Point(oForm.PrimaryListView().Width + 9, 238)
-        oForm.GetStartButton().Location = New System.Drawing.Point(oForm.PrimaryListView().Width + 9, 280)
+        oForm.b_btnRefresh.Location = New System.Drawing.Point(oForm.b_alvDetected.Width + 9, 22)
+        oForm.b_btnBackup.Location = New System.Drawing.Point(oForm.b_alvDetected.Width + 9, 106)
+        oForm.b_btnStop.Location = New System.Drawing.Point(oForm.b_alvDetected.Width + 9, 148)
+        oForm.b_btnSelectAll.Location = New System.Drawing.Point(oForm.b_alvDetected.Width + 9, 238)
+        oForm.b_btnSelectNone.Location = New System.Drawing.Point(oForm.b_alvDetected.Width + 9, 280)
 
         'Set list width
-        oForm.SecondaryListView().Width = oForm.GetCache().Width - oForm.GetOpenButton().Width - 16
+        oForm.r_alvDetected.Width = oForm.tabMain_Restore.Width - oForm.r_btnRefresh.Width - 16
 
         'Set right-hand button locations
         ' Relies on -
         '   - tp width
         '   - list width
         '   - 9 px buffer
-        oForm.GetOpenButton().Location = New System.Drawing.Point(oForm.SecondaryListView().Width + 9, 22)
+        oForm.r_btnRefresh.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 22)
         ' The second list is sized from the Open button, which shares the Help button's width, so
         ' both tabs lay out identically.
-        oForm.GetResetButton().Location = New System.Drawing.Point(oForm.SecondaryListView().Width + 9, 106)
-        oForm.GetCancelButton().Location = New System.Drawing.Point(oForm.SecondaryListView().Width + 9, 148)
-        oForm.GetSaveButton().Location = New System.Drawing.Point(oForm.SecondaryListView().Width + 9, 238)
-        oForm.GetBrowseButton().Location = New System.Drawing.Point(oForm.SecondaryListView().Width + 9, 280)
+        oForm.r_btnRestore.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 106)
+        oForm.r_btnStop.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 148)
+        oForm.r_btnSelectAll.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 238)
+        oForm.r_btnSelectNone.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 280)
 
         oForm = Nothing
 

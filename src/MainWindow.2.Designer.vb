@@ -1,4 +1,4 @@
-Partial Class MainWindow
+Partial Class fMain
     Inherits System.Windows.Forms.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -6,1231 +6,1160 @@ Partial Class MainWindow
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.components = New System.ComponentModel.Container
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainWindow))
-        Me._SourceDirectory = New System.Windows.Forms.FolderBrowserDialog
-        Me._FileContextMenuStrip = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me._FileMenuItemOptimalModel = New System.Windows.Forms.ToolStripMenuItem
-        Me._FileMenuItemIncurDebt = New System.Windows.Forms.ToolStripMenuItem
-        Me._FileItemSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me._FileMenuItemIllustrate = New System.Windows.Forms.ToolStripMenuItem
-        Me._FileMenuItemSelectAll = New System.Windows.Forms.ToolStripMenuItem
-        Me._FileMenuItemSelectNone = New System.Windows.Forms.ToolStripMenuItem
-        Me._DownloadContextMenuStrip = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me._DownloadMenuItemRefresh = New System.Windows.Forms.ToolStripMenuItem
-        Me._DownloadMenuItemDownload = New System.Windows.Forms.ToolStripMenuItem
-        Me._DownloadItemSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me._DownloadMenuItemCancel = New System.Windows.Forms.ToolStripMenuItem
-        Me._ImageListMainWindowTabs = New System.Windows.Forms.ImageList(Me.components)
-        Me._ToolTipMainWindow = New System.Windows.Forms.ToolTip(Me.components)
-        Me._CheckBoxUseSmartCache = New System.Windows.Forms.CheckBox
-        Me._CheckBoxAlwaysUse7ZipApp = New System.Windows.Forms.CheckBox
-        Me._CheckBoxKeepParamFile = New System.Windows.Forms.CheckBox
-        Me._CheckBoxOverwriteOutputFiles = New System.Windows.Forms.CheckBox
-        Me._CheckBoxDeleteIntermediates = New System.Windows.Forms.CheckBox
-        Me._CheckBoxKeepCacheFiles = New System.Windows.Forms.CheckBox
-        Me._CheckBoxDownloadMissingFiles = New System.Windows.Forms.CheckBox
-        Me._CheckBoxEnableDebugMode = New System.Windows.Forms.CheckBox
-        Me._CheckBoxShowHiddenPlayers = New System.Windows.Forms.CheckBox
-        Me._CheckBoxShowHiddenCites = New System.Windows.Forms.CheckBox
-        Me._PictureBoxMapPicture = New System.Windows.Forms.PictureBox
-        Me._TextBoxMapGuideFile = New System.Windows.Forms.TextBox
-        Me._LabelMapSelection = New System.Windows.Forms.Label
-        Me._LinkLabelBrowseMaps = New System.Windows.Forms.LinkLabel
-        Me._ButtonScanMaps = New System.Windows.Forms.Button
-        Me._DataContextMenuStrip = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me._DataMenuItemEditSelection = New System.Windows.Forms.ToolStripMenuItem
-        Me._DataMenuItemDeleteSelection = New System.Windows.Forms.ToolStripMenuItem
-        Me._DataMenuItemClearSelection = New System.Windows.Forms.ToolStripMenuItem
-        Me._DataMenuItemDeleteAll = New System.Windows.Forms.ToolStripMenuItem
-        Me._BackgroundWorkerScanDirectory = New System.ComponentModel.BackgroundWorker
-        Me._BackgroundWorkerUpdates = New System.ComponentModel.BackgroundWorker
-        Me._ToolTipOther = New System.Windows.Forms.ToolTip(Me.components)
-        Me._BackgroundWorkerFileDownload = New System.ComponentModel.BackgroundWorker
-        Me._PanelMapTypes = New System.Windows.Forms.Panel
-        Me._ButtonClearAllModTypes = New System.Windows.Forms.Button
-        Me._ButtonSelectAllModTypes = New System.Windows.Forms.Button
-        Me._ButtonRemoveModType = New System.Windows.Forms.Button
-        Me._ButtonAddModType = New System.Windows.Forms.Button
-        Me._ButtonSelectAllMaps = New System.Windows.Forms.Button
-        Me._TabControlMainWindow = New TabPanelAlt
-        Me._DownloadTab = New TabPageAlt
-        Me._DownloadListView = New ListViewAlt
-        Me._ButtonRefreshView = New System.Windows.Forms.Button
-        Me._ButtonAddFilterViewData = New System.Windows.Forms.Button
-        Me._LabelDownloadCount = New System.Windows.Forms.Label
-        Me._ButtonAdjustFiltersSorters = New System.Windows.Forms.Button
-        Me._ButtonFilterViews = New System.Windows.Forms.Button
-        Me._ButtonDownloadSelection = New System.Windows.Forms.Button
-        Me._FileTab = New TabPageAlt
-        Me._OverallAnalysisListView = New ListViewAlt
-        Me._ButtonClose = New System.Windows.Forms.Button
-        Me._LabelAnalysisStatus = New System.Windows.Forms.Label
-        Me._ButtonFilterViewData = New System.Windows.Forms.Button
-        Me._ModelsCountLabel = New System.Windows.Forms.Label
-        Me._ButtonAdjustAnalysis = New System.Windows.Forms.Button
-        Me._ButtonDeleteSelection = New System.Windows.Forms.Button
-        Me._ButtonInstallSelection = New System.Windows.Forms.Button
-        Me._MapTab = New TabPageAlt
-        Me._GroupBoxMapView = New System.Windows.Forms.GroupBox
-        Me._DataNamesGroup = New System.Windows.Forms.GroupBox
-        Me._LabelCustomDataNames = New System.Windows.Forms.Label
-        Me._LabelDataNamesSelect = New System.Windows.Forms.Label
-        Me._DataNamesSelectBox = New System.Windows.Forms.ComboBox
-        Me._GroupBoxFileOptions = New System.Windows.Forms.GroupBox
-        Me._GroupBoxOtherOptions = New System.Windows.Forms.GroupBox
-        Me._InfoTab = New TabPageAlt
-        Me._LabelMapType = New System.Windows.Forms.Label
-        Me._LabelMapHeader = New System.Windows.Forms.Label
-        Me._LabelGuidesHeader = New System.Windows.Forms.Label
-        Me._LabelGuidesAvailable = New System.Windows.Forms.Label
-        Me._PictureBoxGuideTileBackplane = New System.Windows.Forms.PictureBox
-        Me._LabelGuideTypeDescriptor = New System.Windows.Forms.Label
-        Me._LinkLabelGuideDetails = New System.Windows.Forms.LinkLabel
-        Me._LinkLabelGuideName = New System.Windows.Forms.LinkLabel
-        Me._LabelGuideTileMapCount = New System.Windows.Forms.Label
-        Me._PictureBoxLogoRight = New System.Windows.Forms.PictureBox
-        Me._LabelTitle = New System.Windows.Forms.Label
-        Me._PictureBoxLogoLeft = New System.Windows.Forms.PictureBox
-        Me._FileContextMenuStrip.SuspendLayout()
-        Me._DownloadContextMenuStrip.SuspendLayout()
-        CType(Me._PictureBoxMapPicture, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me._DataContextMenuStrip.SuspendLayout()
-        Me._PanelMapTypes.SuspendLayout()
-        Me._TabControlMainWindow.SuspendLayout()
-        Me._DownloadTab.SuspendLayout()
-        Me._FileTab.SuspendLayout()
-        Me._MapTab.SuspendLayout()
-        Me._GroupBoxMapView.SuspendLayout()
-        Me._DataNamesGroup.SuspendLayout()
-        Me._GroupBoxFileOptions.SuspendLayout()
-        Me._GroupBoxOtherOptions.SuspendLayout()
-        Me._InfoTab.SuspendLayout()
-        CType(Me._PictureBoxGuideTileBackplane, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me._PictureBoxLogoRight, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me._PictureBoxLogoLeft, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me._components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(fMain))
+        Me.PathBrowse = New System.Windows.Forms.FolderBrowserDialog
+        Me.r_cxmDetected = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.r_cxmName = New System.Windows.Forms.ToolStripMenuItem
+        Me.r_cxmOpenDataPath = New System.Windows.Forms.ToolStripMenuItem
+        Me.cxmSep1 = New System.Windows.Forms.ToolStripSeparator
+        Me.r_cxmOpenArchive = New System.Windows.Forms.ToolStripMenuItem
+        Me.r_cxmDeleteArchive = New System.Windows.Forms.ToolStripMenuItem
+        Me.r_cxmConfirmDelete = New System.Windows.Forms.ToolStripMenuItem
+        Me.b_cxmDetected = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.b_cxmName = New System.Windows.Forms.ToolStripMenuItem
+        Me.b_cxmOpenDataPath = New System.Windows.Forms.ToolStripMenuItem
+        Me.cxmSep2 = New System.Windows.Forms.ToolStripSeparator
+        Me.b_cxmIgnore = New System.Windows.Forms.ToolStripMenuItem
+        Me.imlMain = New System.Windows.Forms.ImageList(Me._components)
+        Me.tipMain = New System.Windows.Forms.ToolTip(Me._components)
+        Me.o_chkAutoUpdate = New System.Windows.Forms.CheckBox
+        Me.o_chkDetectCache = New System.Windows.Forms.CheckBox
+        Me.o_chkDetectStandardDB = New System.Windows.Forms.CheckBox
+        Me.o_chkDetectApplications = New System.Windows.Forms.CheckBox
+        Me.o_chkDetectCustomDB = New System.Windows.Forms.CheckBox
+        Me.o_chkDetectFlash = New System.Windows.Forms.CheckBox
+        Me.o_chkDetectCloud = New System.Windows.Forms.CheckBox
+        Me.o_chkDetectGames = New System.Windows.Forms.CheckBox
+        Me.o_chkNoBackupOverwrite = New System.Windows.Forms.CheckBox
+        Me.o_chkAddDatestamp = New System.Windows.Forms.CheckBox
+        Me.pctSPV = New System.Windows.Forms.PictureBox
+        Me.txtBackupPath = New System.Windows.Forms.TextBox
+        Me.lblStatus = New System.Windows.Forms.Label
+        Me.lnkBackupPath = New System.Windows.Forms.LinkLabel
+        Me.btnBrowse = New System.Windows.Forms.Button
+        Me.cxmColumns = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.cxmDataPath = New System.Windows.Forms.ToolStripMenuItem
+        Me.cxmMask = New System.Windows.Forms.ToolStripMenuItem
+        Me.cxmRegPath = New System.Windows.Forms.ToolStripMenuItem
+        Me.cxmNote = New System.Windows.Forms.ToolStripMenuItem
+        Me.bwBackup = New System.ComponentModel.BackgroundWorker
+        Me.bwRestore = New System.ComponentModel.BackgroundWorker
+        Me.tipNote = New System.Windows.Forms.ToolTip(Me._components)
+        Me.bwUpdate = New System.ComponentModel.BackgroundWorker
+        Me.pnlQuickAccess = New System.Windows.Forms.Panel
+        Me.btnUpdate = New System.Windows.Forms.Button
+        Me.btnCustom = New System.Windows.Forms.Button
+        Me.btnErrorLog = New System.Windows.Forms.Button
+        Me.btnSupportedEntries = New System.Windows.Forms.Button
+        Me.btnIgnore = New System.Windows.Forms.Button
+        Me.btnOverrides = New System.Windows.Forms.Button
+        Me.tabMain = New MainTabControl
+        Me.tabMain_Backup = New TabPageItem
+        Me.b_alvDetected = New CustomListView
+        Me.b_btnRefresh = New System.Windows.Forms.Button
+        Me.b_btnStop = New System.Windows.Forms.Button
+        Me.b_lblDetected = New System.Windows.Forms.Label
+        Me.b_btnSelectNone = New System.Windows.Forms.Button
+        Me.b_btnSelectAll = New System.Windows.Forms.Button
+        Me.b_btnBackup = New System.Windows.Forms.Button
+        Me.tabMain_Restore = New TabPageItem
+        Me.r_alvDetected = New CustomListView
+        Me.r_btnRefresh = New System.Windows.Forms.Button
+        Me.r_lblModDate = New System.Windows.Forms.Label
+        Me.r_btnStop = New System.Windows.Forms.Button
+        Me.r_lblDetected = New System.Windows.Forms.Label
+        Me.r_btnSelectNone = New System.Windows.Forms.Button
+        Me.r_btnSelectAll = New System.Windows.Forms.Button
+        Me.r_btnRestore = New System.Windows.Forms.Button
+        Me.tabMain_Options = New TabPageItem
+        Me.o_grpStartup = New System.Windows.Forms.GroupBox
+        Me.o_grpLanguage = New System.Windows.Forms.GroupBox
+        Me.o_lblVersion = New System.Windows.Forms.Label
+        Me.o_lblTranslatedBy = New System.Windows.Forms.Label
+        Me.o_cmbLanguage = New System.Windows.Forms.ComboBox
+        Me.o_grpDetection = New System.Windows.Forms.GroupBox
+        Me.o_grpBackup = New System.Windows.Forms.GroupBox
+        Me.tabMain_About = New TabPageItem
+        Me.lblDatabaseVersion = New System.Windows.Forms.Label
+        Me.lblDatabase = New System.Windows.Forms.Label
+        Me.lblProgram = New System.Windows.Forms.Label
+        Me.lblProgramVersion = New System.Windows.Forms.Label
+        Me.a_pctPayPalDonate = New System.Windows.Forms.PictureBox
+        Me.a_lblForumInfo = New System.Windows.Forms.Label
+        Me.a_lnkForum = New System.Windows.Forms.LinkLabel
+        Me.a_lnkWebsite = New System.Windows.Forms.LinkLabel
+        Me.a_lblAuthor = New System.Windows.Forms.Label
+        Me.a_pctSGBIcon2 = New System.Windows.Forms.PictureBox
+        Me.a_lblQUARANEX = New System.Windows.Forms.Label
+        Me.a_pctSGBIcon1 = New System.Windows.Forms.PictureBox
+        Me.r_cxmDetected.SuspendLayout()
+        Me.b_cxmDetected.SuspendLayout()
+        CType(Me.pctSPV, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cxmColumns.SuspendLayout()
+        Me.pnlQuickAccess.SuspendLayout()
+        Me.tabMain.SuspendLayout()
+        Me.tabMain_Backup.SuspendLayout()
+        Me.tabMain_Restore.SuspendLayout()
+        Me.tabMain_Options.SuspendLayout()
+        Me.o_grpStartup.SuspendLayout()
+        Me.o_grpLanguage.SuspendLayout()
+        Me.o_grpDetection.SuspendLayout()
+        Me.o_grpBackup.SuspendLayout()
+        Me.tabMain_About.SuspendLayout()
+        CType(Me.a_pctPayPalDonate, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.a_pctSGBIcon2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.a_pctSGBIcon1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        '_SourceDirectory
+        'PathBrowse
         '
-        Me._SourceDirectory.Description = "Select Game Folder"
+        Me.PathBrowse.Description = "Select Game Folder"
         '
-        '_FileContextMenuStrip
+        'r_cxmDetected
         '
-        Me._FileContextMenuStrip.Font = New System.Drawing.Font("Verdana", 8.25!)
-        Me._FileContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._FileMenuItemOptimalModel, Me._FileMenuItemIncurDebt, Me._FileItemSeparator, Me._FileMenuItemIllustrate, Me._FileMenuItemSelectAll})
-        Me._FileContextMenuStrip.Name = "ModelListContextMenuStrip"
-        Me._FileContextMenuStrip.ShowItemToolTips = False
-        Me._FileContextMenuStrip.Size = New System.Drawing.Size(152, 98)
+        Me.r_cxmDetected.Font = New System.Drawing.Font("Verdana", 8.25!)
+        Me.r_cxmDetected.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.r_cxmName, Me.r_cxmOpenDataPath, Me.cxmSep1, Me.r_cxmOpenArchive, Me.r_cxmDeleteArchive})
+        Me.r_cxmDetected.Name = "r_cxmDetected"
+        Me.r_cxmDetected.ShowItemToolTips = False
+        Me.r_cxmDetected.Size = New System.Drawing.Size(152, 98)
         '
-        '_FileMenuItemOptimalModel
+        'r_cxmName
         '
-        Me._FileMenuItemOptimalModel.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me._FileMenuItemOptimalModel.Enabled = False
-        Me._FileMenuItemOptimalModel.Font = New System.Drawing.Font("Verdana", 8.25!)
-        Me._FileMenuItemOptimalModel.Name = "_ModelMenuItemOptimalModel"
-        Me._FileMenuItemOptimalModel.Size = New System.Drawing.Size(151, 22)
+        Me.r_cxmName.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.r_cxmName.Enabled = False
+        Me.r_cxmName.Font = New System.Drawing.Font("Verdana", 8.25!)
+        Me.r_cxmName.Name = "r_cxmName"
+        Me.r_cxmName.Size = New System.Drawing.Size(151, 22)
         '
-        '_FileMenuItemIncurDebt
+        'r_cxmOpenDataPath
         '
-        Me._FileMenuItemIncurDebt.Image = My.Resources.Resources.ImgAddMaps
-        Me._FileMenuItemIncurDebt.Name = "_ModelMenuItemIncurDebt"
-        Me._FileMenuItemIncurDebt.Size = New System.Drawing.Size(151, 22)
-        Me._FileMenuItemIncurDebt.Text = "Incur Debt"
+        Me.r_cxmOpenDataPath.Image = My.Resources.Resources.ImgAddMaps
+        Me.r_cxmOpenDataPath.Name = "r_cxmOpenDataPath"
+        Me.r_cxmOpenDataPath.Size = New System.Drawing.Size(151, 22)
+        Me.r_cxmOpenDataPath.Text = "Incur Debt"
         '
-        '_FileItemSeparator
+        'cxmSep1
         '
-        Me._FileItemSeparator.Name = "_ItemSeparator"
-        Me._FileItemSeparator.Size = New System.Drawing.Size(148, 6)
+        Me.cxmSep1.Name = "cxmSep1"
+        Me.cxmSep1.Size = New System.Drawing.Size(148, 6)
         '
-        '_FileMenuItemIllustrate
+        'r_cxmOpenArchive
         '
-        Me._FileMenuItemIllustrate.Image = My.Resources.Resources.ImgIllustrate
-        Me._FileMenuItemIllustrate.Name = "_ModelMenuItemIllustrate"
-        Me._FileMenuItemIllustrate.Size = New System.Drawing.Size(151, 22)
-        Me._FileMenuItemIllustrate.Text = "Illustrate"
+        Me.r_cxmOpenArchive.Image = My.Resources.Resources.ImgIllustrate
+        Me.r_cxmOpenArchive.Name = "r_cxmOpenArchive"
+        Me.r_cxmOpenArchive.Size = New System.Drawing.Size(151, 22)
+        Me.r_cxmOpenArchive.Text = "Illustrate"
         '
-        '_FileMenuItemSelectAll
+        'r_cxmDeleteArchive
         '
-        Me._FileMenuItemSelectAll.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me._FileMenuItemSelectNone})
-        Me._FileMenuItemSelectAll.Image = My.Resources.Resources.ImgCheckAll
-        Me._FileMenuItemSelectAll.Name = "_ModelMenuItemSelectAll"
-        Me._FileMenuItemSelectAll.Size = New System.Drawing.Size(151, 22)
-        Me._FileMenuItemSelectAll.Text = "Select All"
+        Me.r_cxmDeleteArchive.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.r_cxmConfirmDelete})
+        Me.r_cxmDeleteArchive.Image = My.Resources.Resources.ImgCheckAll
+        Me.r_cxmDeleteArchive.Name = "r_cxmDeleteArchive"
+        Me.r_cxmDeleteArchive.Size = New System.Drawing.Size(151, 22)
+        Me.r_cxmDeleteArchive.Text = "Select All"
         '
-        '_FileMenuItemSelectNone
+        'r_cxmConfirmDelete
         '
-        Me._FileMenuItemSelectNone.Image = My.Resources.Resources.ImgCheckNone
-        Me._FileMenuItemSelectNone.Name = "_ModelMenuItemDeselectAll"
-        Me._FileMenuItemSelectNone.Size = New System.Drawing.Size(153, 22)
-        Me._FileMenuItemSelectNone.Text = "Select None"
+        Me.r_cxmConfirmDelete.Image = My.Resources.Resources.ImgCheckNone
+        Me.r_cxmConfirmDelete.Name = "r_cxmConfirmDelete"
+        Me.r_cxmConfirmDelete.Size = New System.Drawing.Size(153, 22)
+        Me.r_cxmConfirmDelete.Text = "Select None"
         '
-        '_DownloadContextMenuStrip
+        'b_cxmDetected
         '
-        Me._DownloadContextMenuStrip.Font = New System.Drawing.Font("Verdana", 8.25!)
-        Me._DownloadContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._DownloadMenuItemRefresh, Me._DownloadMenuItemDownload, Me._DownloadItemSeparator, Me._DownloadMenuItemCancel})
-        Me._DownloadContextMenuStrip.Name = "ModelListContextMenuStrip"
-        Me._DownloadContextMenuStrip.ShowItemToolTips = False
-        Me._DownloadContextMenuStrip.Size = New System.Drawing.Size(163, 76)
+        Me.b_cxmDetected.Font = New System.Drawing.Font("Verdana", 8.25!)
+        Me.b_cxmDetected.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.b_cxmName, Me.b_cxmOpenDataPath, Me.cxmSep2, Me.b_cxmIgnore})
+        Me.b_cxmDetected.Name = "b_cxmDetected"
+        Me.b_cxmDetected.ShowItemToolTips = False
+        Me.b_cxmDetected.Size = New System.Drawing.Size(163, 76)
         '
-        '_DownloadMenuItemRefresh
+        'b_cxmName
         '
-        Me._DownloadMenuItemRefresh.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me._DownloadMenuItemRefresh.Enabled = False
-        Me._DownloadMenuItemRefresh.Font = New System.Drawing.Font("Verdana", 8.25!)
-        Me._DownloadMenuItemRefresh.Name = "_DownloadMenuItemRefresh"
-        Me._DownloadMenuItemRefresh.Size = New System.Drawing.Size(162, 22)
+        Me.b_cxmName.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.b_cxmName.Enabled = False
+        Me.b_cxmName.Font = New System.Drawing.Font("Verdana", 8.25!)
+        Me.b_cxmName.Name = "b_cxmName"
+        Me.b_cxmName.Size = New System.Drawing.Size(162, 22)
         '
-        '_DownloadMenuItemDownload
+        'b_cxmOpenDataPath
         '
-        Me._DownloadMenuItemDownload.Image = My.Resources.Resources.ImgAddMaps
-        Me._DownloadMenuItemDownload.Name = "_DownloadMenuItemDownload"
-        Me._DownloadMenuItemDownload.Size = New System.Drawing.Size(162, 22)
-        Me._DownloadMenuItemDownload.Text = "Incur Debt"
+        Me.b_cxmOpenDataPath.Image = My.Resources.Resources.ImgAddMaps
+        Me.b_cxmOpenDataPath.Name = "b_cxmOpenDataPath"
+        Me.b_cxmOpenDataPath.Size = New System.Drawing.Size(162, 22)
+        Me.b_cxmOpenDataPath.Text = "Incur Debt"
         '
-        '_DownloadItemSeparator
+        'cxmSep2
         '
-        Me._DownloadItemSeparator.Name = "_DownloadItemSeparator"
-        Me._DownloadItemSeparator.Size = New System.Drawing.Size(159, 6)
+        Me.cxmSep2.Name = "cxmSep2"
+        Me.cxmSep2.Size = New System.Drawing.Size(159, 6)
         '
-        '_DownloadMenuItemCancel
+        'b_cxmIgnore
         '
-        Me._DownloadMenuItemCancel.Image = My.Resources.Resources.ImgCancel
-        Me._DownloadMenuItemCancel.Name = "_DownloadMenuItemCancel"
-        Me._DownloadMenuItemCancel.Size = New System.Drawing.Size(162, 22)
-        Me._DownloadMenuItemCancel.Text = "Cancel (all)"
+        Me.b_cxmIgnore.Image = My.Resources.Resources.ImgCancel
+        Me.b_cxmIgnore.Name = "b_cxmIgnore"
+        Me.b_cxmIgnore.Size = New System.Drawing.Size(162, 22)
+        Me.b_cxmIgnore.Text = "Cancel (all)"
         '
-        '_ImageListMainWindowTabs
+        'imlMain
         '
-        Me._ImageListMainWindowTabs.ImageStream = CType(resources.GetObject("_ImageListMainWindowTabs.ImageStream"), System.Windows.Forms.ImageListStreamer)
-        Me._ImageListMainWindowTabs.TransparentColor = System.Drawing.Color.Transparent
-        Me._ImageListMainWindowTabs.Images.SetKeyName(0, "TabPicSwords.ico")
-        Me._ImageListMainWindowTabs.Images.SetKeyName(1, "TabPicPencilHand.ico")
-        Me._ImageListMainWindowTabs.Images.SetKeyName(2, "TabPicScroll.ico")
-        Me._ImageListMainWindowTabs.Images.SetKeyName(3, "TabPicOtherAction.ico")
+        Me.imlMain.ImageStream = CType(resources.GetObject("imlMain.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imlMain.TransparentColor = System.Drawing.Color.Transparent
+        Me.imlMain.Images.SetKeyName(0, "TabPicSwords.ico")
+        Me.imlMain.Images.SetKeyName(1, "TabPicPencilHand.ico")
+        Me.imlMain.Images.SetKeyName(2, "TabPicScroll.ico")
+        Me.imlMain.Images.SetKeyName(3, "TabPicOtherAction.ico")
         '
-        '_ToolTipMainWindow
+        'tipMain
         '
-        Me._ToolTipMainWindow.AutomaticDelay = 5000
-        Me._ToolTipMainWindow.AutoPopDelay = 5000
-        Me._ToolTipMainWindow.InitialDelay = 1000
-        Me._ToolTipMainWindow.ReshowDelay = 1000
-        Me._ToolTipMainWindow.UseAnimation = False
-        Me._ToolTipMainWindow.UseFading = False
+        Me.tipMain.AutomaticDelay = 5000
+        Me.tipMain.AutoPopDelay = 5000
+        Me.tipMain.InitialDelay = 1000
+        Me.tipMain.ReshowDelay = 1000
+        Me.tipMain.UseAnimation = False
+        Me.tipMain.UseFading = False
         '
-        '_CheckBoxUseSmartCache
+        'o_chkAutoUpdate
         '
-        Me._CheckBoxUseSmartCache.AutoSize = True
-        Me._CheckBoxUseSmartCache.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxUseSmartCache.Location = New System.Drawing.Point(8, 15)
-        Me._CheckBoxUseSmartCache.Name = "_CheckBoxUseSmartCache"
-        Me._CheckBoxUseSmartCache.Size = New System.Drawing.Size(114, 17)
-        Me._CheckBoxUseSmartCache.TabIndex = 13
-        Me._CheckBoxUseSmartCache.TabStop = False
-        Me._CheckBoxUseSmartCache.Text = "Use Smart Cache"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxUseSmartCache, "Use data files stored in temporary local cache as available. If a cache file is u" & _
+        Me.o_chkAutoUpdate.AutoSize = True
+        Me.o_chkAutoUpdate.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkAutoUpdate.Location = New System.Drawing.Point(8, 15)
+        Me.o_chkAutoUpdate.Name = "o_chkAutoUpdate"
+        Me.o_chkAutoUpdate.Size = New System.Drawing.Size(114, 17)
+        Me.o_chkAutoUpdate.TabIndex = 13
+        Me.o_chkAutoUpdate.TabStop = False
+        Me.o_chkAutoUpdate.Text = "Use Smart Cache"
+        Me.tipMain.SetToolTip(Me.o_chkAutoUpdate, "Use data files stored in temporary local cache as available. If a cache file is u" & _
                 "nvailable, the data is extracted directly from the archive file.")
-        Me._CheckBoxUseSmartCache.UseVisualStyleBackColor = True
+        Me.o_chkAutoUpdate.UseVisualStyleBackColor = True
         '
-        '_CheckBoxAlwaysUse7ZipApp
+        'o_chkDetectCache
         '
-        Me._CheckBoxAlwaysUse7ZipApp.AutoSize = True
-        Me._CheckBoxAlwaysUse7ZipApp.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxAlwaysUse7ZipApp.Location = New System.Drawing.Point(22, 77)
-        Me._CheckBoxAlwaysUse7ZipApp.Name = "_CheckBoxAlwaysUse7ZipApp"
-        Me._CheckBoxAlwaysUse7ZipApp.Size = New System.Drawing.Size(58, 17)
-        Me._CheckBoxAlwaysUse7ZipApp.TabIndex = 21
-        Me._CheckBoxAlwaysUse7ZipApp.TabStop = False
-        Me._CheckBoxAlwaysUse7ZipApp.Text = "7-Zip"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxAlwaysUse7ZipApp, "Extraction from archive files is always done using the 7-Zip application (if ther" & _
+        Me.o_chkDetectCache.AutoSize = True
+        Me.o_chkDetectCache.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkDetectCache.Location = New System.Drawing.Point(22, 77)
+        Me.o_chkDetectCache.Name = "o_chkDetectCache"
+        Me.o_chkDetectCache.Size = New System.Drawing.Size(58, 17)
+        Me.o_chkDetectCache.TabIndex = 21
+        Me.o_chkDetectCache.TabStop = False
+        Me.o_chkDetectCache.Text = "7-Zip"
+        Me.tipMain.SetToolTip(Me.o_chkDetectCache, "Extraction from archive files is always done using the 7-Zip application (if ther" & _
                 "e is no cached version)")
-        Me._CheckBoxAlwaysUse7ZipApp.UseVisualStyleBackColor = True
+        Me.o_chkDetectCache.UseVisualStyleBackColor = True
         '
-        '_CheckBoxKeepParamFile
+        'o_chkDetectStandardDB
         '
-        Me._CheckBoxKeepParamFile.AutoSize = True
-        Me._CheckBoxKeepParamFile.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxKeepParamFile.Location = New System.Drawing.Point(8, 30)
-        Me._CheckBoxKeepParamFile.Name = "_CheckBoxKeepParamFile"
-        Me._CheckBoxKeepParamFile.Size = New System.Drawing.Size(157, 17)
-        Me._CheckBoxKeepParamFile.TabIndex = 20
-        Me._CheckBoxKeepParamFile.TabStop = False
-        Me._CheckBoxKeepParamFile.Text = "Keep Copy of Parameters"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxKeepParamFile, "Unless it contains personal or sensitive information, the program keeps a copy o" & _
+        Me.o_chkDetectStandardDB.AutoSize = True
+        Me.o_chkDetectStandardDB.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkDetectStandardDB.Location = New System.Drawing.Point(8, 30)
+        Me.o_chkDetectStandardDB.Name = "o_chkDetectStandardDB"
+        Me.o_chkDetectStandardDB.Size = New System.Drawing.Size(157, 17)
+        Me.o_chkDetectStandardDB.TabIndex = 20
+        Me.o_chkDetectStandardDB.TabStop = False
+        Me.o_chkDetectStandardDB.Text = "Keep Copy of Parameters"
+        Me.tipMain.SetToolTip(Me.o_chkDetectStandardDB, "Unless it contains personal or sensitive information, the program keeps a copy o" & _
                 "f the parameters used to run the model in a text file.")
-        Me._CheckBoxKeepParamFile.UseVisualStyleBackColor = True
+        Me.o_chkDetectStandardDB.UseVisualStyleBackColor = True
         '
-        '_CheckBoxOverwriteOutputFiles
+        'o_chkDetectApplications
         '
-        Me._CheckBoxOverwriteOutputFiles.AutoSize = True
-        Me._CheckBoxOverwriteOutputFiles.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxOverwriteOutputFiles.Location = New System.Drawing.Point(22, 46)
-        Me._CheckBoxOverwriteOutputFiles.Name = "_CheckBoxOverwriteOutputFiles"
-        Me._CheckBoxOverwriteOutputFiles.Size = New System.Drawing.Size(83, 17)
-        Me._CheckBoxOverwriteOutputFiles.TabIndex = 19
-        Me._CheckBoxOverwriteOutputFiles.TabStop = False
-        Me._CheckBoxOverwriteOutputFiles.Text = "Overwrite"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxOverwriteOutputFiles, "An attempt will be made to overwrite any existing output files. This may not work" & _
+        Me.o_chkDetectApplications.AutoSize = True
+        Me.o_chkDetectApplications.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkDetectApplications.Location = New System.Drawing.Point(22, 46)
+        Me.o_chkDetectApplications.Name = "o_chkDetectApplications"
+        Me.o_chkDetectApplications.Size = New System.Drawing.Size(83, 17)
+        Me.o_chkDetectApplications.TabIndex = 19
+        Me.o_chkDetectApplications.TabStop = False
+        Me.o_chkDetectApplications.Text = "Overwrite"
+        Me.tipMain.SetToolTip(Me.o_chkDetectApplications, "An attempt will be made to overwrite any existing output files. This may not work" & _
                 " if editor applications have the files opened.")
-        Me._CheckBoxOverwriteOutputFiles.UseVisualStyleBackColor = True
+        Me.o_chkDetectApplications.UseVisualStyleBackColor = True
         '
-        '_CheckBoxDeleteIntermediates
+        'o_chkDetectCustomDB
         '
-        Me._CheckBoxDeleteIntermediates.AutoSize = True
-        Me._CheckBoxDeleteIntermediates.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxDeleteIntermediates.Location = New System.Drawing.Point(8, 15)
-        Me._CheckBoxDeleteIntermediates.Name = "_CheckBoxDeleteIntermediates"
-        Me._CheckBoxDeleteIntermediates.Size = New System.Drawing.Size(148, 17)
-        Me._CheckBoxDeleteIntermediates.TabIndex = 18
-        Me._CheckBoxDeleteIntermediates.TabStop = False
-        Me._CheckBoxDeleteIntermediates.Text = "Delete Intermediate Files"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxDeleteIntermediates, "Once an illustration is complete, any intermediate files are deleted.")
-        Me._CheckBoxDeleteIntermediates.UseVisualStyleBackColor = True
+        Me.o_chkDetectCustomDB.AutoSize = True
+        Me.o_chkDetectCustomDB.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkDetectCustomDB.Location = New System.Drawing.Point(8, 15)
+        Me.o_chkDetectCustomDB.Name = "o_chkDetectCustomDB"
+        Me.o_chkDetectCustomDB.Size = New System.Drawing.Size(148, 17)
+        Me.o_chkDetectCustomDB.TabIndex = 18
+        Me.o_chkDetectCustomDB.TabStop = False
+        Me.o_chkDetectCustomDB.Text = "Delete Intermediate Files"
+        Me.tipMain.SetToolTip(Me.o_chkDetectCustomDB, "Once an illustration is complete, any intermediate files are deleted.")
+        Me.o_chkDetectCustomDB.UseVisualStyleBackColor = True
         '
-        '_CheckBoxKeepCacheFiles
+        'o_chkDetectFlash
         '
-        Me._CheckBoxKeepCacheFiles.AutoSize = True
-        Me._CheckBoxKeepCacheFiles.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxKeepCacheFiles.Location = New System.Drawing.Point(22, 62)
-        Me._CheckBoxKeepCacheFiles.Name = "_CheckBoxKeepCacheFiles"
-        Me._CheckBoxKeepCacheFiles.Size = New System.Drawing.Size(51, 17)
-        Me._CheckBoxKeepCacheFiles.TabIndex = 17
-        Me._CheckBoxKeepCacheFiles.TabStop = False
-        Me._CheckBoxKeepCacheFiles.Text = "Keep"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxKeepCacheFiles, "Files used in ILM extraction are kept in the temporary local cache to speed up ru" & _
+        Me.o_chkDetectFlash.AutoSize = True
+        Me.o_chkDetectFlash.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkDetectFlash.Location = New System.Drawing.Point(22, 62)
+        Me.o_chkDetectFlash.Name = "o_chkDetectFlash"
+        Me.o_chkDetectFlash.Size = New System.Drawing.Size(51, 17)
+        Me.o_chkDetectFlash.TabIndex = 17
+        Me.o_chkDetectFlash.TabStop = False
+        Me.o_chkDetectFlash.Text = "Keep"
+        Me.tipMain.SetToolTip(Me.o_chkDetectFlash, "Files used in ILM extraction are kept in the temporary local cache to speed up ru" & _
                 "ns of the same information file in the same installation. Note that the cache is" & _
                 " updated as needed. ")
-        Me._CheckBoxKeepCacheFiles.UseVisualStyleBackColor = True
+        Me.o_chkDetectFlash.UseVisualStyleBackColor = True
         '
-        '_CheckBoxDownloadMissingFiles
+        'o_chkDetectCloud
         '
-        Me._CheckBoxDownloadMissingFiles.AutoSize = True
-        Me._CheckBoxDownloadMissingFiles.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxDownloadMissingFiles.Location = New System.Drawing.Point(22, 94)
-        Me._CheckBoxDownloadMissingFiles.Name = "_CheckBoxDownloadMissingFiles"
-        Me._CheckBoxDownloadMissingFiles.Size = New System.Drawing.Size(89, 17)
-        Me._CheckBoxDownloadMissingFiles.TabIndex = 16
-        Me._CheckBoxDownloadMissingFiles.TabStop = False
-        Me._CheckBoxDownloadMissingFiles.Text = "Download"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxDownloadMissingFiles, "If a zipped / archive file missing from the Archive Files folder needs to be extr" & _
+        Me.o_chkDetectCloud.AutoSize = True
+        Me.o_chkDetectCloud.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkDetectCloud.Location = New System.Drawing.Point(22, 94)
+        Me.o_chkDetectCloud.Name = "o_chkDetectCloud"
+        Me.o_chkDetectCloud.Size = New System.Drawing.Size(89, 17)
+        Me.o_chkDetectCloud.TabIndex = 16
+        Me.o_chkDetectCloud.TabStop = False
+        Me.o_chkDetectCloud.Text = "Download"
+        Me.tipMain.SetToolTip(Me.o_chkDetectCloud, "If a zipped / archive file missing from the Archive Files folder needs to be extr" & _
                 "acted from then the program will go out and attempt to download it")
-        Me._CheckBoxDownloadMissingFiles.UseVisualStyleBackColor = True
+        Me.o_chkDetectCloud.UseVisualStyleBackColor = True
         '
-        '_CheckBoxEnableDebugMode
+        'o_chkDetectGames
         '
-        Me._CheckBoxEnableDebugMode.AutoSize = True
-        Me._CheckBoxEnableDebugMode.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxEnableDebugMode.Location = New System.Drawing.Point(22, 111)
-        Me._CheckBoxEnableDebugMode.Name = "_CheckBoxEnableDebugMode"
-        Me._CheckBoxEnableDebugMode.Size = New System.Drawing.Size(86, 17)
-        Me._CheckBoxEnableDebugMode.TabIndex = 15
-        Me._CheckBoxEnableDebugMode.TabStop = False
-        Me._CheckBoxEnableDebugMode.Text = "Debug Mode"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxEnableDebugMode, "Activating the debug mode causes lightguard to apply a heightened level of redund" & _
+        Me.o_chkDetectGames.AutoSize = True
+        Me.o_chkDetectGames.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkDetectGames.Location = New System.Drawing.Point(22, 111)
+        Me.o_chkDetectGames.Name = "o_chkDetectGames"
+        Me.o_chkDetectGames.Size = New System.Drawing.Size(86, 17)
+        Me.o_chkDetectGames.TabIndex = 15
+        Me.o_chkDetectGames.TabStop = False
+        Me.o_chkDetectGames.Text = "Debug Mode"
+        Me.tipMain.SetToolTip(Me.o_chkDetectGames, "Activating the debug mode causes lightguard to apply a heightened level of redund" & _
                 "ancy when checking data against erroneous assumptions. ")
-        Me._CheckBoxEnableDebugMode.UseVisualStyleBackColor = True
+        Me.o_chkDetectGames.UseVisualStyleBackColor = True
         '
-        '_CheckBoxShowHiddenPlayers
+        'o_chkNoBackupOverwrite
         '
-        Me._CheckBoxShowHiddenPlayers.AutoSize = True
-        Me._CheckBoxShowHiddenPlayers.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxShowHiddenPlayers.Location = New System.Drawing.Point(8, 31)
-        Me._CheckBoxShowHiddenPlayers.Name = "_CheckBoxShowHiddenPlayers"
-        Me._CheckBoxShowHiddenPlayers.Size = New System.Drawing.Size(155, 17)
-        Me._CheckBoxShowHiddenPlayers.TabIndex = 15
-        Me._CheckBoxShowHiddenPlayers.TabStop = False
-        Me._CheckBoxShowHiddenPlayers.Text = "Show Hidden Players"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxShowHiddenPlayers, "Even is not usually shown by the data management functions, game data for hidden" & _
+        Me.o_chkNoBackupOverwrite.AutoSize = True
+        Me.o_chkNoBackupOverwrite.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkNoBackupOverwrite.Location = New System.Drawing.Point(8, 31)
+        Me.o_chkNoBackupOverwrite.Name = "o_chkNoBackupOverwrite"
+        Me.o_chkNoBackupOverwrite.Size = New System.Drawing.Size(155, 17)
+        Me.o_chkNoBackupOverwrite.TabIndex = 15
+        Me.o_chkNoBackupOverwrite.TabStop = False
+        Me.o_chkNoBackupOverwrite.Text = "Show Hidden Players"
+        Me.tipMain.SetToolTip(Me.o_chkNoBackupOverwrite, "Even is not usually shown by the data management functions, game data for hidden" & _
                 " players can be examined by lightguard. ")
-        Me._CheckBoxShowHiddenPlayers.UseVisualStyleBackColor = True
+        Me.o_chkNoBackupOverwrite.UseVisualStyleBackColor = True
         '
-        '_CheckBoxShowHiddenCites
+        'o_chkAddDatestamp
         '
-        Me._CheckBoxShowHiddenCites.AutoSize = True
-        Me._CheckBoxShowHiddenCites.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._CheckBoxShowHiddenCites.Location = New System.Drawing.Point(8, 14)
-        Me._CheckBoxShowHiddenCites.Name = "_CheckBoxShowHiddenCites"
-        Me._CheckBoxShowHiddenCites.Size = New System.Drawing.Size(166, 17)
-        Me._CheckBoxShowHiddenCites.TabIndex = 14
-        Me._CheckBoxShowHiddenCites.TabStop = False
-        Me._CheckBoxShowHiddenCites.Text = "Show Hidden City States"
-        Me._ToolTipMainWindow.SetToolTip(Me._CheckBoxShowHiddenCites, "Sid Meier's Civilization 4 includes many unused (by default) city-states that may" & _
+        Me.o_chkAddDatestamp.AutoSize = True
+        Me.o_chkAddDatestamp.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_chkAddDatestamp.Location = New System.Drawing.Point(8, 14)
+        Me.o_chkAddDatestamp.Name = "o_chkAddDatestamp"
+        Me.o_chkAddDatestamp.Size = New System.Drawing.Size(166, 17)
+        Me.o_chkAddDatestamp.TabIndex = 14
+        Me.o_chkAddDatestamp.TabStop = False
+        Me.o_chkAddDatestamp.Text = "Show Hidden City States"
+        Me.tipMain.SetToolTip(Me.o_chkAddDatestamp, "Sid Meier's Civilization 4 includes many unused (by default) city-states that may" & _
                 " be present in some modified SAV files. So-called 'gamma' entries may also be in" & _
                 "cluded.")
-        Me._CheckBoxShowHiddenCites.UseVisualStyleBackColor = True
+        Me.o_chkAddDatestamp.UseVisualStyleBackColor = True
         '
-        '_PictureBoxMapPicture
+        'pctSPV
         '
-        Me._PictureBoxMapPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._PictureBoxMapPicture.ErrorImage = Nothing
-        Me._PictureBoxMapPicture.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._PictureBoxMapPicture.InitialImage = Nothing
-        Me._PictureBoxMapPicture.Location = New System.Drawing.Point(291, 25)
-        Me._PictureBoxMapPicture.Name = "_PictureBoxMapPicture"
-        Me._PictureBoxMapPicture.Size = New System.Drawing.Size(20, 20)
-        Me._PictureBoxMapPicture.TabIndex = 39
-        Me._PictureBoxMapPicture.TabStop = False
+        Me.pctSPV.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.pctSPV.ErrorImage = Nothing
+        Me.pctSPV.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.pctSPV.InitialImage = Nothing
+        Me.pctSPV.Location = New System.Drawing.Point(291, 25)
+        Me.pctSPV.Name = "pctSPV"
+        Me.pctSPV.Size = New System.Drawing.Size(20, 20)
+        Me.pctSPV.TabIndex = 39
+        Me.pctSPV.TabStop = False
         '
-        '_TextBoxMapGuideFile
+        'txtBackupPath
         '
-        Me._TextBoxMapGuideFile.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.txtBackupPath.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._TextBoxMapGuideFile.BackColor = System.Drawing.SystemColors.Window
-        Me._TextBoxMapGuideFile.ForeColor = System.Drawing.Color.Black
-        Me._TextBoxMapGuideFile.Location = New System.Drawing.Point(10, 24)
-        Me._TextBoxMapGuideFile.Name = "_TextBoxMapGuideFile"
-        Me._TextBoxMapGuideFile.Size = New System.Drawing.Size(246, 21)
-        Me._TextBoxMapGuideFile.TabIndex = 0
-        Me._TextBoxMapGuideFile.TabStop = False
+        Me.txtBackupPath.BackColor = System.Drawing.SystemColors.Window
+        Me.txtBackupPath.ForeColor = System.Drawing.Color.Black
+        Me.txtBackupPath.Location = New System.Drawing.Point(10, 24)
+        Me.txtBackupPath.Name = "txtBackupPath"
+        Me.txtBackupPath.Size = New System.Drawing.Size(246, 21)
+        Me.txtBackupPath.TabIndex = 0
+        Me.txtBackupPath.TabStop = False
         '
-        '_LabelMapSelection
+        'lblStatus
         '
-        Me._LabelMapSelection.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.lblStatus.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._LabelMapSelection.BackColor = System.Drawing.Color.Transparent
-        Me._LabelMapSelection.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me._LabelMapSelection.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me._LabelMapSelection.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelMapSelection.Location = New System.Drawing.Point(10, 409)
-        Me._LabelMapSelection.Name = "_LabelMapSelection"
-        Me._LabelMapSelection.Size = New System.Drawing.Size(424, 41)
-        Me._LabelMapSelection.TabIndex = 41
-        Me._LabelMapSelection.Text = "No Guide Selected"
-        Me._LabelMapSelection.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblStatus.BackColor = System.Drawing.Color.Transparent
+        Me.lblStatus.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblStatus.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStatus.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lblStatus.Location = New System.Drawing.Point(10, 409)
+        Me.lblStatus.Name = "lblStatus"
+        Me.lblStatus.Size = New System.Drawing.Size(424, 41)
+        Me.lblStatus.TabIndex = 41
+        Me.lblStatus.Text = "No Guide Selected"
+        Me.lblStatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        '_LinkLabelBrowseMaps
+        'lnkBackupPath
         '
-        Me._LinkLabelBrowseMaps.AutoSize = True
-        Me._LinkLabelBrowseMaps.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold)
-        Me._LinkLabelBrowseMaps.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LinkLabelBrowseMaps.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
-        Me._LinkLabelBrowseMaps.LinkColor = System.Drawing.SystemColors.HotTrack
-        Me._LinkLabelBrowseMaps.Location = New System.Drawing.Point(7, 7)
-        Me._LinkLabelBrowseMaps.Name = "_LinkLabelBrowseMaps"
-        Me._LinkLabelBrowseMaps.Size = New System.Drawing.Size(84, 14)
-        Me._LinkLabelBrowseMaps.TabIndex = 47
-        Me._LinkLabelBrowseMaps.TabStop = True
-        Me._LinkLabelBrowseMaps.Text = "Pick Folder"
+        Me.lnkBackupPath.AutoSize = True
+        Me.lnkBackupPath.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.lnkBackupPath.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lnkBackupPath.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.lnkBackupPath.LinkColor = System.Drawing.SystemColors.HotTrack
+        Me.lnkBackupPath.Location = New System.Drawing.Point(7, 7)
+        Me.lnkBackupPath.Name = "lnkBackupPath"
+        Me.lnkBackupPath.Size = New System.Drawing.Size(84, 14)
+        Me.lnkBackupPath.TabIndex = 47
+        Me.lnkBackupPath.TabStop = True
+        Me.lnkBackupPath.Text = "Pick Folder"
         '
-        '_ButtonScanMaps
+        'btnBrowse
         '
-        Me._ButtonScanMaps.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonScanMaps.Image = My.Resources.Resources.ImgScanFolder
-        Me._ButtonScanMaps.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonScanMaps.Location = New System.Drawing.Point(262, 23)
-        Me._ButtonScanMaps.Name = "_ButtonScanMaps"
-        Me._ButtonScanMaps.Size = New System.Drawing.Size(23, 23)
-        Me._ButtonScanMaps.TabIndex = 50
-        Me._ButtonScanMaps.TabStop = False
-        Me._ButtonScanMaps.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonScanMaps.UseVisualStyleBackColor = True
+        Me.btnBrowse.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnBrowse.Image = My.Resources.Resources.ImgScanFolder
+        Me.btnBrowse.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnBrowse.Location = New System.Drawing.Point(262, 23)
+        Me.btnBrowse.Name = "btnBrowse"
+        Me.btnBrowse.Size = New System.Drawing.Size(23, 23)
+        Me.btnBrowse.TabIndex = 50
+        Me.btnBrowse.TabStop = False
+        Me.btnBrowse.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnBrowse.UseVisualStyleBackColor = True
         '
-        '_DataContextMenuStrip
+        'cxmColumns
         '
-        Me._DataContextMenuStrip.Font = New System.Drawing.Font("Verdana", 8.25!)
-        Me._DataContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me._DataMenuItemEditSelection, Me._DataMenuItemDeleteSelection, Me._DataMenuItemClearSelection, Me._DataMenuItemDeleteAll})
-        Me._DataContextMenuStrip.Name = "ModelListContextMenuStrip"
-        Me._DataContextMenuStrip.ShowCheckMargin = True
-        Me._DataContextMenuStrip.ShowImageMargin = False
-        Me._DataContextMenuStrip.ShowItemToolTips = False
-        Me._DataContextMenuStrip.Size = New System.Drawing.Size(158, 92)
+        Me.cxmColumns.Font = New System.Drawing.Font("Verdana", 8.25!)
+        Me.cxmColumns.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cxmDataPath, Me.cxmMask, Me.cxmRegPath, Me.cxmNote})
+        Me.cxmColumns.Name = "cxmColumns"
+        Me.cxmColumns.ShowCheckMargin = True
+        Me.cxmColumns.ShowImageMargin = False
+        Me.cxmColumns.ShowItemToolTips = False
+        Me.cxmColumns.Size = New System.Drawing.Size(158, 92)
         '
-        '_DataMenuItemEditSelection
+        'cxmDataPath
         '
-        Me._DataMenuItemEditSelection.Name = "_EntryMenuItemEditSelection"
-        Me._DataMenuItemEditSelection.Size = New System.Drawing.Size(157, 22)
-        Me._DataMenuItemEditSelection.Text = "Edit Selection"
+        Me.cxmDataPath.Name = "cxmDataPath"
+        Me.cxmDataPath.Size = New System.Drawing.Size(157, 22)
+        Me.cxmDataPath.Text = "Edit Selection"
         '
-        '_DataMenuItemDeleteSelection
+        'cxmMask
         '
-        Me._DataMenuItemDeleteSelection.Name = "_EntryMenuItemDeleteSelection"
-        Me._DataMenuItemDeleteSelection.Size = New System.Drawing.Size(157, 22)
-        Me._DataMenuItemDeleteSelection.Text = "Delete Selection"
+        Me.cxmMask.Name = "cxmMask"
+        Me.cxmMask.Size = New System.Drawing.Size(157, 22)
+        Me.cxmMask.Text = "Delete Selection"
         '
-        '_DataMenuItemClearSelection
+        'cxmRegPath
         '
-        Me._DataMenuItemClearSelection.Name = "_EntryMenuItemClearSelection"
-        Me._DataMenuItemClearSelection.Size = New System.Drawing.Size(157, 22)
-        Me._DataMenuItemClearSelection.Text = "Clear Selection"
+        Me.cxmRegPath.Name = "cxmRegPath"
+        Me.cxmRegPath.Size = New System.Drawing.Size(157, 22)
+        Me.cxmRegPath.Text = "Clear Selection"
         '
-        '_DataMenuItemDeleteAll
+        'cxmNote
         '
-        Me._DataMenuItemDeleteAll.Name = "_EntryMenuItemDeleteAll"
-        Me._DataMenuItemDeleteAll.Size = New System.Drawing.Size(157, 22)
-        Me._DataMenuItemDeleteAll.Text = "Delete All"
+        Me.cxmNote.Name = "cxmNote"
+        Me.cxmNote.Size = New System.Drawing.Size(157, 22)
+        Me.cxmNote.Text = "Delete All"
         '
-        '_BackgroundWorkerScanDirectory
+        'bwBackup
         '
-        Me._BackgroundWorkerScanDirectory.WorkerReportsProgress = True
-        Me._BackgroundWorkerScanDirectory.WorkerSupportsCancellation = True
+        Me.bwBackup.WorkerReportsProgress = True
+        Me.bwBackup.WorkerSupportsCancellation = True
         '
-        '_BackgroundWorkerUpdates
+        'bwRestore
         '
-        Me._BackgroundWorkerUpdates.WorkerReportsProgress = True
-        Me._BackgroundWorkerUpdates.WorkerSupportsCancellation = True
+        Me.bwRestore.WorkerReportsProgress = True
+        Me.bwRestore.WorkerSupportsCancellation = True
         '
-        '_ToolTipOther
+        'tipNote
         '
-        Me._ToolTipOther.AutomaticDelay = 1
-        Me._ToolTipOther.AutoPopDelay = 2500
-        Me._ToolTipOther.InitialDelay = 250
-        Me._ToolTipOther.ReshowDelay = 0
-        Me._ToolTipOther.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Info
-        Me._ToolTipOther.UseAnimation = False
-        Me._ToolTipOther.UseFading = False
+        Me.tipNote.AutomaticDelay = 1
+        Me.tipNote.AutoPopDelay = 2500
+        Me.tipNote.InitialDelay = 250
+        Me.tipNote.ReshowDelay = 0
+        Me.tipNote.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Info
+        Me.tipNote.UseAnimation = False
+        Me.tipNote.UseFading = False
         '
-        '_BackgroundWorkerFileDownload
+        'bwUpdate
         '
-        Me._BackgroundWorkerFileDownload.WorkerReportsProgress = True
-        Me._BackgroundWorkerFileDownload.WorkerSupportsCancellation = True
+        Me.bwUpdate.WorkerReportsProgress = True
+        Me.bwUpdate.WorkerSupportsCancellation = True
         '
-        '_PanelMapTypes
+        'pnlQuickAccess
         '
-        Me._PanelMapTypes.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._PanelMapTypes.Controls.Add(Me._ButtonClearAllModTypes)
-        Me._PanelMapTypes.Controls.Add(Me._ButtonSelectAllModTypes)
-        Me._PanelMapTypes.Controls.Add(Me._ButtonRemoveModType)
-        Me._PanelMapTypes.Controls.Add(Me._ButtonAddModType)
-        Me._PanelMapTypes.Controls.Add(Me._ButtonSelectAllMaps)
-        Me._PanelMapTypes.Location = New System.Drawing.Point(351, 17)
-        Me._PanelMapTypes.Name = "_PanelMapTypes"
-        Me._PanelMapTypes.Size = New System.Drawing.Size(86, 58)
-        Me._PanelMapTypes.TabIndex = 59
+        Me.pnlQuickAccess.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.pnlQuickAccess.Controls.Add(Me.btnUpdate)
+        Me.pnlQuickAccess.Controls.Add(Me.btnCustom)
+        Me.pnlQuickAccess.Controls.Add(Me.btnErrorLog)
+        Me.pnlQuickAccess.Controls.Add(Me.btnSupportedEntries)
+        Me.pnlQuickAccess.Controls.Add(Me.btnIgnore)
+        Me.pnlQuickAccess.Controls.Add(Me.btnOverrides)
+        Me.pnlQuickAccess.Location = New System.Drawing.Point(351, 17)
+        Me.pnlQuickAccess.Name = "pnlQuickAccess"
+        Me.pnlQuickAccess.Size = New System.Drawing.Size(86, 58)
+        Me.pnlQuickAccess.TabIndex = 59
         '
-        '_ButtonClearAllModTypes
+        'btnUpdate
         '
-        Me._ButtonClearAllModTypes.Image = My.Resources.Resources.ImgClearAll
-        Me._ButtonClearAllModTypes.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonClearAllModTypes.Location = New System.Drawing.Point(3, 30)
-        Me._ButtonClearAllModTypes.Name = "_ButtonClearAllModTypes"
-        Me._ButtonClearAllModTypes.Size = New System.Drawing.Size(26, 25)
-        Me._ButtonClearAllModTypes.TabIndex = 61
-        Me._ButtonClearAllModTypes.TabStop = False
-        Me._ButtonClearAllModTypes.UseVisualStyleBackColor = True
+        Me.btnUpdate.Image = My.Resources.Resources.ImgClearAll
+        Me.btnUpdate.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnUpdate.Location = New System.Drawing.Point(3, 30)
+        Me.btnUpdate.Name = "btnUpdate"
+        Me.btnUpdate.Size = New System.Drawing.Size(26, 25)
+        Me.btnUpdate.TabIndex = 61
+        Me.btnUpdate.TabStop = False
+        Me.btnUpdate.UseVisualStyleBackColor = True
         '
-        '_ButtonSelectAllModTypes
+        'btnCustom
         '
-        Me._ButtonSelectAllModTypes.Image = My.Resources.Resources.ImgSelectAll
-        Me._ButtonSelectAllModTypes.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonSelectAllModTypes.Location = New System.Drawing.Point(30, 30)
-        Me._ButtonSelectAllModTypes.Name = "_ButtonSelectAllModTypes"
-        Me._ButtonSelectAllModTypes.Size = New System.Drawing.Size(26, 25)
-        Me._ButtonSelectAllModTypes.TabIndex = 59
-        Me._ButtonSelectAllModTypes.TabStop = False
-        Me._ButtonSelectAllModTypes.UseVisualStyleBackColor = True
+        Me.btnCustom.Image = My.Resources.Resources.ImgSelectAll
+        Me.btnCustom.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnCustom.Location = New System.Drawing.Point(30, 30)
+        Me.btnCustom.Name = "btnCustom"
+        Me.btnCustom.Size = New System.Drawing.Size(26, 25)
+        Me.btnCustom.TabIndex = 59
+        Me.btnCustom.TabStop = False
+        Me.btnCustom.UseVisualStyleBackColor = True
         '
-        '_ButtonRemoveModType
+        'btnErrorLog
         '
-        Me._ButtonRemoveModType.Image = My.Resources.Resources.ImgMinus
-        Me._ButtonRemoveModType.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonRemoveModType.Location = New System.Drawing.Point(30, 4)
-        Me._ButtonRemoveModType.Name = "_ButtonRemoveModType"
-        Me._ButtonRemoveModType.Size = New System.Drawing.Size(26, 25)
-        Me._ButtonRemoveModType.TabIndex = 58
-        Me._ButtonRemoveModType.TabStop = False
-        Me._ButtonRemoveModType.UseVisualStyleBackColor = True
+        Me.btnErrorLog.Image = My.Resources.Resources.ImgMinus
+        Me.btnErrorLog.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnErrorLog.Location = New System.Drawing.Point(30, 4)
+        Me.btnErrorLog.Name = "btnErrorLog"
+        Me.btnErrorLog.Size = New System.Drawing.Size(26, 25)
+        Me.btnErrorLog.TabIndex = 58
+        Me.btnErrorLog.TabStop = False
+        Me.btnErrorLog.UseVisualStyleBackColor = True
         '
-        '_ButtonAddModType
+        'btnSupportedEntries
         '
-        Me._ButtonAddModType.Image = My.Resources.Resources.ImgCancel
-        Me._ButtonAddModType.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonAddModType.Location = New System.Drawing.Point(57, 4)
-        Me._ButtonAddModType.Name = "_ButtonAddModType"
-        Me._ButtonAddModType.Size = New System.Drawing.Size(26, 25)
-        Me._ButtonAddModType.TabIndex = 57
-        Me._ButtonAddModType.TabStop = False
-        Me._ButtonAddModType.UseVisualStyleBackColor = True
+        Me.btnSupportedEntries.Image = My.Resources.Resources.ImgCancel
+        Me.btnSupportedEntries.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnSupportedEntries.Location = New System.Drawing.Point(57, 4)
+        Me.btnSupportedEntries.Name = "btnSupportedEntries"
+        Me.btnSupportedEntries.Size = New System.Drawing.Size(26, 25)
+        Me.btnSupportedEntries.TabIndex = 57
+        Me.btnSupportedEntries.TabStop = False
+        Me.btnSupportedEntries.UseVisualStyleBackColor = True
         '
-        '_ButtonSelectAllMaps
+        'btnIgnore
         '
-        Me._ButtonSelectAllMaps.Image = My.Resources.Resources.ImgSelectMaps
-        Me._ButtonSelectAllMaps.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonSelectAllMaps.Location = New System.Drawing.Point(57, 30)
-        Me._ButtonSelectAllMaps.Name = "_ButtonSelectAllMaps"
-        Me._ButtonSelectAllMaps.Size = New System.Drawing.Size(26, 25)
-        Me._ButtonSelectAllMaps.TabIndex = 60
-        Me._ButtonSelectAllMaps.TabStop = False
-        Me._ButtonSelectAllMaps.UseVisualStyleBackColor = True
+        Me.btnIgnore.Image = My.Resources.Resources.ImgSelectMaps
+        Me.btnIgnore.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnIgnore.Location = New System.Drawing.Point(57, 30)
+        Me.btnIgnore.Name = "btnIgnore"
+        Me.btnIgnore.Size = New System.Drawing.Size(26, 25)
+        Me.btnIgnore.TabIndex = 60
+        Me.btnIgnore.TabStop = False
+        Me.btnIgnore.UseVisualStyleBackColor = True
         '
-        '_TabControlMainWindow
+        'btnOverrides
         '
-        Me._TabControlMainWindow.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.btnOverrides.Image = My.Resources.Resources.ImgAdjust
+        Me.btnOverrides.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnOverrides.Location = New System.Drawing.Point(3, 4)
+        Me.btnOverrides.Name = "btnOverrides"
+        Me.btnOverrides.Size = New System.Drawing.Size(26, 25)
+        Me.btnOverrides.TabIndex = 62
+        Me.btnOverrides.TabStop = False
+        Me.btnOverrides.UseVisualStyleBackColor = True
+        '
+        'tabMain
+        '
+        Me.tabMain.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._TabControlMainWindow.ContextMenuStrip = Me._FileContextMenuStrip
-        Me._TabControlMainWindow.Controls.Add(Me._DownloadTab)
-        Me._TabControlMainWindow.Controls.Add(Me._FileTab)
-        Me._TabControlMainWindow.Controls.Add(Me._MapTab)
-        Me._TabControlMainWindow.Controls.Add(Me._InfoTab)
-        Me._TabControlMainWindow.Font = New System.Drawing.Font("Verdana", 8.25!)
-        Me._TabControlMainWindow.ImageList = Me._ImageListMainWindowTabs
-        Me._TabControlMainWindow.Location = New System.Drawing.Point(10, 58)
-        Me._TabControlMainWindow.Name = "_TabControlMainWindow"
-        Me._TabControlMainWindow.SelectedIndex = 0
-        Me._TabControlMainWindow.Size = New System.Drawing.Size(425, 346)
-        Me._TabControlMainWindow.TabIndex = 0
-        Me._TabControlMainWindow.TabStop = False
+        Me.tabMain.ContextMenuStrip = Me.cxmColumns
+        Me.tabMain.Controls.Add(Me.tabMain_Backup)
+        Me.tabMain.Controls.Add(Me.tabMain_Restore)
+        Me.tabMain.Controls.Add(Me.tabMain_Options)
+        Me.tabMain.Controls.Add(Me.tabMain_About)
+        Me.tabMain.Font = New System.Drawing.Font("Verdana", 8.25!)
+        Me.tabMain.ImageList = Me.imlMain
+        Me.tabMain.Location = New System.Drawing.Point(10, 58)
+        Me.tabMain.Name = "tabMain"
+        Me.tabMain.SelectedIndex = 0
+        Me.tabMain.Size = New System.Drawing.Size(425, 346)
+        Me.tabMain.TabIndex = 0
+        Me.tabMain.TabStop = False
         '
-        '_DownloadTab
+        'tabMain_Backup
         '
-        Me._DownloadTab.Controls.Add(Me._DownloadListView)
-        Me._DownloadTab.Controls.Add(Me._ButtonRefreshView)
-        Me._DownloadTab.Controls.Add(Me._ButtonAddFilterViewData)
-        Me._DownloadTab.Controls.Add(Me._LabelDownloadCount)
-        Me._DownloadTab.Controls.Add(Me._ButtonAdjustFiltersSorters)
-        Me._DownloadTab.Controls.Add(Me._ButtonFilterViews)
-        Me._DownloadTab.Controls.Add(Me._ButtonDownloadSelection)
-        Me._DownloadTab.ImageIndex = 0
-        Me._DownloadTab.Location = New System.Drawing.Point(4, 23)
-        Me._DownloadTab.Name = "_DownloadTab"
-        Me._DownloadTab.Padding = New System.Windows.Forms.Padding(3)
-        Me._DownloadTab.Size = New System.Drawing.Size(417, 319)
-        Me._DownloadTab.TabIndex = 0
-        Me._DownloadTab.Text = "Filter"
-        Me._DownloadTab.UseVisualStyleBackColor = True
+        Me.tabMain_Backup.Controls.Add(Me.b_alvDetected)
+        Me.tabMain_Backup.Controls.Add(Me.b_btnRefresh)
+        Me.tabMain_Backup.Controls.Add(Me.b_btnStop)
+        Me.tabMain_Backup.Controls.Add(Me.b_lblDetected)
+        Me.tabMain_Backup.Controls.Add(Me.b_btnSelectNone)
+        Me.tabMain_Backup.Controls.Add(Me.b_btnSelectAll)
+        Me.tabMain_Backup.Controls.Add(Me.b_btnBackup)
+        Me.tabMain_Backup.ImageIndex = 0
+        Me.tabMain_Backup.Location = New System.Drawing.Point(4, 23)
+        Me.tabMain_Backup.Name = "tabMain_Backup"
+        Me.tabMain_Backup.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabMain_Backup.Size = New System.Drawing.Size(417, 319)
+        Me.tabMain_Backup.TabIndex = 0
+        Me.tabMain_Backup.Text = "Filter"
+        Me.tabMain_Backup.UseVisualStyleBackColor = True
         '
-        '_DownloadListView
+        'b_alvDetected
         '
-        Me._DownloadListView.AllowColumnReorder = True
-        Me._DownloadListView.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.b_alvDetected.AllowColumnReorder = True
+        Me.b_alvDetected.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._DownloadListView.BackgroundImage = My.Resources.Resources.ImgBackCivUnitUA
-        Me._DownloadListView.BackgroundImageTiled = True
-        Me._DownloadListView.CheckBoxes = True
-        Me._DownloadListView.ContextMenuStrip = Me._DownloadContextMenuStrip
-        Me._DownloadListView.FullRowSelect = True
-        Me._DownloadListView.LabelWrap = False
-        Me._DownloadListView.Location = New System.Drawing.Point(6, 23)
-        Me._DownloadListView.MultiSelect = False
-        Me._DownloadListView.Name = "_DownloadListView"
-        Me._DownloadListView.ShowGroups = False
-        Me._DownloadListView.Size = New System.Drawing.Size(304, 292)
-        Me._DownloadListView.Sorting = System.Windows.Forms.SortOrder.Ascending
-        Me._DownloadListView.TabIndex = 0
-        Me._DownloadListView.UseCompatibleStateImageBehavior = False
-        Me._DownloadListView.View = System.Windows.Forms.View.Details
+        Me.b_alvDetected.BackgroundImage = My.Resources.Resources.ImgBackCivUnitUA
+        Me.b_alvDetected.BackgroundImageTiled = True
+        Me.b_alvDetected.CheckBoxes = True
+        Me.b_alvDetected.ContextMenuStrip = Me.b_cxmDetected
+        Me.b_alvDetected.FullRowSelect = True
+        Me.b_alvDetected.LabelWrap = False
+        Me.b_alvDetected.Location = New System.Drawing.Point(6, 23)
+        Me.b_alvDetected.MultiSelect = False
+        Me.b_alvDetected.Name = "b_alvDetected"
+        Me.b_alvDetected.ShowGroups = False
+        Me.b_alvDetected.Size = New System.Drawing.Size(304, 292)
+        Me.b_alvDetected.Sorting = System.Windows.Forms.SortOrder.Ascending
+        Me.b_alvDetected.TabIndex = 0
+        Me.b_alvDetected.UseCompatibleStateImageBehavior = False
+        Me.b_alvDetected.View = System.Windows.Forms.View.Details
         '
-        '_ButtonRefreshView
+        'b_btnRefresh
         '
-        Me._ButtonRefreshView.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonRefreshView.Image = My.Resources.Resources.ImgClose
-        Me._ButtonRefreshView.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonRefreshView.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonRefreshView.Location = New System.Drawing.Point(314, 22)
-        Me._ButtonRefreshView.Name = "_ButtonRefreshView"
-        Me._ButtonRefreshView.Size = New System.Drawing.Size(95, 25)
-        Me._ButtonRefreshView.TabIndex = 2
-        Me._ButtonRefreshView.TabStop = False
-        Me._ButtonRefreshView.Text = "Close"
-        Me._ButtonRefreshView.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonRefreshView.UseVisualStyleBackColor = True
+        Me.b_btnRefresh.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.b_btnRefresh.Image = My.Resources.Resources.ImgClose
+        Me.b_btnRefresh.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.b_btnRefresh.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.b_btnRefresh.Location = New System.Drawing.Point(314, 22)
+        Me.b_btnRefresh.Name = "b_btnRefresh"
+        Me.b_btnRefresh.Size = New System.Drawing.Size(95, 25)
+        Me.b_btnRefresh.TabIndex = 2
+        Me.b_btnRefresh.TabStop = False
+        Me.b_btnRefresh.Text = "Close"
+        Me.b_btnRefresh.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.b_btnRefresh.UseVisualStyleBackColor = True
         '
-        '_ButtonAddFilterViewData
+        'b_btnStop
         '
-        Me._ButtonAddFilterViewData.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonAddFilterViewData.Enabled = False
-        Me._ButtonAddFilterViewData.Image = My.Resources.Resources.ImgMagnify
-        Me._ButtonAddFilterViewData.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonAddFilterViewData.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonAddFilterViewData.Location = New System.Drawing.Point(314, 148)
-        Me._ButtonAddFilterViewData.Name = "_ButtonAddFilterViewData"
-        Me._ButtonAddFilterViewData.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonAddFilterViewData.TabIndex = 4
-        Me._ButtonAddFilterViewData.TabStop = False
-        Me._ButtonAddFilterViewData.Text = "View"
-        Me._ButtonAddFilterViewData.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonAddFilterViewData.UseVisualStyleBackColor = True
+        Me.b_btnStop.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.b_btnStop.Enabled = False
+        Me.b_btnStop.Image = My.Resources.Resources.ImgMagnify
+        Me.b_btnStop.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.b_btnStop.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.b_btnStop.Location = New System.Drawing.Point(314, 148)
+        Me.b_btnStop.Name = "b_btnStop"
+        Me.b_btnStop.Size = New System.Drawing.Size(95, 36)
+        Me.b_btnStop.TabIndex = 4
+        Me.b_btnStop.TabStop = False
+        Me.b_btnStop.Text = "View"
+        Me.b_btnStop.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.b_btnStop.UseVisualStyleBackColor = True
         '
-        '_LabelDownloadCount
+        'b_lblDetected
         '
-        Me._LabelDownloadCount.AutoSize = True
-        Me._LabelDownloadCount.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold)
-        Me._LabelDownloadCount.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelDownloadCount.Location = New System.Drawing.Point(3, 6)
-        Me._LabelDownloadCount.Name = "_LabelDownloadCount"
-        Me._LabelDownloadCount.Size = New System.Drawing.Size(125, 14)
-        Me._LabelDownloadCount.TabIndex = 26
-        Me._LabelDownloadCount.Text = "No Overall Analysis"
+        Me.b_lblDetected.AutoSize = True
+        Me.b_lblDetected.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.b_lblDetected.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.b_lblDetected.Location = New System.Drawing.Point(3, 6)
+        Me.b_lblDetected.Name = "b_lblDetected"
+        Me.b_lblDetected.Size = New System.Drawing.Size(125, 14)
+        Me.b_lblDetected.TabIndex = 26
+        Me.b_lblDetected.Text = "No Overall Analysis"
         '
-        '_ButtonAdjustFiltersSorters
+        'b_btnSelectNone
         '
-        Me._ButtonAdjustFiltersSorters.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonAdjustFiltersSorters.Image = My.Resources.Resources.ImgAdjust
-        Me._ButtonAdjustFiltersSorters.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonAdjustFiltersSorters.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonAdjustFiltersSorters.Location = New System.Drawing.Point(314, 279)
-        Me._ButtonAdjustFiltersSorters.Name = "_ButtonAdjustFiltersSorters"
-        Me._ButtonAdjustFiltersSorters.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonAdjustFiltersSorters.TabIndex = 6
-        Me._ButtonAdjustFiltersSorters.TabStop = False
-        Me._ButtonAdjustFiltersSorters.Text = "Adjust"
-        Me._ButtonAdjustFiltersSorters.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonAdjustFiltersSorters.UseVisualStyleBackColor = True
+        Me.b_btnSelectNone.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.b_btnSelectNone.Image = My.Resources.Resources.ImgAdjust
+        Me.b_btnSelectNone.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.b_btnSelectNone.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.b_btnSelectNone.Location = New System.Drawing.Point(314, 279)
+        Me.b_btnSelectNone.Name = "b_btnSelectNone"
+        Me.b_btnSelectNone.Size = New System.Drawing.Size(95, 36)
+        Me.b_btnSelectNone.TabIndex = 6
+        Me.b_btnSelectNone.TabStop = False
+        Me.b_btnSelectNone.Text = "Adjust"
+        Me.b_btnSelectNone.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.b_btnSelectNone.UseVisualStyleBackColor = True
         '
-        '_ButtonFilterViews
+        'b_btnSelectAll
         '
-        Me._ButtonFilterViews.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonFilterViews.Image = My.Resources.Resources.ImgFilterView
-        Me._ButtonFilterViews.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonFilterViews.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonFilterViews.Location = New System.Drawing.Point(314, 237)
-        Me._ButtonFilterViews.Name = "_ButtonFilterViews"
-        Me._ButtonFilterViews.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonFilterViews.TabIndex = 5
-        Me._ButtonFilterViews.TabStop = False
-        Me._ButtonFilterViews.Text = "Reset"
-        Me._ButtonFilterViews.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonFilterViews.UseVisualStyleBackColor = True
+        Me.b_btnSelectAll.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.b_btnSelectAll.Image = My.Resources.Resources.ImgFilterView
+        Me.b_btnSelectAll.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.b_btnSelectAll.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.b_btnSelectAll.Location = New System.Drawing.Point(314, 237)
+        Me.b_btnSelectAll.Name = "b_btnSelectAll"
+        Me.b_btnSelectAll.Size = New System.Drawing.Size(95, 36)
+        Me.b_btnSelectAll.TabIndex = 5
+        Me.b_btnSelectAll.TabStop = False
+        Me.b_btnSelectAll.Text = "Reset"
+        Me.b_btnSelectAll.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.b_btnSelectAll.UseVisualStyleBackColor = True
         '
-        '_ButtonDownloadSelection
+        'b_btnBackup
         '
-        Me._ButtonDownloadSelection.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonDownloadSelection.Image = My.Resources.Resources.ImgStatusDownload
-        Me._ButtonDownloadSelection.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonDownloadSelection.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonDownloadSelection.Location = New System.Drawing.Point(314, 106)
-        Me._ButtonDownloadSelection.Name = "_ButtonDownloadSelection"
-        Me._ButtonDownloadSelection.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonDownloadSelection.TabIndex = 3
-        Me._ButtonDownloadSelection.TabStop = False
-        Me._ButtonDownloadSelection.Text = "Download"
-        Me._ButtonDownloadSelection.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonDownloadSelection.UseVisualStyleBackColor = True
+        Me.b_btnBackup.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.b_btnBackup.Image = My.Resources.Resources.ImgStatusDownload
+        Me.b_btnBackup.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.b_btnBackup.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.b_btnBackup.Location = New System.Drawing.Point(314, 106)
+        Me.b_btnBackup.Name = "b_btnBackup"
+        Me.b_btnBackup.Size = New System.Drawing.Size(95, 36)
+        Me.b_btnBackup.TabIndex = 3
+        Me.b_btnBackup.TabStop = False
+        Me.b_btnBackup.Text = "Download"
+        Me.b_btnBackup.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.b_btnBackup.UseVisualStyleBackColor = True
         '
-        '_FileTab
+        'tabMain_Restore
         '
-        Me._FileTab.Controls.Add(Me._OverallAnalysisListView)
-        Me._FileTab.Controls.Add(Me._ButtonClose)
-        Me._FileTab.Controls.Add(Me._LabelAnalysisStatus)
-        Me._FileTab.Controls.Add(Me._ButtonFilterViewData)
-        Me._FileTab.Controls.Add(Me._ModelsCountLabel)
-        Me._FileTab.Controls.Add(Me._ButtonAdjustAnalysis)
-        Me._FileTab.Controls.Add(Me._ButtonDeleteSelection)
-        Me._FileTab.Controls.Add(Me._ButtonInstallSelection)
-        Me._FileTab.ImageIndex = 1
-        Me._FileTab.Location = New System.Drawing.Point(4, 23)
-        Me._FileTab.Name = "_FileTab"
-        Me._FileTab.Size = New System.Drawing.Size(417, 319)
-        Me._FileTab.TabIndex = 3
-        Me._FileTab.Text = "Analysis"
-        Me._FileTab.UseVisualStyleBackColor = True
+        Me.tabMain_Restore.Controls.Add(Me.r_alvDetected)
+        Me.tabMain_Restore.Controls.Add(Me.r_btnRefresh)
+        Me.tabMain_Restore.Controls.Add(Me.r_lblModDate)
+        Me.tabMain_Restore.Controls.Add(Me.r_btnStop)
+        Me.tabMain_Restore.Controls.Add(Me.r_lblDetected)
+        Me.tabMain_Restore.Controls.Add(Me.r_btnSelectNone)
+        Me.tabMain_Restore.Controls.Add(Me.r_btnSelectAll)
+        Me.tabMain_Restore.Controls.Add(Me.r_btnRestore)
+        Me.tabMain_Restore.ImageIndex = 1
+        Me.tabMain_Restore.Location = New System.Drawing.Point(4, 23)
+        Me.tabMain_Restore.Name = "tabMain_Restore"
+        Me.tabMain_Restore.Size = New System.Drawing.Size(417, 319)
+        Me.tabMain_Restore.TabIndex = 3
+        Me.tabMain_Restore.Text = "Analysis"
+        Me.tabMain_Restore.UseVisualStyleBackColor = True
         '
-        '_OverallAnalysisListView
+        'r_alvDetected
         '
-        Me._OverallAnalysisListView.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.r_alvDetected.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._OverallAnalysisListView.BackgroundImage = My.Resources.Resources.ImgBackCivUnitUA
-        Me._OverallAnalysisListView.BackgroundImageTiled = True
-        Me._OverallAnalysisListView.CheckBoxes = True
-        Me._OverallAnalysisListView.ContextMenuStrip = Me._FileContextMenuStrip
-        Me._OverallAnalysisListView.FullRowSelect = True
-        Me._OverallAnalysisListView.LabelWrap = False
-        Me._OverallAnalysisListView.Location = New System.Drawing.Point(6, 23)
-        Me._OverallAnalysisListView.MultiSelect = False
-        Me._OverallAnalysisListView.Name = "_OverallAnalysisListView"
-        Me._OverallAnalysisListView.ShowGroups = False
-        Me._OverallAnalysisListView.Size = New System.Drawing.Size(304, 292)
-        Me._OverallAnalysisListView.Sorting = System.Windows.Forms.SortOrder.Ascending
-        Me._OverallAnalysisListView.TabIndex = 51
-        Me._OverallAnalysisListView.UseCompatibleStateImageBehavior = False
-        Me._OverallAnalysisListView.View = System.Windows.Forms.View.Details
+        Me.r_alvDetected.BackgroundImage = My.Resources.Resources.ImgBackCivUnitUA
+        Me.r_alvDetected.BackgroundImageTiled = True
+        Me.r_alvDetected.CheckBoxes = True
+        Me.r_alvDetected.ContextMenuStrip = Me.r_cxmDetected
+        Me.r_alvDetected.FullRowSelect = True
+        Me.r_alvDetected.LabelWrap = False
+        Me.r_alvDetected.Location = New System.Drawing.Point(6, 23)
+        Me.r_alvDetected.MultiSelect = False
+        Me.r_alvDetected.Name = "r_alvDetected"
+        Me.r_alvDetected.ShowGroups = False
+        Me.r_alvDetected.Size = New System.Drawing.Size(304, 292)
+        Me.r_alvDetected.Sorting = System.Windows.Forms.SortOrder.Ascending
+        Me.r_alvDetected.TabIndex = 51
+        Me.r_alvDetected.UseCompatibleStateImageBehavior = False
+        Me.r_alvDetected.View = System.Windows.Forms.View.Details
         '
-        '_ButtonClose
+        'r_btnRefresh
         '
-        Me._ButtonClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonClose.Image = My.Resources.Resources.ImgClose
-        Me._ButtonClose.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonClose.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonClose.Location = New System.Drawing.Point(314, 22)
-        Me._ButtonClose.Name = "_ButtonClose"
-        Me._ButtonClose.Size = New System.Drawing.Size(95, 25)
-        Me._ButtonClose.TabIndex = 8
-        Me._ButtonClose.TabStop = False
-        Me._ButtonClose.Text = "Close"
-        Me._ButtonClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonClose.UseVisualStyleBackColor = True
+        Me.r_btnRefresh.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.r_btnRefresh.Image = My.Resources.Resources.ImgClose
+        Me.r_btnRefresh.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.r_btnRefresh.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.r_btnRefresh.Location = New System.Drawing.Point(314, 22)
+        Me.r_btnRefresh.Name = "r_btnRefresh"
+        Me.r_btnRefresh.Size = New System.Drawing.Size(95, 25)
+        Me.r_btnRefresh.TabIndex = 8
+        Me.r_btnRefresh.TabStop = False
+        Me.r_btnRefresh.Text = "Close"
+        Me.r_btnRefresh.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.r_btnRefresh.UseVisualStyleBackColor = True
         '
-        '_LabelAnalysisStatus
+        'r_lblModDate
         '
-        Me._LabelAnalysisStatus.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.r_lblModDate.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._LabelAnalysisStatus.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelAnalysisStatus.Location = New System.Drawing.Point(178, 6)
-        Me._LabelAnalysisStatus.Name = "_LabelAnalysisStatus"
-        Me._LabelAnalysisStatus.Size = New System.Drawing.Size(231, 13)
-        Me._LabelAnalysisStatus.TabIndex = 50
-        Me._LabelAnalysisStatus.TextAlign = System.Drawing.ContentAlignment.BottomRight
+        Me.r_lblModDate.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.r_lblModDate.Location = New System.Drawing.Point(178, 6)
+        Me.r_lblModDate.Name = "r_lblModDate"
+        Me.r_lblModDate.Size = New System.Drawing.Size(231, 13)
+        Me.r_lblModDate.TabIndex = 50
+        Me.r_lblModDate.TextAlign = System.Drawing.ContentAlignment.BottomRight
         '
-        '_ButtonFilterViewData
+        'r_btnStop
         '
-        Me._ButtonFilterViewData.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonFilterViewData.Enabled = False
-        Me._ButtonFilterViewData.Image = My.Resources.Resources.ImgMagnify
-        Me._ButtonFilterViewData.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonFilterViewData.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonFilterViewData.Location = New System.Drawing.Point(314, 148)
-        Me._ButtonFilterViewData.Name = "_ButtonFilterViewData"
-        Me._ButtonFilterViewData.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonFilterViewData.TabIndex = 10
-        Me._ButtonFilterViewData.TabStop = False
-        Me._ButtonFilterViewData.Text = "View"
-        Me._ButtonFilterViewData.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonFilterViewData.UseVisualStyleBackColor = True
+        Me.r_btnStop.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.r_btnStop.Enabled = False
+        Me.r_btnStop.Image = My.Resources.Resources.ImgMagnify
+        Me.r_btnStop.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.r_btnStop.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.r_btnStop.Location = New System.Drawing.Point(314, 148)
+        Me.r_btnStop.Name = "r_btnStop"
+        Me.r_btnStop.Size = New System.Drawing.Size(95, 36)
+        Me.r_btnStop.TabIndex = 10
+        Me.r_btnStop.TabStop = False
+        Me.r_btnStop.Text = "View"
+        Me.r_btnStop.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.r_btnStop.UseVisualStyleBackColor = True
         '
-        '_ModelsCountLabel
+        'r_lblDetected
         '
-        Me._ModelsCountLabel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.r_lblDetected.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ModelsCountLabel.AutoSize = True
-        Me._ModelsCountLabel.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold)
-        Me._ModelsCountLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ModelsCountLabel.Location = New System.Drawing.Point(3, 6)
-        Me._ModelsCountLabel.Name = "_ModelsCountLabel"
-        Me._ModelsCountLabel.Size = New System.Drawing.Size(125, 14)
-        Me._ModelsCountLabel.TabIndex = 49
-        Me._ModelsCountLabel.Text = "No Overall Analysis"
+        Me.r_lblDetected.AutoSize = True
+        Me.r_lblDetected.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.r_lblDetected.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.r_lblDetected.Location = New System.Drawing.Point(3, 6)
+        Me.r_lblDetected.Name = "r_lblDetected"
+        Me.r_lblDetected.Size = New System.Drawing.Size(125, 14)
+        Me.r_lblDetected.TabIndex = 49
+        Me.r_lblDetected.Text = "No Overall Analysis"
         '
-        '_ButtonAdjustAnalysis
+        'r_btnSelectNone
         '
-        Me._ButtonAdjustAnalysis.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonAdjustAnalysis.Image = My.Resources.Resources.ImgAdjust
-        Me._ButtonAdjustAnalysis.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonAdjustAnalysis.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonAdjustAnalysis.Location = New System.Drawing.Point(314, 279)
-        Me._ButtonAdjustAnalysis.Name = "_ButtonAdjustAnalysis"
-        Me._ButtonAdjustAnalysis.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonAdjustAnalysis.TabIndex = 12
-        Me._ButtonAdjustAnalysis.TabStop = False
-        Me._ButtonAdjustAnalysis.Text = "Adjust"
-        Me._ButtonAdjustAnalysis.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonAdjustAnalysis.UseVisualStyleBackColor = True
+        Me.r_btnSelectNone.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.r_btnSelectNone.Image = My.Resources.Resources.ImgAdjust
+        Me.r_btnSelectNone.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.r_btnSelectNone.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.r_btnSelectNone.Location = New System.Drawing.Point(314, 279)
+        Me.r_btnSelectNone.Name = "r_btnSelectNone"
+        Me.r_btnSelectNone.Size = New System.Drawing.Size(95, 36)
+        Me.r_btnSelectNone.TabIndex = 12
+        Me.r_btnSelectNone.TabStop = False
+        Me.r_btnSelectNone.Text = "Adjust"
+        Me.r_btnSelectNone.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.r_btnSelectNone.UseVisualStyleBackColor = True
         '
-        '_ButtonDeleteSelection
+        'r_btnSelectAll
         '
-        Me._ButtonDeleteSelection.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonDeleteSelection.Image = My.Resources.Resources.ImgFilterView
-        Me._ButtonDeleteSelection.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonDeleteSelection.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonDeleteSelection.Location = New System.Drawing.Point(314, 237)
-        Me._ButtonDeleteSelection.Name = "_ButtonDeleteSelection"
-        Me._ButtonDeleteSelection.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonDeleteSelection.TabIndex = 11
-        Me._ButtonDeleteSelection.TabStop = False
-        Me._ButtonDeleteSelection.Text = "Reset"
-        Me._ButtonDeleteSelection.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonDeleteSelection.UseVisualStyleBackColor = True
+        Me.r_btnSelectAll.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.r_btnSelectAll.Image = My.Resources.Resources.ImgFilterView
+        Me.r_btnSelectAll.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.r_btnSelectAll.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.r_btnSelectAll.Location = New System.Drawing.Point(314, 237)
+        Me.r_btnSelectAll.Name = "r_btnSelectAll"
+        Me.r_btnSelectAll.Size = New System.Drawing.Size(95, 36)
+        Me.r_btnSelectAll.TabIndex = 11
+        Me.r_btnSelectAll.TabStop = False
+        Me.r_btnSelectAll.Text = "Reset"
+        Me.r_btnSelectAll.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.r_btnSelectAll.UseVisualStyleBackColor = True
         '
-        '_ButtonInstallSelection
+        'r_btnRestore
         '
-        Me._ButtonInstallSelection.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._ButtonInstallSelection.Image = My.Resources.Resources.ImgStar
-        Me._ButtonInstallSelection.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me._ButtonInstallSelection.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._ButtonInstallSelection.Location = New System.Drawing.Point(314, 106)
-        Me._ButtonInstallSelection.Name = "_ButtonInstallSelection"
-        Me._ButtonInstallSelection.Size = New System.Drawing.Size(95, 36)
-        Me._ButtonInstallSelection.TabIndex = 9
-        Me._ButtonInstallSelection.TabStop = False
-        Me._ButtonInstallSelection.Text = "Extract"
-        Me._ButtonInstallSelection.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me._ButtonInstallSelection.UseVisualStyleBackColor = True
+        Me.r_btnRestore.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.r_btnRestore.Image = My.Resources.Resources.ImgStar
+        Me.r_btnRestore.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.r_btnRestore.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.r_btnRestore.Location = New System.Drawing.Point(314, 106)
+        Me.r_btnRestore.Name = "r_btnRestore"
+        Me.r_btnRestore.Size = New System.Drawing.Size(95, 36)
+        Me.r_btnRestore.TabIndex = 9
+        Me.r_btnRestore.TabStop = False
+        Me.r_btnRestore.Text = "Extract"
+        Me.r_btnRestore.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.r_btnRestore.UseVisualStyleBackColor = True
         '
-        '_MapTab
+        'tabMain_Options
         '
-        Me._MapTab.Controls.Add(Me._GroupBoxMapView)
-        Me._MapTab.Controls.Add(Me._DataNamesGroup)
-        Me._MapTab.Controls.Add(Me._GroupBoxFileOptions)
-        Me._MapTab.Controls.Add(Me._GroupBoxOtherOptions)
-        Me._MapTab.Font = New System.Drawing.Font("Verdana", 8.25!)
-        Me._MapTab.ImageIndex = 2
-        Me._MapTab.Location = New System.Drawing.Point(4, 23)
-        Me._MapTab.Name = "_MapTab"
-        Me._MapTab.Padding = New System.Windows.Forms.Padding(3)
-        Me._MapTab.Size = New System.Drawing.Size(417, 319)
-        Me._MapTab.TabIndex = 1
-        Me._MapTab.Text = "Map"
-        Me._MapTab.UseVisualStyleBackColor = True
+        Me.tabMain_Options.Controls.Add(Me.o_grpStartup)
+        Me.tabMain_Options.Controls.Add(Me.o_grpLanguage)
+        Me.tabMain_Options.Controls.Add(Me.o_grpDetection)
+        Me.tabMain_Options.Controls.Add(Me.o_grpBackup)
+        Me.tabMain_Options.Font = New System.Drawing.Font("Verdana", 8.25!)
+        Me.tabMain_Options.ImageIndex = 2
+        Me.tabMain_Options.Location = New System.Drawing.Point(4, 23)
+        Me.tabMain_Options.Name = "tabMain_Options"
+        Me.tabMain_Options.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabMain_Options.Size = New System.Drawing.Size(417, 319)
+        Me.tabMain_Options.TabIndex = 1
+        Me.tabMain_Options.Text = "Map"
+        Me.tabMain_Options.UseVisualStyleBackColor = True
         '
-        '_GroupBoxMapView
+        'o_grpStartup
         '
-        Me._GroupBoxMapView.Controls.Add(Me._CheckBoxUseSmartCache)
-        Me._GroupBoxMapView.Location = New System.Drawing.Point(3, 3)
-        Me._GroupBoxMapView.Name = "_GroupBoxMapView"
-        Me._GroupBoxMapView.Size = New System.Drawing.Size(174, 37)
-        Me._GroupBoxMapView.TabIndex = 28
-        Me._GroupBoxMapView.TabStop = False
-        Me._GroupBoxMapView.Text = "Map View Options"
+        Me.o_grpStartup.Controls.Add(Me.o_chkAutoUpdate)
+        Me.o_grpStartup.Location = New System.Drawing.Point(3, 3)
+        Me.o_grpStartup.Name = "o_grpStartup"
+        Me.o_grpStartup.Size = New System.Drawing.Size(174, 37)
+        Me.o_grpStartup.TabIndex = 28
+        Me.o_grpStartup.TabStop = False
+        Me.o_grpStartup.Text = "Map View Options"
         '
-        '_DataNamesGroup
+        'o_grpLanguage
         '
-        Me._DataNamesGroup.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._DataNamesGroup.Controls.Add(Me._LabelCustomDataNames)
-        Me._DataNamesGroup.Controls.Add(Me._LabelDataNamesSelect)
-        Me._DataNamesGroup.Controls.Add(Me._DataNamesSelectBox)
-        Me._DataNamesGroup.Location = New System.Drawing.Point(246, 3)
-        Me._DataNamesGroup.Name = "_DataNamesGroup"
-        Me._DataNamesGroup.Size = New System.Drawing.Size(165, 79)
-        Me._DataNamesGroup.TabIndex = 27
-        Me._DataNamesGroup.TabStop = False
-        Me._DataNamesGroup.Text = "Group Data Values"
+        Me.o_grpLanguage.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.o_grpLanguage.Controls.Add(Me.o_lblVersion)
+        Me.o_grpLanguage.Controls.Add(Me.o_lblTranslatedBy)
+        Me.o_grpLanguage.Controls.Add(Me.o_cmbLanguage)
+        Me.o_grpLanguage.Location = New System.Drawing.Point(246, 3)
+        Me.o_grpLanguage.Name = "o_grpLanguage"
+        Me.o_grpLanguage.Size = New System.Drawing.Size(165, 79)
+        Me.o_grpLanguage.TabIndex = 27
+        Me.o_grpLanguage.TabStop = False
+        Me.o_grpLanguage.Text = "Group Data Values"
         '
-        '_LabelCustomDataNames
+        'o_lblVersion
         '
-        Me._LabelCustomDataNames.AutoSize = True
-        Me._LabelCustomDataNames.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelCustomDataNames.Location = New System.Drawing.Point(6, 57)
-        Me._LabelCustomDataNames.Name = "_LabelCustomDataNames"
-        Me._LabelCustomDataNames.Size = New System.Drawing.Size(135, 13)
-        Me._LabelCustomDataNames.TabIndex = 2
-        Me._LabelCustomDataNames.Text = "Label Text Data Values"
+        Me.o_lblVersion.AutoSize = True
+        Me.o_lblVersion.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_lblVersion.Location = New System.Drawing.Point(6, 57)
+        Me.o_lblVersion.Name = "o_lblVersion"
+        Me.o_lblVersion.Size = New System.Drawing.Size(135, 13)
+        Me.o_lblVersion.TabIndex = 2
+        Me.o_lblVersion.Text = "Label Text Data Values"
         '
-        '_LabelDataNamesSelect
+        'o_lblTranslatedBy
         '
-        Me._LabelDataNamesSelect.AutoSize = True
-        Me._LabelDataNamesSelect.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelDataNamesSelect.Location = New System.Drawing.Point(6, 44)
-        Me._LabelDataNamesSelect.Name = "_LabelDataNamesSelect"
-        Me._LabelDataNamesSelect.Size = New System.Drawing.Size(65, 13)
-        Me._LabelDataNamesSelect.TabIndex = 1
-        Me._LabelDataNamesSelect.Text = "Select Entry"
+        Me.o_lblTranslatedBy.AutoSize = True
+        Me.o_lblTranslatedBy.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.o_lblTranslatedBy.Location = New System.Drawing.Point(6, 44)
+        Me.o_lblTranslatedBy.Name = "o_lblTranslatedBy"
+        Me.o_lblTranslatedBy.Size = New System.Drawing.Size(65, 13)
+        Me.o_lblTranslatedBy.TabIndex = 1
+        Me.o_lblTranslatedBy.Text = "Select Entry"
         '
-        '_DataNamesSelectBox
+        'o_cmbLanguage
         '
-        Me._DataNamesSelectBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me._DataNamesSelectBox.FormattingEnabled = True
-        Me._DataNamesSelectBox.Location = New System.Drawing.Point(6, 20)
-        Me._DataNamesSelectBox.Name = "_DataNamesSelectBox"
-        Me._DataNamesSelectBox.Size = New System.Drawing.Size(153, 21)
-        Me._DataNamesSelectBox.TabIndex = 0
-        Me._DataNamesSelectBox.TabStop = False
+        Me.o_cmbLanguage.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.o_cmbLanguage.FormattingEnabled = True
+        Me.o_cmbLanguage.Location = New System.Drawing.Point(6, 20)
+        Me.o_cmbLanguage.Name = "o_cmbLanguage"
+        Me.o_cmbLanguage.Size = New System.Drawing.Size(153, 21)
+        Me.o_cmbLanguage.TabIndex = 0
+        Me.o_cmbLanguage.TabStop = False
         '
-        '_GroupBoxFileOptions
+        'o_grpDetection
         '
-        Me._GroupBoxFileOptions.Controls.Add(Me._CheckBoxAlwaysUse7ZipApp)
-        Me._GroupBoxFileOptions.Controls.Add(Me._CheckBoxKeepParamFile)
-        Me._GroupBoxFileOptions.Controls.Add(Me._CheckBoxOverwriteOutputFiles)
-        Me._GroupBoxFileOptions.Controls.Add(Me._CheckBoxDeleteIntermediates)
-        Me._GroupBoxFileOptions.Controls.Add(Me._CheckBoxKeepCacheFiles)
-        Me._GroupBoxFileOptions.Controls.Add(Me._CheckBoxDownloadMissingFiles)
-        Me._GroupBoxFileOptions.Controls.Add(Me._CheckBoxEnableDebugMode)
-        Me._GroupBoxFileOptions.Location = New System.Drawing.Point(3, 106)
-        Me._GroupBoxFileOptions.Name = "_GroupBoxFileOptions"
-        Me._GroupBoxFileOptions.Size = New System.Drawing.Size(174, 132)
-        Me._GroupBoxFileOptions.TabIndex = 26
-        Me._GroupBoxFileOptions.TabStop = False
-        Me._GroupBoxFileOptions.Text = "File Options"
+        Me.o_grpDetection.Controls.Add(Me.o_chkDetectCache)
+        Me.o_grpDetection.Controls.Add(Me.o_chkDetectStandardDB)
+        Me.o_grpDetection.Controls.Add(Me.o_chkDetectApplications)
+        Me.o_grpDetection.Controls.Add(Me.o_chkDetectCustomDB)
+        Me.o_grpDetection.Controls.Add(Me.o_chkDetectFlash)
+        Me.o_grpDetection.Controls.Add(Me.o_chkDetectCloud)
+        Me.o_grpDetection.Controls.Add(Me.o_chkDetectGames)
+        Me.o_grpDetection.Location = New System.Drawing.Point(3, 106)
+        Me.o_grpDetection.Name = "o_grpDetection"
+        Me.o_grpDetection.Size = New System.Drawing.Size(174, 132)
+        Me.o_grpDetection.TabIndex = 26
+        Me.o_grpDetection.TabStop = False
+        Me.o_grpDetection.Text = "File Options"
         '
-        '_GroupBoxOtherOptions
+        'o_grpBackup
         '
-        Me._GroupBoxOtherOptions.Controls.Add(Me._CheckBoxShowHiddenPlayers)
-        Me._GroupBoxOtherOptions.Controls.Add(Me._CheckBoxShowHiddenCites)
-        Me._GroupBoxOtherOptions.Location = New System.Drawing.Point(3, 46)
-        Me._GroupBoxOtherOptions.Name = "_GroupBoxOtherOptions"
-        Me._GroupBoxOtherOptions.Size = New System.Drawing.Size(174, 54)
-        Me._GroupBoxOtherOptions.TabIndex = 25
-        Me._GroupBoxOtherOptions.TabStop = False
-        Me._GroupBoxOtherOptions.Text = "Filter"
+        Me.o_grpBackup.Controls.Add(Me.o_chkNoBackupOverwrite)
+        Me.o_grpBackup.Controls.Add(Me.o_chkAddDatestamp)
+        Me.o_grpBackup.Location = New System.Drawing.Point(3, 46)
+        Me.o_grpBackup.Name = "o_grpBackup"
+        Me.o_grpBackup.Size = New System.Drawing.Size(174, 54)
+        Me.o_grpBackup.TabIndex = 25
+        Me.o_grpBackup.TabStop = False
+        Me.o_grpBackup.Text = "Filter"
         '
-        '_InfoTab
+        'tabMain_About
         '
-        Me._InfoTab.Controls.Add(Me._LabelMapType)
-        Me._InfoTab.Controls.Add(Me._LabelMapHeader)
-        Me._InfoTab.Controls.Add(Me._LabelGuidesHeader)
-        Me._InfoTab.Controls.Add(Me._LabelGuidesAvailable)
-        Me._InfoTab.Controls.Add(Me._PictureBoxGuideTileBackplane)
-        Me._InfoTab.Controls.Add(Me._LabelGuideTypeDescriptor)
-        Me._InfoTab.Controls.Add(Me._LinkLabelGuideDetails)
-        Me._InfoTab.Controls.Add(Me._LinkLabelGuideName)
-        Me._InfoTab.Controls.Add(Me._LabelGuideTileMapCount)
-        Me._InfoTab.Controls.Add(Me._PictureBoxLogoRight)
-        Me._InfoTab.Controls.Add(Me._LabelTitle)
-        Me._InfoTab.Controls.Add(Me._PictureBoxLogoLeft)
-        Me._InfoTab.ImageIndex = 3
-        Me._InfoTab.Location = New System.Drawing.Point(4, 23)
-        Me._InfoTab.Name = "_InfoTab"
-        Me._InfoTab.Size = New System.Drawing.Size(417, 319)
-        Me._InfoTab.TabIndex = 2
-        Me._InfoTab.Text = "Other"
-        Me._InfoTab.UseVisualStyleBackColor = True
+        Me.tabMain_About.Controls.Add(Me.lblDatabaseVersion)
+        Me.tabMain_About.Controls.Add(Me.lblDatabase)
+        Me.tabMain_About.Controls.Add(Me.lblProgram)
+        Me.tabMain_About.Controls.Add(Me.lblProgramVersion)
+        Me.tabMain_About.Controls.Add(Me.a_pctPayPalDonate)
+        Me.tabMain_About.Controls.Add(Me.a_lblForumInfo)
+        Me.tabMain_About.Controls.Add(Me.a_lnkForum)
+        Me.tabMain_About.Controls.Add(Me.a_lnkWebsite)
+        Me.tabMain_About.Controls.Add(Me.a_lblAuthor)
+        Me.tabMain_About.Controls.Add(Me.a_pctSGBIcon2)
+        Me.tabMain_About.Controls.Add(Me.a_lblQUARANEX)
+        Me.tabMain_About.Controls.Add(Me.a_pctSGBIcon1)
+        Me.tabMain_About.ImageIndex = 3
+        Me.tabMain_About.Location = New System.Drawing.Point(4, 23)
+        Me.tabMain_About.Name = "tabMain_About"
+        Me.tabMain_About.Size = New System.Drawing.Size(417, 319)
+        Me.tabMain_About.TabIndex = 2
+        Me.tabMain_About.Text = "Other"
+        Me.tabMain_About.UseVisualStyleBackColor = True
         '
-        '_LabelMapType
+        'lblDatabaseVersion
         '
-        Me._LabelMapType.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LabelMapType.Font = New System.Drawing.Font("Verdana", 6.75!)
-        Me._LabelMapType.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelMapType.Location = New System.Drawing.Point(225, 86)
-        Me._LabelMapType.Name = "_LabelMapType"
-        Me._LabelMapType.Size = New System.Drawing.Size(87, 24)
-        Me._LabelMapType.TabIndex = 59
-        Me._LabelMapType.Text = "Earth"
-        Me._LabelMapType.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.lblDatabaseVersion.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblDatabaseVersion.Font = New System.Drawing.Font("Verdana", 6.75!)
+        Me.lblDatabaseVersion.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lblDatabaseVersion.Location = New System.Drawing.Point(225, 86)
+        Me.lblDatabaseVersion.Name = "lblDatabaseVersion"
+        Me.lblDatabaseVersion.Size = New System.Drawing.Size(87, 24)
+        Me.lblDatabaseVersion.TabIndex = 59
+        Me.lblDatabaseVersion.Text = "Earth"
+        Me.lblDatabaseVersion.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        '_LabelMapHeader
+        'lblDatabase
         '
-        Me._LabelMapHeader.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LabelMapHeader.Font = New System.Drawing.Font("Verdana", 6.75!, System.Drawing.FontStyle.Bold)
-        Me._LabelMapHeader.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelMapHeader.Location = New System.Drawing.Point(224, 75)
-        Me._LabelMapHeader.Name = "_LabelMapHeader"
-        Me._LabelMapHeader.Size = New System.Drawing.Size(90, 11)
-        Me._LabelMapHeader.TabIndex = 58
-        Me._LabelMapHeader.Text = "Install Maps"
-        Me._LabelMapHeader.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.lblDatabase.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblDatabase.Font = New System.Drawing.Font("Verdana", 6.75!, System.Drawing.FontStyle.Bold)
+        Me.lblDatabase.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lblDatabase.Location = New System.Drawing.Point(224, 75)
+        Me.lblDatabase.Name = "lblDatabase"
+        Me.lblDatabase.Size = New System.Drawing.Size(90, 11)
+        Me.lblDatabase.TabIndex = 58
+        Me.lblDatabase.Text = "Install Maps"
+        Me.lblDatabase.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        '_LabelGuidesHeader
+        'lblProgram
         '
-        Me._LabelGuidesHeader.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LabelGuidesHeader.Font = New System.Drawing.Font("Verdana", 6.75!, System.Drawing.FontStyle.Bold)
-        Me._LabelGuidesHeader.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelGuidesHeader.Location = New System.Drawing.Point(96, 76)
-        Me._LabelGuidesHeader.Name = "_LabelGuidesHeader"
-        Me._LabelGuidesHeader.Size = New System.Drawing.Size(90, 11)
-        Me._LabelGuidesHeader.TabIndex = 56
-        Me._LabelGuidesHeader.Text = "Install New Map (GD8/GD9/SAV/Others)"
-        Me._LabelGuidesHeader.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.lblProgram.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblProgram.Font = New System.Drawing.Font("Verdana", 6.75!, System.Drawing.FontStyle.Bold)
+        Me.lblProgram.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lblProgram.Location = New System.Drawing.Point(96, 76)
+        Me.lblProgram.Name = "lblProgram"
+        Me.lblProgram.Size = New System.Drawing.Size(90, 11)
+        Me.lblProgram.TabIndex = 56
+        Me.lblProgram.Text = "Install New Map (GD8/GD9/SAV/Others)"
+        Me.lblProgram.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        '_LabelGuidesAvailable
+        'lblProgramVersion
         '
-        Me._LabelGuidesAvailable.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LabelGuidesAvailable.Font = New System.Drawing.Font("Verdana", 6.75!)
-        Me._LabelGuidesAvailable.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelGuidesAvailable.Location = New System.Drawing.Point(98, 86)
-        Me._LabelGuidesAvailable.Name = "_LabelGuidesAvailable"
-        Me._LabelGuidesAvailable.Size = New System.Drawing.Size(86, 22)
-        Me._LabelGuidesAvailable.TabIndex = 55
-        Me._LabelGuidesAvailable.Text = "Maps Available (GD0-Guide)"
-        Me._LabelGuidesAvailable.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.lblProgramVersion.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblProgramVersion.Font = New System.Drawing.Font("Verdana", 6.75!)
+        Me.lblProgramVersion.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.lblProgramVersion.Location = New System.Drawing.Point(98, 86)
+        Me.lblProgramVersion.Name = "lblProgramVersion"
+        Me.lblProgramVersion.Size = New System.Drawing.Size(86, 22)
+        Me.lblProgramVersion.TabIndex = 55
+        Me.lblProgramVersion.Text = "Maps Available (GD0-Guide)"
+        Me.lblProgramVersion.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        '_PictureBoxGuideTileBackplane
+        'a_pctPayPalDonate
         '
-        Me._PictureBoxGuideTileBackplane.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._PictureBoxGuideTileBackplane.Cursor = System.Windows.Forms.Cursors.Hand
-        Me._PictureBoxGuideTileBackplane.Image = My.Resources.Resources.ImgBackCivUnitUR
-        Me._PictureBoxGuideTileBackplane.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._PictureBoxGuideTileBackplane.Location = New System.Drawing.Point(137, 268)
-        Me._PictureBoxGuideTileBackplane.Name = "_PictureBoxGuideTileBackplane"
-        Me._PictureBoxGuideTileBackplane.Size = New System.Drawing.Size(147, 47)
-        Me._PictureBoxGuideTileBackplane.TabIndex = 51
-        Me._PictureBoxGuideTileBackplane.TabStop = False
+        Me.a_pctPayPalDonate.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_pctPayPalDonate.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.a_pctPayPalDonate.Image = My.Resources.Resources.ImgBackCivUnitUR
+        Me.a_pctPayPalDonate.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_pctPayPalDonate.Location = New System.Drawing.Point(137, 268)
+        Me.a_pctPayPalDonate.Name = "a_pctPayPalDonate"
+        Me.a_pctPayPalDonate.Size = New System.Drawing.Size(147, 47)
+        Me.a_pctPayPalDonate.TabIndex = 51
+        Me.a_pctPayPalDonate.TabStop = False
         '
-        '_LabelGuideTypeDescriptor
+        'a_lblForumInfo
         '
-        Me._LabelGuideTypeDescriptor.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LabelGuideTypeDescriptor.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelGuideTypeDescriptor.Location = New System.Drawing.Point(15, 147)
-        Me._LabelGuideTypeDescriptor.Name = "_LabelGuideTypeDescriptor"
-        Me._LabelGuideTypeDescriptor.Size = New System.Drawing.Size(383, 90)
-        Me._LabelGuideTypeDescriptor.TabIndex = 50
-        Me._LabelGuideTypeDescriptor.Text = "No guide file is selected for installation. Select a file to review its contents."
-        Me._LabelGuideTypeDescriptor.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.a_lblForumInfo.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_lblForumInfo.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_lblForumInfo.Location = New System.Drawing.Point(15, 147)
+        Me.a_lblForumInfo.Name = "a_lblForumInfo"
+        Me.a_lblForumInfo.Size = New System.Drawing.Size(383, 90)
+        Me.a_lblForumInfo.TabIndex = 50
+        Me.a_lblForumInfo.Text = "No guide file is selected for installation. Select a file to review its contents."
+        Me.a_lblForumInfo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        '_LinkLabelGuideDetails
+        'a_lnkForum
         '
-        Me._LinkLabelGuideDetails.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LinkLabelGuideDetails.AutoSize = True
-        Me._LinkLabelGuideDetails.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LinkLabelGuideDetails.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
-        Me._LinkLabelGuideDetails.LinkColor = System.Drawing.SystemColors.HotTrack
-        Me._LinkLabelGuideDetails.Location = New System.Drawing.Point(246, 122)
-        Me._LinkLabelGuideDetails.Name = "_LinkLabelGuideDetails"
-        Me._LinkLabelGuideDetails.Size = New System.Drawing.Size(46, 13)
-        Me._LinkLabelGuideDetails.TabIndex = 5
-        Me._LinkLabelGuideDetails.TabStop = True
-        Me._LinkLabelGuideDetails.Text = "Details"
+        Me.a_lnkForum.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_lnkForum.AutoSize = True
+        Me.a_lnkForum.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_lnkForum.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.a_lnkForum.LinkColor = System.Drawing.SystemColors.HotTrack
+        Me.a_lnkForum.Location = New System.Drawing.Point(246, 122)
+        Me.a_lnkForum.Name = "a_lnkForum"
+        Me.a_lnkForum.Size = New System.Drawing.Size(46, 13)
+        Me.a_lnkForum.TabIndex = 5
+        Me.a_lnkForum.TabStop = True
+        Me.a_lnkForum.Text = "Details"
         '
-        '_LinkLabelGuideName
+        'a_lnkWebsite
         '
-        Me._LinkLabelGuideName.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LinkLabelGuideName.AutoSize = True
-        Me._LinkLabelGuideName.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LinkLabelGuideName.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
-        Me._LinkLabelGuideName.LinkColor = System.Drawing.SystemColors.HotTrack
-        Me._LinkLabelGuideName.Location = New System.Drawing.Point(121, 122)
-        Me._LinkLabelGuideName.Name = "_LinkLabelGuideName"
-        Me._LinkLabelGuideName.Size = New System.Drawing.Size(37, 13)
-        Me._LinkLabelGuideName.TabIndex = 4
-        Me._LinkLabelGuideName.TabStop = True
-        Me._LinkLabelGuideName.Text = "Name"
-        Me._LinkLabelGuideName.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.a_lnkWebsite.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_lnkWebsite.AutoSize = True
+        Me.a_lnkWebsite.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_lnkWebsite.LinkBehavior = System.Windows.Forms.LinkBehavior.HoverUnderline
+        Me.a_lnkWebsite.LinkColor = System.Drawing.SystemColors.HotTrack
+        Me.a_lnkWebsite.Location = New System.Drawing.Point(121, 122)
+        Me.a_lnkWebsite.Name = "a_lnkWebsite"
+        Me.a_lnkWebsite.Size = New System.Drawing.Size(37, 13)
+        Me.a_lnkWebsite.TabIndex = 4
+        Me.a_lnkWebsite.TabStop = True
+        Me.a_lnkWebsite.Text = "Name"
+        Me.a_lnkWebsite.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        '_LabelGuideTileMapCount
+        'a_lblAuthor
         '
-        Me._LabelGuideTileMapCount.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LabelGuideTileMapCount.AutoSize = True
-        Me._LabelGuideTileMapCount.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Italic)
-        Me._LabelGuideTileMapCount.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelGuideTileMapCount.Location = New System.Drawing.Point(120, 40)
-        Me._LabelGuideTileMapCount.Name = "_LabelGuideTileMapCount"
-        Me._LabelGuideTileMapCount.Size = New System.Drawing.Size(174, 19)
-        Me._LabelGuideTileMapCount.TabIndex = 3
-        Me._LabelGuideTileMapCount.Text = "Default Map Settings"
+        Me.a_lblAuthor.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_lblAuthor.AutoSize = True
+        Me.a_lblAuthor.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Italic)
+        Me.a_lblAuthor.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_lblAuthor.Location = New System.Drawing.Point(120, 40)
+        Me.a_lblAuthor.Name = "a_lblAuthor"
+        Me.a_lblAuthor.Size = New System.Drawing.Size(174, 19)
+        Me.a_lblAuthor.TabIndex = 3
+        Me.a_lblAuthor.Text = "Default Map Settings"
         '
-        '_PictureBoxLogoRight
+        'a_pctSGBIcon2
         '
-        Me._PictureBoxLogoRight.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._PictureBoxLogoRight.Image = CType(resources.GetObject("_PictureBoxLogoRight.Image"), System.Drawing.Image)
-        Me._PictureBoxLogoRight.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._PictureBoxLogoRight.Location = New System.Drawing.Point(334, 11)
-        Me._PictureBoxLogoRight.Name = "_PictureBoxLogoRight"
-        Me._PictureBoxLogoRight.Size = New System.Drawing.Size(64, 50)
-        Me._PictureBoxLogoRight.TabIndex = 2
-        Me._PictureBoxLogoRight.TabStop = False
+        Me.a_pctSGBIcon2.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_pctSGBIcon2.Image = CType(resources.GetObject("a_pctSGBIcon2.Image"), System.Drawing.Image)
+        Me.a_pctSGBIcon2.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_pctSGBIcon2.Location = New System.Drawing.Point(334, 11)
+        Me.a_pctSGBIcon2.Name = "a_pctSGBIcon2"
+        Me.a_pctSGBIcon2.Size = New System.Drawing.Size(64, 50)
+        Me.a_pctSGBIcon2.TabIndex = 2
+        Me.a_pctSGBIcon2.TabStop = False
         '
-        '_LabelTitle
+        'a_lblQUARANEX
         '
-        Me._LabelTitle.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._LabelTitle.AutoSize = True
-        Me._LabelTitle.Font = New System.Drawing.Font("Verdana", 18.0!)
-        Me._LabelTitle.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._LabelTitle.Location = New System.Drawing.Point(85, 11)
-        Me._LabelTitle.Name = "_LabelTitle"
-        Me._LabelTitle.Size = New System.Drawing.Size(243, 29)
-        Me._LabelTitle.TabIndex = 1
-        Me._LabelTitle.Text = "Debt Counselor"
-        Me._LabelTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.a_lblQUARANEX.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_lblQUARANEX.AutoSize = True
+        Me.a_lblQUARANEX.Font = New System.Drawing.Font("Verdana", 18.0!)
+        Me.a_lblQUARANEX.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_lblQUARANEX.Location = New System.Drawing.Point(85, 11)
+        Me.a_lblQUARANEX.Name = "a_lblQUARANEX"
+        Me.a_lblQUARANEX.Size = New System.Drawing.Size(243, 29)
+        Me.a_lblQUARANEX.TabIndex = 1
+        Me.a_lblQUARANEX.Text = "Debt Counselor"
+        Me.a_lblQUARANEX.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        '_PictureBoxLogoLeft
+        'a_pctSGBIcon1
         '
-        Me._PictureBoxLogoLeft.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me._PictureBoxLogoLeft.Image = CType(resources.GetObject("_PictureBoxLogoLeft.Image"), System.Drawing.Image)
-        Me._PictureBoxLogoLeft.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me._PictureBoxLogoLeft.Location = New System.Drawing.Point(15, 11)
-        Me._PictureBoxLogoLeft.Name = "_PictureBoxLogoLeft"
-        Me._PictureBoxLogoLeft.Size = New System.Drawing.Size(64, 50)
-        Me._PictureBoxLogoLeft.TabIndex = 0
-        Me._PictureBoxLogoLeft.TabStop = False
+        Me.a_pctSGBIcon1.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.a_pctSGBIcon1.Image = CType(resources.GetObject("a_pctSGBIcon1.Image"), System.Drawing.Image)
+        Me.a_pctSGBIcon1.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.a_pctSGBIcon1.Location = New System.Drawing.Point(15, 11)
+        Me.a_pctSGBIcon1.Name = "a_pctSGBIcon1"
+        Me.a_pctSGBIcon1.Size = New System.Drawing.Size(64, 50)
+        Me.a_pctSGBIcon1.TabIndex = 0
+        Me.a_pctSGBIcon1.TabStop = False
         '
-        'MainWindow
+        'fMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(443, 460)
-        Me.Controls.Add(Me._LinkLabelBrowseMaps)
-        Me.Controls.Add(Me._TextBoxMapGuideFile)
-        Me.Controls.Add(Me._PictureBoxMapPicture)
-        Me.Controls.Add(Me._PanelMapTypes)
-        Me.Controls.Add(Me._TabControlMainWindow)
-        Me.Controls.Add(Me._LabelMapSelection)
-        Me.Controls.Add(Me._ButtonScanMaps)
+        Me.Controls.Add(Me.lnkBackupPath)
+        Me.Controls.Add(Me.txtBackupPath)
+        Me.Controls.Add(Me.pctSPV)
+        Me.Controls.Add(Me.pnlQuickAccess)
+        Me.Controls.Add(Me.tabMain)
+        Me.Controls.Add(Me.lblStatus)
+        Me.Controls.Add(Me.btnBrowse)
         Me.Font = New System.Drawing.Font("Verdana", 8.25!)
         Me.HelpButton = True
         Me.MinimumSize = New System.Drawing.Size(459, 498)
-        Me.Name = "MainWindow"
+        Me.Name = "fMain"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Debt Counselor"
-        Me._FileContextMenuStrip.ResumeLayout(False)
-        Me._DownloadContextMenuStrip.ResumeLayout(False)
-        CType(Me._PictureBoxMapPicture, System.ComponentModel.ISupportInitialize).EndInit()
-        Me._DataContextMenuStrip.ResumeLayout(False)
-        Me._PanelMapTypes.ResumeLayout(False)
-        Me._TabControlMainWindow.ResumeLayout(False)
-        Me._DownloadTab.ResumeLayout(False)
-        Me._DownloadTab.PerformLayout()
-        Me._FileTab.ResumeLayout(False)
-        Me._FileTab.PerformLayout()
-        Me._MapTab.ResumeLayout(False)
-        Me._GroupBoxMapView.ResumeLayout(False)
-        Me._GroupBoxMapView.PerformLayout()
-        Me._DataNamesGroup.ResumeLayout(False)
-        Me._DataNamesGroup.PerformLayout()
-        Me._GroupBoxFileOptions.ResumeLayout(False)
-        Me._GroupBoxFileOptions.PerformLayout()
-        Me._GroupBoxOtherOptions.ResumeLayout(False)
-        Me._GroupBoxOtherOptions.PerformLayout()
-        Me._InfoTab.ResumeLayout(False)
-        Me._InfoTab.PerformLayout()
-        CType(Me._PictureBoxGuideTileBackplane, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me._PictureBoxLogoRight, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me._PictureBoxLogoLeft, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.r_cxmDetected.ResumeLayout(False)
+        Me.b_cxmDetected.ResumeLayout(False)
+        CType(Me.pctSPV, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cxmColumns.ResumeLayout(False)
+        Me.pnlQuickAccess.ResumeLayout(False)
+        Me.tabMain.ResumeLayout(False)
+        Me.tabMain_Backup.ResumeLayout(False)
+        Me.tabMain_Backup.PerformLayout()
+        Me.tabMain_Restore.ResumeLayout(False)
+        Me.tabMain_Restore.PerformLayout()
+        Me.tabMain_Options.ResumeLayout(False)
+        Me.o_grpStartup.ResumeLayout(False)
+        Me.o_grpStartup.PerformLayout()
+        Me.o_grpLanguage.ResumeLayout(False)
+        Me.o_grpLanguage.PerformLayout()
+        Me.o_grpDetection.ResumeLayout(False)
+        Me.o_grpDetection.PerformLayout()
+        Me.o_grpBackup.ResumeLayout(False)
+        Me.o_grpBackup.PerformLayout()
+        Me.tabMain_About.ResumeLayout(False)
+        Me.tabMain_About.PerformLayout()
+        CType(Me.a_pctPayPalDonate, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.a_pctSGBIcon2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.a_pctSGBIcon1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
 
-    Friend WithEvents _SourceDirectory As System.Windows.Forms.FolderBrowserDialog
-    Friend WithEvents _FileContextMenuStrip As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _FileMenuItemOptimalModel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _FileMenuItemIncurDebt As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _FileItemSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _FileMenuItemIllustrate As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _FileMenuItemSelectAll As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _FileMenuItemSelectNone As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _DownloadContextMenuStrip As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _DownloadMenuItemRefresh As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _DownloadMenuItemDownload As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _DownloadItemSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _DownloadMenuItemCancel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _ImageListMainWindowTabs As System.Windows.Forms.ImageList
-    Friend WithEvents _ToolTipMainWindow As System.Windows.Forms.ToolTip
-    Friend WithEvents _CheckBoxUseSmartCache As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxAlwaysUse7ZipApp As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxKeepParamFile As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxOverwriteOutputFiles As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxDeleteIntermediates As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxKeepCacheFiles As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxDownloadMissingFiles As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxEnableDebugMode As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxShowHiddenPlayers As System.Windows.Forms.CheckBox
-    Friend WithEvents _CheckBoxShowHiddenCites As System.Windows.Forms.CheckBox
-    Friend WithEvents _PictureBoxMapPicture As System.Windows.Forms.PictureBox
-    Friend WithEvents _TextBoxMapGuideFile As System.Windows.Forms.TextBox
-    Friend WithEvents _LabelMapSelection As System.Windows.Forms.Label
-    Friend WithEvents _LinkLabelBrowseMaps As System.Windows.Forms.LinkLabel
-    Friend WithEvents _ButtonScanMaps As System.Windows.Forms.Button
-    Friend WithEvents _DataContextMenuStrip As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _DataMenuItemEditSelection As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _DataMenuItemDeleteSelection As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _DataMenuItemClearSelection As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _DataMenuItemDeleteAll As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _BackgroundWorkerScanDirectory As System.ComponentModel.BackgroundWorker
-    Friend WithEvents _BackgroundWorkerUpdates As System.ComponentModel.BackgroundWorker
-    Friend WithEvents _ToolTipOther As System.Windows.Forms.ToolTip
-    Friend WithEvents _BackgroundWorkerFileDownload As System.ComponentModel.BackgroundWorker
-    Friend WithEvents _PanelMapTypes As System.Windows.Forms.Panel
-    Friend WithEvents _ButtonClearAllModTypes As System.Windows.Forms.Button
-    Friend WithEvents _ButtonSelectAllModTypes As System.Windows.Forms.Button
-    Friend WithEvents _ButtonRemoveModType As System.Windows.Forms.Button
-    Friend WithEvents _ButtonAddModType As System.Windows.Forms.Button
-    Friend WithEvents _ButtonSelectAllMaps As System.Windows.Forms.Button
-    Friend WithEvents _TabControlMainWindow As TabPanelAlt
-    Friend WithEvents _DownloadTab As TabPageAlt
-    Friend WithEvents _DownloadListView As ListViewAlt
-    Friend WithEvents _ButtonRefreshView As System.Windows.Forms.Button
-    Friend WithEvents _ButtonAddFilterViewData As System.Windows.Forms.Button
-    Friend WithEvents _LabelDownloadCount As System.Windows.Forms.Label
-    Friend WithEvents _ButtonAdjustFiltersSorters As System.Windows.Forms.Button
-    Friend WithEvents _ButtonFilterViews As System.Windows.Forms.Button
-    Friend WithEvents _ButtonDownloadSelection As System.Windows.Forms.Button
-    Friend WithEvents _FileTab As TabPageAlt
-    Friend WithEvents _OverallAnalysisListView As ListViewAlt
-    Friend WithEvents _ButtonClose As System.Windows.Forms.Button
-    Friend WithEvents _LabelAnalysisStatus As System.Windows.Forms.Label
-    Friend WithEvents _ButtonFilterViewData As System.Windows.Forms.Button
-    Friend WithEvents _ModelsCountLabel As System.Windows.Forms.Label
-    Friend WithEvents _ButtonAdjustAnalysis As System.Windows.Forms.Button
-    Friend WithEvents _ButtonDeleteSelection As System.Windows.Forms.Button
-    Friend WithEvents _ButtonInstallSelection As System.Windows.Forms.Button
-    Friend WithEvents _MapTab As TabPageAlt
-    Friend WithEvents _GroupBoxMapView As System.Windows.Forms.GroupBox
-    Friend WithEvents _DataNamesGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents _LabelCustomDataNames As System.Windows.Forms.Label
-    Friend WithEvents _LabelDataNamesSelect As System.Windows.Forms.Label
-    Friend WithEvents _DataNamesSelectBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _GroupBoxFileOptions As System.Windows.Forms.GroupBox
-    Friend WithEvents _GroupBoxOtherOptions As System.Windows.Forms.GroupBox
-    Friend WithEvents _InfoTab As TabPageAlt
-    Friend WithEvents _LabelMapType As System.Windows.Forms.Label
-    Friend WithEvents _LabelMapHeader As System.Windows.Forms.Label
-    Friend WithEvents _LabelGuidesHeader As System.Windows.Forms.Label
-    Friend WithEvents _LabelGuidesAvailable As System.Windows.Forms.Label
-    Friend WithEvents _PictureBoxGuideTileBackplane As System.Windows.Forms.PictureBox
-    Friend WithEvents _LabelGuideTypeDescriptor As System.Windows.Forms.Label
-    Friend WithEvents _LinkLabelGuideDetails As System.Windows.Forms.LinkLabel
-    Friend WithEvents _LinkLabelGuideName As System.Windows.Forms.LinkLabel
-    Friend WithEvents _LabelGuideTileMapCount As System.Windows.Forms.Label
-    Friend WithEvents _PictureBoxLogoRight As System.Windows.Forms.PictureBox
-    Friend WithEvents _LabelTitle As System.Windows.Forms.Label
-    Friend WithEvents _PictureBoxLogoLeft As System.Windows.Forms.PictureBox
 End Class

@@ -51,7 +51,7 @@ Module PageListing
     Friend Sub LoadSavedState()
         Dim c As XmlNode
 
-        If WindowSettings.EnableLogging Then
+        If AppSettings.UseAlternateLayout Then
 
             If IO.File.Exists(Application.StartupPath & "") Then
                 Try
@@ -94,8 +94,8 @@ Module PageListing
                 ' CInt throw.
                 ItemCount = CInt(c.Attributes.Item(0).InnerText)
                 SourceName = c.Attributes.Item(1).InnerText
-                Form1.lblGameCount.ForeColor = Color.Black
-                Form1.lblGameCount.Text = Localizer.ProductTitle & "" & ItemCount & Environment.NewLine & TextHelpers.ParseDateString(SourceName)
+                My.Forms.fMain.lblDatabaseVersion.ForeColor = Color.Black
+                My.Forms.fMain.lblDatabaseVersion.Text = Localizer.ProductTitle & "" & ItemCount & Environment.NewLine & TextHelpers.ParseDateString(SourceName)
             Catch ex As Exception
                 DiagnosticLog.WriteDetailedLog("Keyfile keycount", ex.Message)
             End Try
@@ -103,16 +103,16 @@ Module PageListing
             Try
                 ' One Try covers every group, so an exception outside the importers' own handlers
                 ' skips all groups that follow it.
-                If WindowSettings.EnableAdvancedOptions Then
-                    If WindowSettings.AdvancedOptionThree Then
+                If AppSettings.EnableSubOptions Then
+                    If AppSettings.SubOptionThree Then
                         ImportEntries(xDoc.SelectNodes("/keyfile/owngames/own"), "own")
                         ImportEntries(xDoc.SelectNodes("/keyfile/owngames/failed"), "own")
                         ImportEntries(xDoc.SelectNodes("/keyfile/owngames/failed_ul"), "own")
                     End If
-                    If WindowSettings.AdvancedOptionTwo Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/game"), "sold")
-                    If WindowSettings.AdvancedOptionOne Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/hidden/game"), "hidden-sold")
-                    If WindowSettings.AdvancedOptionFour AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/other/game"), AppState.GamePath & "", "other")
-                    If WindowSettings.AdvancedOptionFive AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/hidden-other/other/game"), AppState.GamePath & "", "hidden-other")
+                    If AppSettings.SubOptionTwo Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/game"), "sold")
+                    If AppSettings.SubOptionOne Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/hidden/game"), "hidden-sold")
+                    If AppSettings.SubOptionFour AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/other/game"), AppState.GamePath & "", "other")
+                    If AppSettings.SubOptionFive AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/hidden-other/other/game"), AppState.GamePath & "", "hidden-other")
                 End If
             Catch ex As Exception
                 DiagnosticLog.WriteDetailedLog("Cfgload", ex.Message)
@@ -120,8 +120,8 @@ Module PageListing
 
         Else
             DiagnosticLog.WriteDetailedLog("CfgLoad", "No cfgs found!")
-            Form1.lblGameCount.ForeColor = Color.Red
-            Form1.lblGameCount.Text = Localizer.WindowHintText
+            My.Forms.fMain.lblDatabaseVersion.ForeColor = Color.Red
+            My.Forms.fMain.lblDatabaseVersion.Text = Localizer.WindowHintText
             ItemCount = 0
         End If
     End Sub
@@ -143,7 +143,7 @@ Module PageListing
                 singleGameData.Name = d.Attributes.Item(0).InnerText
 
                 If ProjectEntries.ContainsKey(singleGameData.Name) Then Continue For
-                If ListFileStorage.CachedLines.Contains(singleGameData.Name) Then Continue For
+                If LogFile._lines.Contains(singleGameData.Name) Then Continue For
 
                 ' Each child must be an element. Any other node fails the cast to XmlElement, and
                 ' the outer Catch then ends the import of the whole node list.
@@ -180,7 +180,7 @@ Module PageListing
                         Case "picsrc"
                             singleGameData.Warning = b.InnerText
                         Case Else
-                            If AppLauncher._readOnlyMode Then DiagnosticLog.WriteLog("Xmlload", "Key " & b.Name)
+                            If AppLauncher._readOnlyMode Then DiagnosticLog.WriteDetailedLog("Xmlload", "Key " & b.Name)
                     End Select
 
                 Next
@@ -188,7 +188,7 @@ Module PageListing
                 If found Then
                     singleGameData = TextHelpers.NormalizeEntry(singleGameData)
                     singleGameData.Category = gtype
-                    AddListItem(singleGameData, ProjectEntries, Form1.lvEntries)
+                    AddListItem(singleGameData, ProjectEntries, My.Forms.fMain.b_alvDetected)
                 End If
 
             Next
@@ -222,7 +222,7 @@ Module PageListing
                         Case "picsrc"
                             singleGameData.Warning = subDir.InnerText
                         Case Else
-                            If AppLauncher._readOnlyMode Then DiagnosticLog.WriteLog("Xmlload", "Key " & subDir.Name)
+                            If AppLauncher._readOnlyMode Then DiagnosticLog.WriteDetailedLog("Xmlload", "Key " & subDir.Name)
                     End Select
                 Next
 
@@ -248,13 +248,13 @@ Module PageListing
                     singleGameData.Location = dirDetail.FullName & "\" & singleGameData.Location
 
                     If Not ProjectEntries.ContainsKey(singleGameData.Name) Then
-                        If ListFileStorage.CachedLines.Contains(singleGameData.Name) Then Continue For
+                        If LogFile._lines.Contains(singleGameData.Name) Then Continue For
 
                         If Directory.Exists(singleGameData.Location) AndAlso Directory.EnumerateFileSystemEntries(singleGameData.Location).Any Then
                             singleGameData = TextHelpers.NormalizeEntry(singleGameData)
                             singleGameData.Category = gtype
 
-                            AddListItem(singleGameData, ProjectEntries, Form1.lvEntries)
+                            AddListItem(singleGameData, ProjectEntries, My.Forms.fMain.b_alvDetected)
                         End If
 
                         ' BackupName, BackupTimestamp and BackupSource hold the values read from
@@ -307,7 +307,7 @@ Module PageListing
                     Next
 
                     listItem = New ListViewItem(singleGameData.Name)
-                    ListEditorForm.lvSavedEntries.Items.Add(listItem)
+                    My.Forms.fCustom.alvCustom.Items.Add(listItem)
                     ListedEntries.Add(singleGameData.Name, singleGameData)
                 End If
 
@@ -317,14 +317,14 @@ Module PageListing
             ' The flag blocks SaveListView, so a list that failed to load part-way is never
             ' written back over the file.
             xmlLoadFailed = True
-            ListEditorForm.btnSave.Enabled = False
+            My.Forms.fCustom.btnAdd.Enabled = False
             DiagnosticLog.WriteDetailedLog("addxml", ex.Message)
         End Try
     End Sub
 
     Friend Sub SaveListView()
         If xmlLoadFailed Then Exit Sub
-        ArchiveChecker.Refresh()
+        ArchiveChecker.EnsureStorageDirectories()
 
         Try
             Using writer = New XmlTextWriter(Application.StartupPath & "", System.Text.Encoding.UTF8)
@@ -336,7 +336,7 @@ Module PageListing
                 ' Rows are written in ListView order. Each row's text must be a key in
                 ' ListedEntries, or the lookup throws and the writer is closed with a partial
                 ' file.
-                For Each item As ListViewItem In ListEditorForm.lvSavedEntries.Items
+                For Each item As ListViewItem In My.Forms.fCustom.alvCustom.Items
                     writer.WriteStartElement("game")
                     writer.WriteAttributeString("id", ListedEntries(item.Text).Name)
                     writer.WriteStartElement("filepath")
@@ -380,9 +380,9 @@ Module PageListing
     End Sub
 
     Friend Sub ScanArchives()
-        If Not ArchiveChecker.IsValidPath(Form1.txtArchiveFolder.Text) Then Exit Sub
+        If Not ArchiveChecker.IsValidPath(My.Forms.fMain.txtBackupPath.Text) Then Exit Sub
 
-        Dim archiveFiles As String() = Directory.GetFiles(Form1.txtArchiveFolder.Text, "", SearchOption.TopDirectoryOnly)
+        Dim archiveFiles As String() = Directory.GetFiles(My.Forms.fMain.txtBackupPath.Text, "", SearchOption.TopDirectoryOnly)
         Dim singleGameData As PageEntry
         Dim lines As String()
 
@@ -433,7 +433,7 @@ Module PageListing
         ' The entry is listed only when its resolved Location passes this Contains test. Otherwise
         ' it is dropped without a log.
         If singleGameData.Location.Contains("") Then
-            AddListItem(singleGameData, ArchivedEntries, Form1.lvArchived)
+            AddListItem(singleGameData, ArchivedEntries, My.Forms.fMain.r_alvDetected)
         End If
     End Sub
 
@@ -449,33 +449,33 @@ Module PageListing
         Dim subFolder As String = singleGameData.Name.Substring(startIndex, endIndex - startIndex)
 
         singleGameData.Location = gdir & "\" & subFolder & "\" & singleGameData.Location
-        AddListItem(singleGameData, ArchivedEntries, Form1.lvArchived)
+        AddListItem(singleGameData, ArchivedEntries, My.Forms.fMain.r_alvDetected)
     End Sub
 
     ''' <summary>
     ''' Callers must make sure Name is not already a key in target. The row is added to the ListView
     ''' first, and Dictionary.Add throws on a duplicate key.
     ''' </summary>
-    Friend Sub AddListItem(ByVal singleGameData As PageEntry, ByVal target As Dictionary(Of String, PageEntry), ByVal listView As ContextMenuListView)
+    Friend Sub AddListItem(ByVal singleGameData As PageEntry, ByVal target As Dictionary(Of String, PageEntry), ByVal listView As CustomListView)
         Dim listItem As New ListViewItem(singleGameData.Name)
 
         ' Subitems appear only for enabled columns, so their positions shift with the settings.
         ' The ListView columns must follow the same flags in the same order.
-        If WindowSettings.ShowColumnCd Then listItem.SubItems.Add(singleGameData.Location)
-        If WindowSettings.ShowColumnCi Then listItem.SubItems.Add(singleGameData.Revision)
-        If WindowSettings.ShowColumnCo Then listItem.SubItems.Add(singleGameData.Summary)
-        If WindowSettings.ShowColumnCp Then listItem.SubItems.Add(singleGameData.Warning)
+        If AppSettings.ShowSecondColumn Then listItem.SubItems.Add(singleGameData.Location)
+        If AppSettings.ShowThirdColumn Then listItem.SubItems.Add(singleGameData.Revision)
+        If AppSettings.ShowFourthColumn Then listItem.SubItems.Add(singleGameData.Summary)
+        If AppSettings.ShowFifthColumn Then listItem.SubItems.Add(singleGameData.Warning)
 
         ' Colour marks a warning only when the Warning column is hidden. Otherwise the text itself
         ' shows it.
-        If singleGameData.Warning <> String.Empty AndAlso Not WindowSettings.ShowColumnCp Then
+        If singleGameData.Warning <> String.Empty AndAlso Not AppSettings.ShowFifthColumn Then
             listItem.ForeColor = Color.FromName("")
         End If
 
         ' This is a reference comparison. Only project entries get a check box state, read from
         ' the INI by Name and defaulting to checked.
         If target Is ProjectEntries Then
-            listItem.Checked = AppState.IniFile.ReadBoolean("", singleGameData.Name, True)
+            listItem.Checked = AppState.CheckStates.ReadBoolean("", singleGameData.Name, True)
         End If
 
         listView.Items.Add(listItem)

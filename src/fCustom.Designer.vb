@@ -37,7 +37,7 @@ Partial Class fCustom
         '
         Me.btnClearAll.Enabled = False
         Me.btnClearAll.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnClearAll.Image = Images.ClearAllImage
+        Me.btnClearAll.Image = My.Resources.ImgClearAll
         Me.btnClearAll.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnClearAll.Location = New System.Drawing.Point(161, 257)
         Me.btnClearAll.Name = "btnClearAll"
@@ -52,7 +52,7 @@ Partial Class fCustom
         '
         Me.btnRemove.Enabled = False
         Me.btnRemove.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnRemove.Image = Images.RemoveImage
+        Me.btnRemove.Image = My.Resources.ImgRemove
         Me.btnRemove.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnRemove.Location = New System.Drawing.Point(161, 213)
         Me.btnRemove.Name = "btnRemove"
@@ -67,7 +67,7 @@ Partial Class fCustom
         '
         Me.btnEdit.Enabled = False
         Me.btnEdit.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnEdit.Image = Images.EditImage
+        Me.btnEdit.Image = My.Resources.ImgEdit
         Me.btnEdit.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnEdit.Location = New System.Drawing.Point(12, 257)
         Me.btnEdit.Name = "btnEdit"
@@ -81,7 +81,7 @@ Partial Class fCustom
         'btnAdd
         '
         Me.btnAdd.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnAdd.Image = Images.AddImage
+        Me.btnAdd.Image = My.Resources.ImgAdd
         Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnAdd.Location = New System.Drawing.Point(12, 213)
         Me.btnAdd.Name = "btnAdd"
@@ -94,7 +94,7 @@ Partial Class fCustom
         '
         'alvCustom
         '
-        Me.alvCustom.BackgroundImage = Images.ListBackgroundImage
+        Me.alvCustom.BackgroundImage = My.Resources.ImgBackCivUnitUA
         Me.alvCustom.BackgroundImageTiled = True
         Me.alvCustom.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colCustom})
         Me.alvCustom.LabelWrap = False

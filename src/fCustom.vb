@@ -4,71 +4,71 @@ Option Infer Off
 Imports System.Windows.Forms
 
 Public Class fCustom
-    Dim LVSorter As New ColumnSorter
+    Dim LVSorter As New ListViewColumnSorter
 
     Private Sub fCustom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = Images.AppIcon
-        NativeWindow.MakeListViewThemed(alvCustom.Handle, "explorer", Nothing)
+        Me.Icon = My.Resources.GetAppIcon()
+        NativeWindow.SetWindowTheme(alvCustom.Handle, "explorer", Nothing)
         ' Set before the list is loaded, so sorting uses this sorter from the first item.
         alvCustom.ListViewItemSorter = LVSorter
-        Messages.LoadLanguage()
-        PathHelper.LoadIaPosition()
-        ItemLibrary.LoadListView()
-        Persistence.UpdatePrimaryStatus()
+        Localizer.LoadLanguage()
+        AppSettings.LoadSecondaryWindowPosition()
+        PageListing.LoadListView()
+        ListViewManager.UpdateLeftPanelState()
     End Sub
 
     Private Sub fCustom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        PathHelper.SaveIaPosition()
-        ItemLibrary.SaveListView()
+        AppSettings.SaveSecondaryWindowPosition()
+        PageListing.SaveListView()
         ' Cleared only after saving, or the save would see an empty list.
-        ItemLibrary.ListedEntries.Clear()
+        PageListing.ListedEntries.Clear()
         Me.Dispose()
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        AppState.CustomServerLoad = "Load"
-        AppContext.Forms.fCustomUserCreator.ShowDialog(Me)
+        AppState.AE_FeatureToEdit = "Add"
+        My.Forms.fCustom_AE.ShowDialog(Me)
     End Sub
 
     Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
-        AppState.CustomServerLoad = "Edit"
+        AppState.AE_FeatureToEdit = "Edit"
         ' Edit is enabled only while an item is selected, and the double-click handler checks
         ' first, so index 0 exists here.
         Dim lvComputer As ListViewItem = alvCustom.SelectedItems(0)
-        AppState.CustomServerName = lvComputer.Text
+        AppState.AEName1 = lvComputer.Text
         ' Entries are keyed by the item's text, so an item and its entry must keep the same name.
-        AppContext.Forms.fCustomUserCreator.editNameTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).ServerName
-        AppContext.Forms.fCustomUserCreator.editPathTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).ServerPath
+        My.Forms.fCustom_AE.txtEntry.Text = PageListing.ListedEntries(lvComputer.Text).Name
+        My.Forms.fCustom_AE.txtDataPath.Text = PageListing.ListedEntries(lvComputer.Text).Location
         ' Version and product text carry display prefixes; stripping them puts only the bare value
         ' in the edit boxes.
-        AppContext.Forms.fCustomUserCreator.editVersionTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).VersionText.Replace("Version: ", String.Empty)
-        AppContext.Forms.fCustomUserCreator.editProductTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).ProductText.Replace("Product ID: ", String.Empty)
-        AppContext.Forms.fCustomUserCreator.editFixedVersionTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).FixedVersion
-        AppContext.Forms.fCustomUserCreator.editFlagTextBox.Text = ItemLibrary.ListedEntries(lvComputer.Text).Flag
-        AppContext.Forms.fCustomUserCreator.ShowDialog(Me)
+        My.Forms.fCustom_AE.txtMaskInclude.Text = PageListing.ListedEntries(lvComputer.Text).Timestamp.Replace("Version: ", String.Empty)
+        My.Forms.fCustom_AE.txtMaskExclude.Text = PageListing.ListedEntries(lvComputer.Text).Source.Replace("Product ID: ", String.Empty)
+        My.Forms.fCustom_AE.txtRegPath.Text = PageListing.ListedEntries(lvComputer.Text).Summary
+        My.Forms.fCustom_AE.txtNote.Text = PageListing.ListedEntries(lvComputer.Text).Warning
+        My.Forms.fCustom_AE.ShowDialog(Me)
     End Sub
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
-        Dim msgRemove As Integer = MessageBox.Show(Messages.CustomSixthText, Messages.CustomSeventhText, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+        Dim msgRemove As Integer = MessageBox.Show(Localizer.CustomSixthText, Localizer.CustomSeventhText, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         If msgRemove = DialogResult.Yes Then
             If alvCustom.SelectedIndices.Count > 0 Then
                 Dim lviToRemove As ListViewItem = alvCustom.SelectedItems(0)
                 ' Drop the entry and the list item together so the list and the entries stay in
                 ' sync.
-                ItemLibrary.ListedEntries.Remove(lviToRemove.Text)
+                PageListing.ListedEntries.Remove(lviToRemove.Text)
                 alvCustom.Items.RemoveAt(alvCustom.SelectedIndices(0))
             End If
             ' Runs on Yes even when nothing was selected.
-            Persistence.UpdatePrimaryStatus()
+            ListViewManager.UpdateLeftPanelState()
         End If
     End Sub
 
     Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
-        Dim msgRemove As Integer = MessageBox.Show(Messages.CustomFifthText, Messages.CustomSeventhText, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+        Dim msgRemove As Integer = MessageBox.Show(Localizer.CustomFifthText, Localizer.CustomSeventhText, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         If msgRemove = DialogResult.Yes Then
-            ItemLibrary.ListedEntries.Clear()
+            PageListing.ListedEntries.Clear()
             alvCustom.Items.Clear()
-            Persistence.UpdatePrimaryStatus()
+            ListViewManager.UpdateLeftPanelState()
             btnRemove.Enabled = False
             btnEdit.Enabled = False
         End If

@@ -54,7 +54,7 @@ Partial Class fCustom_AE
         'btnBrowse
         '
         Me.btnBrowse.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnBrowse.Image = Images.folder_explore
+        Me.btnBrowse.Image = My.Resources.ImgOpenFolder
         Me.btnBrowse.Location = New System.Drawing.Point(255, 72)
         Me.btnBrowse.Name = "btnBrowse"
         Me.btnBrowse.Size = New System.Drawing.Size(23, 23)
@@ -65,7 +65,7 @@ Partial Class fCustom_AE
         'btnClear
         '
         Me.btnClear.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnClear.Image = Images.clean
+        Me.btnClear.Image = My.Resources.ImgClean
         Me.btnClear.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnClear.Location = New System.Drawing.Point(157, 254)
         Me.btnClear.Name = "btnClear"
@@ -170,7 +170,7 @@ Partial Class fCustom_AE
         'btnAE
         '
         Me.btnAE.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnAE.Image = Images.check
+        Me.btnAE.Image = My.Resources.ImgAccept
         Me.btnAE.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnAE.Location = New System.Drawing.Point(9, 254)
         Me.btnAE.Name = "btnAE"
@@ -188,7 +188,7 @@ Partial Class fCustom_AE
         'btnHelp
         '
         Me.btnHelp.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnHelp.Image = Images.help
+        Me.btnHelp.Image = My.Resources.ImgHelp
         Me.btnHelp.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnHelp.Location = New System.Drawing.Point(9, 298)
         Me.btnHelp.Name = "btnHelp"

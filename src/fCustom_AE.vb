@@ -1,12 +1,14 @@
 Partial Public Class fCustom_AE
 
+    Private Const AE_Help As String = "http://www.backup-tool.example/backup_manager.htm"
+
     Private Sub fCustom_AE_Load(sender As Object, e As System.EventArgs) Handles Me.Load
-        Me.Icon = Images.gear_key
-        Messages.HoverButton_Load() : PathHelper.LoadIbPosition()
+        Me.Icon = My.Resources.GetAppIcon()
+        Localizer.LoadLanguage() : AppSettings.LoadPrimaryWindowPosition()
     End Sub
 
     Private Sub fCustom_AE_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        PathHelper.SaveIbPosition()
+        AppSettings.SavePrimaryWindowPosition()
         Me.Dispose()
     End Sub
 
@@ -14,27 +16,27 @@ Partial Public Class fCustom_AE
     Private Sub txtEntry_TextChanged(sender As Object, e As EventArgs) Handles txtEntry.TextChanged
         ' Assigning Text moves the caret to the start, so the position is saved and restored.
         Dim intPosition As Int32 = txtEntry.SelectionStart
-        Me.txtEntry.Text = ArchiveChecker.EnsureValidCharacters(txtEntry.Text)
+        Me.txtEntry.Text = ArchiveChecker.ToSafeFileName(txtEntry.Text)
         txtEntry.SelectionStart = intPosition
     End Sub
 
     Private Sub txtDataPath_GotFocus(sender As Object, e As EventArgs) Handles txtDataPath.GotFocus
-        If txtDataPath.Text = Messages.DefaultPathText Then txtDataPath.Text = String.Empty
+        If txtDataPath.Text = Localizer.DefaultPathText Then txtDataPath.Text = String.Empty
     End Sub
 
     Private Sub txtDataPath_LostFocus(sender As Object, e As EventArgs) Handles txtDataPath.LostFocus
-        If txtDataPath.Text.Trim = String.Empty Then txtDataPath.Text = Messages.DefaultPathText
+        If txtDataPath.Text.Trim = String.Empty Then txtDataPath.Text = Localizer.DefaultPathText
         ' Reformatting runs only when TextChanged marked the path valid.
-        If txtDataPath.ForeColor = Color.Black Then txtDataPath.Text = ArchiveChecker.JustChangedDirectoryFormat(txtDataPath.Text)
+        If txtDataPath.ForeColor = Color.Black Then txtDataPath.Text = ArchiveChecker.NormalizePath(txtDataPath.Text)
     End Sub
 
     Private Sub txtDataPath_TextChanged(sender As Object, e As EventArgs) Handles txtDataPath.TextChanged
-        If ArchiveChecker.ValidDataPath(txtDataPath.Text) Then
+        If ArchiveChecker.IsValidPath(txtDataPath.Text) Then
             txtDataPath.ForeColor = Color.Black
-            pctDLV.Image = Images.tick
+            pctDLV.Image = My.Resources.GetValidImage()
         Else
             txtDataPath.ForeColor = Color.Red
-            pctDLV.Image = Images.cross
+            pctDLV.Image = My.Resources.GetInvalidImage()
         End If
     End Sub
 
@@ -51,20 +53,20 @@ Partial Public Class fCustom_AE
         ' Data path and note are not trimmed.
         txtEntry.Text = txtEntry.Text.Trim : txtMaskInclude.Text = txtMaskInclude.Text.Trim : txtMaskExclude.Text = txtMaskExclude.Text.Trim : txtRegPath.Text = txtRegPath.Text.Trim
         If txtEntry.Text = String.Empty Then
-            MessageBox.Show(Messages.IgnoreFirstText, Messages.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            MessageBox.Show(Localizer.IgnoreFirstText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
         ElseIf txtDataPath.ForeColor = Color.Red Then
-            MessageBox.Show(Messages.IgnoreSecondText, Messages.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            MessageBox.Show(Localizer.IgnoreSecondText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Else
             Select Case AppState.AE_FeatureToEdit
                 Case "Add"
 
-                    If ItemLibrary.ListedEntries.ContainsKey(txtEntry.Text) Then
-                        MessageBox.Show(Messages.CustomEighthText & Chr(34) & txtEntry.Text & Chr(34) & Messages.CustomNinthText, Messages.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                    If PageListing.ListedEntries.ContainsKey(txtEntry.Text) Then
+                        MessageBox.Show(Localizer.CustomEighthText & Chr(34) & txtEntry.Text & Chr(34) & Localizer.CustomNinthText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     Else
 
-                        Dim pAddEntry As New ItemLibrary.BackupJob
+                        Dim pAddEntry As New PageListing.PageEntry
                         pAddEntry = Create_Entry(pAddEntry)
-                        AppContext.fMain.tabMain.lstAE.Items.Add(txtEntry.Text) : Persistence.UpdatePrimaryStatus()
+                        My.Forms.fCustom.alvCustom.Items.Add(txtEntry.Text) : ListViewManager.UpdateLeftPanelState()
                         Me.Dispose()
 
                     End If
@@ -76,26 +78,26 @@ Partial Public Class fCustom_AE
                     If AppState.AEName1 = txtEntry.Text Then
 
 
-                        ItemLibrary.ListedEntries.Remove(txtEntry.Text)
-                        Dim pAddEntry As New ItemLibrary.BackupJob
+                        PageListing.ListedEntries.Remove(txtEntry.Text)
+                        Dim pAddEntry As New PageListing.PageEntry
                         pAddEntry = Create_Entry(pAddEntry)
-                        Persistence.UpdatePrimaryStatus()
+                        ListViewManager.UpdateLeftPanelState()
                         Me.Dispose()
 
-                    Else : If ItemLibrary.ListedEntries.ContainsKey(txtEntry.Text) Then
-                            MessageBox.Show(Messages.CustomEighthText & Chr(34) & txtEntry.Text & Chr(34) & Messages.CustomNinthText, Messages.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                    Else : If PageListing.ListedEntries.ContainsKey(txtEntry.Text) Then
+                            MessageBox.Show(Localizer.CustomEighthText & Chr(34) & txtEntry.Text & Chr(34) & Localizer.CustomNinthText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                         Else
 
                             ' The old key goes before the new one is added. The list row is
                             ' replaced through the first selected index, so an item must be
-                            ' selected in lstAE. The renamed entry is appended at the end.
-                            ItemLibrary.ListedEntries.Remove(AppState.AEName1)
-                            Dim pAddEntry As New ItemLibrary.BackupJob
+                            ' selected in alvCustom. The renamed entry is appended at the end.
+                            PageListing.ListedEntries.Remove(AppState.AEName1)
+                            Dim pAddEntry As New PageListing.PageEntry
                             pAddEntry = Create_Entry(pAddEntry)
 
-                            AppContext.fMain.tabMain.lstAE.Items.RemoveAt(AppContext.fMain.tabMain.lstAE.SelectedIndices(0))
-                            AppContext.fMain.tabMain.lstAE.Items.Add(txtEntry.Text)
-                            Persistence.UpdatePrimaryStatus()
+                            My.Forms.fCustom.alvCustom.Items.RemoveAt(My.Forms.fCustom.alvCustom.SelectedIndices(0))
+                            My.Forms.fCustom.alvCustom.Items.Add(txtEntry.Text)
+                            ListViewManager.UpdateLeftPanelState()
                             Me.Dispose()
 
                         End If
@@ -108,7 +110,7 @@ Partial Public Class fCustom_AE
 
 #Region "btnClear.Click"
     Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
-        txtEntry.Clear() : txtDataPath.Text = Messages.DefaultPathText : txtMaskInclude.Clear() : txtMaskExclude.Clear() : txtRegPath.Clear() : txtNote.Clear()
+        txtEntry.Clear() : txtDataPath.Text = Localizer.DefaultPathText : txtMaskInclude.Clear() : txtMaskExclude.Clear() : txtRegPath.Clear() : txtNote.Clear()
     End Sub
 #End Region
 
@@ -122,11 +124,11 @@ Partial Public Class fCustom_AE
     ''' Fills the passed job and also registers it in ListedEntries under the current name. Callers
     ''' must first remove any entry that already holds that key.
     ''' </summary>
-    Private Function Create_Entry(pAddEntry As ItemLibrary.BackupJob) As ItemLibrary.BackupJob
+    Private Function Create_Entry(pAddEntry As PageListing.PageEntry) As PageListing.PageEntry
         ' Include mask goes into Timestamp, exclude mask into Source, registry path into Summary
         ' and note into Warning. Code that reads a BackupJob must use the same mapping.
         pAddEntry.Name = txtEntry.Text : pAddEntry.Location = txtDataPath.Text : pAddEntry.Timestamp = txtMaskInclude.Text : pAddEntry.Source = txtMaskExclude.Text : pAddEntry.Summary = txtRegPath.Text : pAddEntry.Warning = txtNote.Text
-        ItemLibrary.ListedEntries.Add(txtEntry.Text, pAddEntry)
+        PageListing.ListedEntries.Add(txtEntry.Text, pAddEntry)
         Return pAddEntry
     End Function
 

@@ -46,7 +46,7 @@ Partial Class fErrorLog
         'btnDelete
         '
         Me.btnDelete.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnDelete.Image = CType(IconLibrary.GetTrashCanOpen16(), System.Drawing.Image)
+        Me.btnDelete.Image = CType(My.Resources.ImgTrashCanOpen, System.Drawing.Image)
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnDelete.Location = New System.Drawing.Point(172, 298)
         Me.btnDelete.Name = "btnDelete"
@@ -60,7 +60,7 @@ Partial Class fErrorLog
         'btnSend
         '
         Me.btnSend.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnSend.Image = CType(IconLibrary.GetEmail16(), System.Drawing.Image)
+        Me.btnSend.Image = CType(My.Resources.ImgEmail, System.Drawing.Image)
         Me.btnSend.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnSend.Location = New System.Drawing.Point(12, 298)
         Me.btnSend.Name = "btnSend"

@@ -7,21 +7,21 @@ Public Class fErrorLog
     Dim lImportent As Boolean
     Dim sImportentMessage As String
 
-    Private Sub fErrorLog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Icon = IconLibrary.GetApplicationIcon()
-        WindowSettings.LoadIcLayout()
+    Private Sub fErrorLog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Icon = My.Resources.GetAppIcon()
+        AppSettings.LoadThirdWindowLayout()
         Localizer.LoadLanguage()
         If AppState.ErrorLogSent Then
             btnSend.Enabled = False
         End If
     End Sub
 
-    Private Sub fErrorLog_Shown(sender As Object, e As EventArgs)
+    Private Sub fErrorLog_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Call showErrorLog()
     End Sub
 
-    Private Sub fErrorLog_FormClosing(sender As Object, e As FormClosingEventArgs)
-        WindowSettings.SaveIcLayout()
+    Private Sub fErrorLog_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        AppSettings.SaveThirdWindowLayout()
         Me.Dispose()
     End Sub
 

@@ -28,105 +28,105 @@ Partial Class fIgnore
         Me.btnCurrentSelectNone = New System.Windows.Forms.Button()
         Me.btnIgnoredSelectNone = New System.Windows.Forms.Button()
         Me.btnIgnoredSelectAll = New System.Windows.Forms.Button()
-        Me.alvIgnored = New ContextMenuListView()
+        Me.alvIgnored = New CustomListView()
         Me.colIgnored = New System.Windows.Forms.ColumnHeader()
-        Me.alvCurrent = New ContextMenuListView()
+        Me.alvCurrent = New CustomListView()
         Me.colCurrent = New System.Windows.Forms.ColumnHeader()
         Me.SuspendLayout()
         '
         'btnAddIgnore
         '
-        Me.btnAddIgnore.Font = New System.Drawing.Font(StringTable.GetValue(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnAddIgnore.Image = IconLibrary.Forward
+        Me.btnAddIgnore.Font = New System.Drawing.Font(StringResources.LookupString(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnAddIgnore.Image = My.Resources.ImgForward
         Me.btnAddIgnore.Location = New System.Drawing.Point(246, 246)
-        Me.btnAddIgnore.Name = StringTable.GetValue(-2049133751)
+        Me.btnAddIgnore.Name = StringResources.LookupString(-2049133751)
         Me.btnAddIgnore.Size = New System.Drawing.Size(111, 41)
         Me.btnAddIgnore.TabIndex = 4
         Me.btnAddIgnore.TabStop = False
-        Me.btnAddIgnore.Text = StringTable.GetValue(-2049133700)
+        Me.btnAddIgnore.Text = StringResources.LookupString(-2049133700)
         Me.btnAddIgnore.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnAddIgnore.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnAddIgnore.UseVisualStyleBackColor = True
         '
         'btnRemoveIgnore
         '
-        Me.btnRemoveIgnore.Font = New System.Drawing.Font(StringTable.GetValue(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnRemoveIgnore.Image = IconLibrary.Rewind
+        Me.btnRemoveIgnore.Font = New System.Drawing.Font(StringResources.LookupString(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnRemoveIgnore.Image = My.Resources.ImgRewind
         Me.btnRemoveIgnore.Location = New System.Drawing.Point(364, 246)
-        Me.btnRemoveIgnore.Name = StringTable.GetValue(-2049133717)
+        Me.btnRemoveIgnore.Name = StringResources.LookupString(-2049133717)
         Me.btnRemoveIgnore.Size = New System.Drawing.Size(111, 41)
         Me.btnRemoveIgnore.TabIndex = 5
         Me.btnRemoveIgnore.TabStop = False
-        Me.btnRemoveIgnore.Text = StringTable.GetValue(-2049133700)
+        Me.btnRemoveIgnore.Text = StringResources.LookupString(-2049133700)
         Me.btnRemoveIgnore.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnRemoveIgnore.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnRemoveIgnore.UseVisualStyleBackColor = True
         '
         'btnCurrentSelectAll
         '
-        Me.btnCurrentSelectAll.Font = New System.Drawing.Font(StringTable.GetValue(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnCurrentSelectAll.Image = IconLibrary.Alphabetical
+        Me.btnCurrentSelectAll.Font = New System.Drawing.Font(StringResources.LookupString(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCurrentSelectAll.Image = My.Resources.ImgSelectAll
         Me.btnCurrentSelectAll.Location = New System.Drawing.Point(12, 246)
-        Me.btnCurrentSelectAll.Name = StringTable.GetValue(-2049133667)
+        Me.btnCurrentSelectAll.Name = StringResources.LookupString(-2049133667)
         Me.btnCurrentSelectAll.Size = New System.Drawing.Size(111, 41)
         Me.btnCurrentSelectAll.TabIndex = 2
         Me.btnCurrentSelectAll.TabStop = False
-        Me.btnCurrentSelectAll.Text = StringTable.GetValue(-2049133637)
+        Me.btnCurrentSelectAll.Text = StringResources.LookupString(-2049133637)
         Me.btnCurrentSelectAll.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnCurrentSelectAll.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnCurrentSelectAll.UseVisualStyleBackColor = True
         '
         'btnCurrentSelectNone
         '
-        Me.btnCurrentSelectNone.Font = New System.Drawing.Font(StringTable.GetValue(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnCurrentSelectNone.Image = IconLibrary.Minus
+        Me.btnCurrentSelectNone.Font = New System.Drawing.Font(StringResources.LookupString(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCurrentSelectNone.Image = My.Resources.ImgMinus
         Me.btnCurrentSelectNone.Location = New System.Drawing.Point(129, 246)
-        Me.btnCurrentSelectNone.Name = StringTable.GetValue(-2049133656)
+        Me.btnCurrentSelectNone.Name = StringResources.LookupString(-2049133656)
         Me.btnCurrentSelectNone.Size = New System.Drawing.Size(111, 41)
         Me.btnCurrentSelectNone.TabIndex = 3
         Me.btnCurrentSelectNone.TabStop = False
-        Me.btnCurrentSelectNone.Text = StringTable.GetValue(-2049133625)
+        Me.btnCurrentSelectNone.Text = StringResources.LookupString(-2049133625)
         Me.btnCurrentSelectNone.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnCurrentSelectNone.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnCurrentSelectNone.UseVisualStyleBackColor = True
         '
         'btnIgnoredSelectNone
         '
-        Me.btnIgnoredSelectNone.Font = New System.Drawing.Font(StringTable.GetValue(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnIgnoredSelectNone.Image = IconLibrary.Minus
+        Me.btnIgnoredSelectNone.Font = New System.Drawing.Font(StringResources.LookupString(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnIgnoredSelectNone.Image = My.Resources.ImgMinus
         Me.btnIgnoredSelectNone.Location = New System.Drawing.Point(481, 246)
-        Me.btnIgnoredSelectNone.Name = StringTable.GetValue(-2049133579)
+        Me.btnIgnoredSelectNone.Name = StringResources.LookupString(-2049133579)
         Me.btnIgnoredSelectNone.Size = New System.Drawing.Size(111, 41)
         Me.btnIgnoredSelectNone.TabIndex = 6
         Me.btnIgnoredSelectNone.TabStop = False
-        Me.btnIgnoredSelectNone.Text = StringTable.GetValue(-2049133625)
+        Me.btnIgnoredSelectNone.Text = StringResources.LookupString(-2049133625)
         Me.btnIgnoredSelectNone.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnIgnoredSelectNone.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnIgnoredSelectNone.UseVisualStyleBackColor = True
         '
         'btnIgnoredSelectAll
         '
-        Me.btnIgnoredSelectAll.Font = New System.Drawing.Font(StringTable.GetValue(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnIgnoredSelectAll.Image = IconLibrary.Alphabetical
+        Me.btnIgnoredSelectAll.Font = New System.Drawing.Font(StringResources.LookupString(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnIgnoredSelectAll.Image = My.Resources.ImgSelectAll
         Me.btnIgnoredSelectAll.Location = New System.Drawing.Point(598, 246)
-        Me.btnIgnoredSelectAll.Name = StringTable.GetValue(-2049134576)
+        Me.btnIgnoredSelectAll.Name = StringResources.LookupString(-2049134576)
         Me.btnIgnoredSelectAll.Size = New System.Drawing.Size(111, 41)
         Me.btnIgnoredSelectAll.TabIndex = 7
         Me.btnIgnoredSelectAll.TabStop = False
-        Me.btnIgnoredSelectAll.Text = StringTable.GetValue(-2049133637)
+        Me.btnIgnoredSelectAll.Text = StringResources.LookupString(-2049133637)
         Me.btnIgnoredSelectAll.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnIgnoredSelectAll.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnIgnoredSelectAll.UseVisualStyleBackColor = True
         '
         'alvIgnored
         '
-        Me.alvIgnored.BackgroundImage = IconLibrary.TableBackground
+        Me.alvIgnored.BackgroundImage = My.Resources.ImgBackCivUnitUA
         Me.alvIgnored.BackgroundImageTiled = True
         Me.alvIgnored.CheckBoxes = True
         Me.alvIgnored.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colIgnored})
         Me.alvIgnored.LabelWrap = False
         Me.alvIgnored.Location = New System.Drawing.Point(364, 12)
-        Me.alvIgnored.Name = StringTable.GetValue(-2049134578)
+        Me.alvIgnored.Name = StringResources.LookupString(-2049134578)
         Me.alvIgnored.ShowGroups = False
         Me.alvIgnored.Size = New System.Drawing.Size(345, 228)
         Me.alvIgnored.Sorting = System.Windows.Forms.SortOrder.Ascending
@@ -136,18 +136,18 @@ Partial Class fIgnore
         '
         'colIgnored
         '
-        Me.colIgnored.Text = StringTable.GetValue(-2049134529)
+        Me.colIgnored.Text = StringResources.LookupString(-2049134529)
         Me.colIgnored.Width = 341
         '
         'alvCurrent
         '
-        Me.alvCurrent.BackgroundImage = IconLibrary.TableBackground
+        Me.alvCurrent.BackgroundImage = My.Resources.ImgBackCivUnitUA
         Me.alvCurrent.BackgroundImageTiled = True
         Me.alvCurrent.CheckBoxes = True
         Me.alvCurrent.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colCurrent})
         Me.alvCurrent.LabelWrap = False
         Me.alvCurrent.Location = New System.Drawing.Point(12, 12)
-        Me.alvCurrent.Name = StringTable.GetValue(-2049134511)
+        Me.alvCurrent.Name = StringResources.LookupString(-2049134511)
         Me.alvCurrent.ShowGroups = False
         Me.alvCurrent.Size = New System.Drawing.Size(345, 228)
         Me.alvCurrent.Sorting = System.Windows.Forms.SortOrder.Ascending
@@ -157,7 +157,7 @@ Partial Class fIgnore
         '
         'colCurrent
         '
-        Me.colCurrent.Text = StringTable.GetValue(-2049134522)
+        Me.colCurrent.Text = StringResources.LookupString(-2049134522)
         Me.colCurrent.Width = 341
         '
         'fIgnore
@@ -173,13 +173,13 @@ Partial Class fIgnore
         Me.Controls.Add(Me.btnCurrentSelectAll)
         Me.Controls.Add(Me.btnRemoveIgnore)
         Me.Controls.Add(Me.btnAddIgnore)
-        Me.Font = New System.Drawing.Font(StringTable.GetValue(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Font = New System.Drawing.Font(StringResources.LookupString(-2049132960), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = StringTable.GetValue(-2049134472)
+        Me.Name = StringResources.LookupString(-2049134472)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = StringTable.GetValue(-2049134486)
+        Me.Text = StringResources.LookupString(-2049134486)
         Me.ResumeLayout(False)
 
     End Sub
@@ -189,8 +189,8 @@ Partial Class fIgnore
     Friend WithEvents btnCurrentSelectNone As System.Windows.Forms.Button
     Friend WithEvents btnIgnoredSelectNone As System.Windows.Forms.Button
     Friend WithEvents btnIgnoredSelectAll As System.Windows.Forms.Button
-    Friend WithEvents alvCurrent As ContextMenuListView
-    Friend WithEvents alvIgnored As ContextMenuListView
+    Friend WithEvents alvCurrent As CustomListView
+    Friend WithEvents alvIgnored As CustomListView
     Friend WithEvents colCurrent As System.Windows.Forms.ColumnHeader
     Friend WithEvents colIgnored As System.Windows.Forms.ColumnHeader
 End Class

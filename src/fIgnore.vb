@@ -12,9 +12,9 @@ Public Class fIgnore
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Icon = IconLibrary.Icon
-        NativeWindow.SetWindowTheme(alvCurrent.Handle, StringTable.GetValue(-2049132756), Nothing)
-        NativeWindow.SetWindowTheme(alvIgnored.Handle, StringTable.GetValue(-2049132756), Nothing)
+        Me.Icon = My.Resources.GetAppIcon()
+        NativeWindow.SetWindowTheme(alvCurrent.Handle, StringResources.LookupString(-2049132756), Nothing)
+        NativeWindow.SetWindowTheme(alvIgnored.Handle, StringResources.LookupString(-2049132756), Nothing)
 
         ' Each list has its own sorter, so sorting one never changes the column or direction of
         ' the other.
@@ -22,21 +22,21 @@ Public Class fIgnore
         alvIgnored.ListViewItemSorter = oIgnore
 
         Localizer.LoadLanguage()
-        WindowSettings.LoadIdPosition()
+        AppSettings.LoadFourthWindowPosition()
 
         ' The ignored list is filled first so the loop below can leave out names that are already
         ' ignored.
-        For Each sSearchName As String In ListFileStorage.CachedLines
+        For Each sSearchName As String In LogFile._lines
             alvIgnored.Items.Add(sSearchName)
         Next
 
-        For Each oModMod As ListViewItem In FormHost.Forms.frmMain.lvProjects.Items
-            If Not ListViewPopulator.ContainsItem(alvIgnored, oModMod.Text) Then
+        For Each oModMod As ListViewItem In My.Forms.fMain.b_alvDetected.Items
+            If Not ListViewManager.HasItemText(alvIgnored, oModMod.Text) Then
                 alvCurrent.Items.Add(oModMod.Text)
             End If
         Next
 
-        ListViewPopulator.RefreshListStates()
+        ListViewManager.UpdateAllPanelStates()
 
         alvCurrent.Select()
 
@@ -44,21 +44,21 @@ Public Class fIgnore
 
     Private Sub Form_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        WindowSettings.SaveIdPosition()
-        ListFileStorage.ExportListItems()
-        ListFileStorage.LoadLines()
+        AppSettings.SaveFourthWindowPosition()
+        LogFile.ExportLogToFile()
+        LogFile.LoadLogFile()
 
         ' Each ignored name is removed from the main window's list only if that list still shows
         ' it.
         For Each oNuke As ListViewItem In alvIgnored.Items
 
-            If ListViewPopulator.ContainsItem(FormHost.Forms.frmMain.lvProjects, oNuke.Text) Then
+            If ListViewManager.HasItemText(My.Forms.fMain.b_alvDetected, oNuke.Text) Then
 
                 ' This loop variable hides the field of the same name for the rest of the loop, so
                 ' the ignored list's sorter is not touched here.
-                For Each oIgnore As ListViewItem In FormHost.Forms.frmMain.lvProjects.Items
+                For Each oIgnore As ListViewItem In My.Forms.fMain.b_alvDetected.Items
                     If oIgnore.Text = oNuke.Text Then
-                        FormHost.Forms.frmMain.lvProjects.Items.Remove(oIgnore)
+                        My.Forms.fMain.b_alvDetected.Items.Remove(oIgnore)
                         ' Removed by text, so this collection stays in step with the main window's
                         ' list.
                         PageListing.ProjectEntries.Remove(oIgnore.Text)
@@ -72,7 +72,7 @@ Public Class fIgnore
             End If
         Next
 
-        ListFileStorage.UpdateStatusLabel()
+        LogFile.UpdateStatusLabel()
         Me.Dispose()
     End Sub
 
@@ -84,7 +84,7 @@ Public Class fIgnore
             alvCurrent.Items.Remove(oNukeItem)
         Next
 
-        ListViewPopulator.RefreshListStates()
+        ListViewManager.UpdateAllPanelStates()
         alvCurrent.Select()
     End Sub
 
@@ -96,7 +96,7 @@ Public Class fIgnore
             alvIgnored.Items.Remove(oNukeItem)
         Next
 
-        ListViewPopulator.RefreshListStates()
+        ListViewManager.UpdateAllPanelStates()
         alvIgnored.Select()
     End Sub
 

@@ -1,69 +1,34 @@
 Partial Class fMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents _backupDetectedList As ContextMenuListView
-    Friend WithEvents _restoreDetectedList As ContextMenuListView
-    Friend WithEvents _backupDetectedMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _backupOpenDataPathItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _backupMenuSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _backupIgnoreItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _browseButton As System.Windows.Forms.Button
-    Friend WithEvents _backupNameItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _noteToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents _columnsMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _dataPathItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _maskItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _registryPathItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _noteItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _restoreDetectedMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _restoreNameItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _restoreOpenDataPathItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _restoreMenuSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _restoreOpenArchiveItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _restoreDeleteArchiveItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _restoreConfirmDeleteItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _programVersionLabel As System.Windows.Forms.Label
-    Friend WithEvents _programLabel As System.Windows.Forms.Label
-    Friend WithEvents _databaseLabel As System.Windows.Forms.Label
-    Friend WithEvents _databaseVersionLabel As System.Windows.Forms.Label
-    Friend WithEvents _updateWorker As System.ComponentModel.BackgroundWorker
-    Friend WithEvents _startupGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents _autoUpdateCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents _quickAccessPanel As System.Windows.Forms.Panel
-    Friend WithEvents _supportedEntriesButton As System.Windows.Forms.Button
-    Friend WithEvents _errorLogButton As System.Windows.Forms.Button
-    Friend WithEvents _customButton As System.Windows.Forms.Button
-    Friend WithEvents _ignoreButton As System.Windows.Forms.Button
-    Friend WithEvents _updateButton As System.Windows.Forms.Button
-    Friend WithEvents _overridesButton As System.Windows.Forms.Button
 
-    Private Sub OnMainFormLoad(sender As Object, e As EventArgs)
-        Me.Icon = IconLibrary.GetAppIcon()
+    Private Sub OnMainFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Icon = My.Resources.GetAppIcon()
         Me.Text = System.Windows.Forms.Application.ProductName
-        NativeWindow.SetWindowTheme(_backupDetectedList.Handle, StringTable.GetString(-2049132756), Nothing)
-        NativeWindow.SetWindowTheme(_restoreDetectedList.Handle, StringTable.GetString(-2049132756), Nothing)
-        WindowSettings.LoadMainWindowSettings()
+        NativeWindow.SetWindowTheme(b_alvDetected.Handle, StringResources.LookupString(-2049132756), Nothing)
+        NativeWindow.SetWindowTheme(r_alvDetected.Handle, StringResources.LookupString(-2049132756), Nothing)
+        AppSettings.LoadMainWindowLayout()
         AppState.Initialize()
-        ListFileStorage.LoadLines()
+        LogFile.LoadLogFile()
         ' Sorter and columns are set up inside BeginUpdate/EndUpdate, before loading, so items are
         ' sorted as they are added and the list redraws once.
-        _backupDetectedList.BeginUpdate()
-        _backupDetectedList.ListViewItemSorter = ListViewPopulator.PrimaryItemSorter
-        ListViewPopulator.BuildPrimaryColumns()
+        b_alvDetected.BeginUpdate()
+        b_alvDetected.ListViewItemSorter = AppState.LeftSorter
+        ListViewManager.ConfigureLeftColumns()
         PageListing.LoadSavedState()
-        ListViewPopulator.SizePrimaryColumns()
-        _backupDetectedList.EndUpdate()
-        ListFileStorage.UpdateStatusLabel()
-        _restoreDetectedList.BeginUpdate()
-        _restoreDetectedList.ListViewItemSorter = ListViewPopulator.SecondaryItemSorter
-        ListViewPopulator.BuildSecondaryColumns()
+        ListViewManager.LoadLeftColumnWidths()
+        b_alvDetected.EndUpdate()
+        LogFile.UpdateStatusLabel()
+        r_alvDetected.BeginUpdate()
+        r_alvDetected.ListViewItemSorter = AppState.RightSorter
+        ListViewManager.ConfigureRightColumns()
         PageListing.ScanArchives()
-        ListViewPopulator.SizeSecondaryColumns()
-        _restoreDetectedList.EndUpdate()
+        ListViewManager.LoadRightColumnWidths()
+        r_alvDetected.EndUpdate()
         ' Uses the restore list count, so it must run after ScanArchives has filled that list.
-        GetTitleLabel.Text = Localizer.ItemCountPrefix & StringTable.GetString(-2049133190) & CStr(_restoreDetectedList.Items.Count)
-        WindowSettings.LoadStartupOption()
-        ArchiveChecker.Refresh()
+        r_lblDetected.Text = Localizer.ItemCountPrefix & StringResources.LookupString(-2049133190) & CStr(r_alvDetected.Items.Count)
+        AppSettings.LoadPreviewSetting()
+        ArchiveChecker.EnsureStorageDirectories()
         ' Both switches are needed to hide the window. Start-minimized alone still shows it in the
         ' taskbar.
         If AppLauncher._startMinimized AndAlso AppLauncher._silentMode Then
@@ -72,21 +37,21 @@ Partial Class fMain
         End If
         ' The startup dialog takes precedence. OnStartClick runs only when the dialog is off and
         ' the app was started minimized.
-        If WindowSettings.ShowStartupDialog Then
+        If AppSettings.PreviewEnabled Then
             StartScan(Me, Nothing)
         ElseIf AppLauncher._startMinimized Then
             OnStartClick(Me, Nothing)
         End If
     End Sub
 
-    Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
-        WindowSettings.SaveMainWindowSettings()
-        DataLoader.Shutdown()
-        If _backupWorker.IsBusy Then
-            _backupWorker.CancelAsync()
+    Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        AppSettings.SaveMainWindowLayout()
+        DataLoader.Reload()
+        If bwBackup.IsBusy Then
+            bwBackup.CancelAsync()
         End If
-        If _restoreWorker.IsBusy Then
-            _restoreWorker.CancelAsync()
+        If bwRestore.IsBusy Then
+            bwRestore.CancelAsync()
         End If
         ' Set after CancelAsync so work that polls this flag rather than CancellationPending also
         ' stops before the wait below.
@@ -94,7 +59,7 @@ Partial Class fMain
         ' Worker completion is marshalled to the UI thread, so IsBusy only turns False when
         ' messages are pumped here. Without DoEvents this loop would never end while a worker is
         ' running.
-        While _restoreWorker.IsBusy OrElse _backupWorker.IsBusy
+        While bwRestore.IsBusy OrElse bwBackup.IsBusy
             System.Windows.Forms.Application.DoEvents()
         End While
     End Sub
@@ -103,87 +68,87 @@ Partial Class fMain
     ''' All four panels are resized to the selected tab's client size so they fill it whichever one
     ''' is shown.
     ''' </summary>
-    Private Sub OnTabSelectedSizeChanged(sender As Object, e As EventArgs)
+    Private Sub OnTabSelectedSizeChanged(sender As Object, e As EventArgs) Handles tabMain.SizeChanged
         Dim tabHeight As Integer
-        Dim tabWidth As Integer = GetTabs.SelectedTab.Width
-        GetSidebar.Width = tabWidth
-        GetPreview.Width = tabWidth
-        GetNavigator.Width = tabWidth
-        GetExplorer.Width = tabWidth
-        tabHeight = GetTabs.SelectedTab.Height
-        GetSidebar.Height = tabHeight
-        GetPreview.Height = tabHeight
-        GetNavigator.Height = tabHeight
-        GetExplorer.Height = tabHeight
+        Dim tabWidth As Integer = tabMain.SelectedTab.Width
+        tabMain_Backup.Width = tabWidth
+        tabMain_Restore.Width = tabWidth
+        tabMain_Options.Width = tabWidth
+        tabMain_About.Width = tabWidth
+        tabHeight = tabMain.SelectedTab.Height
+        tabMain_Backup.Height = tabHeight
+        tabMain_Restore.Height = tabHeight
+        tabMain_Options.Height = tabHeight
+        tabMain_About.Height = tabHeight
     End Sub
 
-    Private Sub OnOpenFolderLinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OnOpenFolderLinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBackupPath.LinkClicked
         ' Starting a folder path opens it in the shell. The check avoids an exception for a
         ' missing or placeholder path.
-        If System.IO.Directory.Exists(GetPathBox.Text) Then
-            Process.Start(GetPathBox.Text)
+        If System.IO.Directory.Exists(txtBackupPath.Text) Then
+            Process.Start(txtBackupPath.Text)
         End If
     End Sub
 
-    Private Sub OnPathBoxEnter(sender As Object, e As EventArgs)
-        If GetPathBox.Text = Localizer.DefaultPathText Then
-            GetPathBox.Text = String.Empty
+    Private Sub OnPathBoxEnter(sender As Object, e As EventArgs) Handles txtBackupPath.Enter
+        If txtBackupPath.Text = Localizer.DefaultPathText Then
+            txtBackupPath.Text = String.Empty
         End If
     End Sub
 
-    Private Sub OnPathBoxLeave(sender As Object, e As EventArgs)
+    Private Sub OnPathBoxLeave(sender As Object, e As EventArgs) Handles txtBackupPath.Leave
         ' Puts the placeholder back when the box is left blank, undoing the clear done on Enter.
-        If GetPathBox.Text.Trim() = String.Empty Then
-            GetPathBox.Text = Localizer.DefaultPathText
+        If txtBackupPath.Text.Trim() = String.Empty Then
+            txtBackupPath.Text = Localizer.DefaultPathText
         End If
         ' Black text is set by the TextChanged handler only for a valid path, so only valid paths
         ' are normalized. Assigning Text raises TextChanged again.
-        If GetPathBox.ForeColor = System.Drawing.Color.Black Then
-            GetPathBox.Text = ArchiveChecker.NormalizePath(GetPathBox.Text)
+        If txtBackupPath.ForeColor = System.Drawing.Color.Black Then
+            txtBackupPath.Text = ArchiveChecker.NormalizePath(txtBackupPath.Text)
         End If
     End Sub
 
-    Private Sub OnPathBoxTextChanged(sender As Object, e As EventArgs)
-        If ArchiveChecker.IsValidPath(GetPathBox.Text) Then
-            GetHelpLink.LinkColor = System.Drawing.Color.FromName(StringTable.GetString(-2049138084))
-            GetPathBox.ForeColor = System.Drawing.Color.Black
-            GetLogo.Image = IconLibrary.GetValidImage()
-            GetCloseButton.Enabled = True
-            GetExitButton.Enabled = True
+    Private Sub OnPathBoxTextChanged(sender As Object, e As EventArgs) Handles txtBackupPath.TextChanged
+        If ArchiveChecker.IsValidPath(txtBackupPath.Text) Then
+            lnkBackupPath.LinkColor = System.Drawing.Color.FromName(StringResources.LookupString(-2049138084))
+            txtBackupPath.ForeColor = System.Drawing.Color.Black
+            pctSPV.Image = My.Resources.GetValidImage()
+            b_btnBackup.Enabled = True
+            r_btnRestore.Enabled = True
             ' The setting is saved only for valid paths, so an invalid entry leaves the last good
             ' folder stored.
-            AppState.Config.WriteValue(StringTable.GetString(-2049131909), StringTable.GetString(-2049138097), ArchiveChecker.NormalizePath(GetPathBox.Text))
+            AppState.Config.WriteString(StringResources.LookupString(45761546), StringResources.LookupString(45760647), ArchiveChecker.NormalizePath(txtBackupPath.Text))
         Else
-            GetHelpLink.LinkColor = System.Drawing.Color.Red
-            GetPathBox.ForeColor = System.Drawing.Color.Red
-            GetLogo.Image = IconLibrary.GetInvalidImage()
+            lnkBackupPath.LinkColor = System.Drawing.Color.Red
+            txtBackupPath.ForeColor = System.Drawing.Color.Red
+            pctSPV.Image = My.Resources.GetInvalidImage()
             ' Both buttons stay disabled while the path is invalid.
-            GetCloseButton.Enabled = False
-            GetExitButton.Enabled = False
+            b_btnBackup.Enabled = False
+            r_btnRestore.Enabled = False
         End If
     End Sub
 
-    Private Sub OnBrowseFolderClick(sender As Object, e As EventArgs) Handles _browseButton.Click
-        If System.IO.Directory.Exists(GetPathBox.Text) Then
-            GetBrowseDialog.SelectedPath = GetPathBox.Text
+    Private Sub OnBrowseFolderClick(sender As Object, e As EventArgs) Handles btnBrowse.Click
+        If System.IO.Directory.Exists(txtBackupPath.Text) Then
+            PathBrowse.SelectedPath = txtBackupPath.Text
         End If
         ' The dialog result is not checked. The existence test below decides instead, so
         ' cancelling leaves the preset or previous folder in place.
-        GetBrowseDialog.ShowDialog()
-        If System.IO.Directory.Exists(GetBrowseDialog.SelectedPath) Then
-            GetPathBox.Text = GetBrowseDialog.SelectedPath
+        PathBrowse.ShowDialog()
+        If System.IO.Directory.Exists(PathBrowse.SelectedPath) Then
+            txtBackupPath.Text = PathBrowse.SelectedPath
         End If
     End Sub
 
-    Private Sub OnOverridesButtonClick(sender As Object, e As EventArgs) Handles _overridesButton.Click
+    Private Sub OnOverridesButtonClick(sender As Object, e As EventArgs) Handles btnOverrides.Click
         fOverrides.ShowDialog(Me)
     End Sub
 
-    Private Sub OnIgnoreButtonClick(sender As Object, e As EventArgs) Handles _ignoreButton.Click
+    Private Sub OnIgnoreButtonClick(sender As Object, e As EventArgs) Handles btnIgnore.Click
         fIgnore.ShowDialog(Me)
     End Sub
 
-    Private Sub OnCustomButtonClick(sender As Object, e As EventArgs) Handles _customButton.Click
+    Private Sub OnCustomButtonClick(sender As Object, e As EventArgs) Handles btnCustom.Click
         fCustom.ShowDialog(Me)
     End Sub
 

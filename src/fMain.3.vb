@@ -8,92 +8,92 @@ Partial Public Class fMain
     ''' The error log dialog opens only when the log file exists under the startup folder. Otherwise
     ''' an information box is shown instead.
     ''' </summary>
-    Private Sub OpenErrorLog(sender As Object, e As EventArgs)
-        If IO.File.Exists(Application.StartupPath & StringTable.GetString(-2049134068)) Then
+    Private Sub OpenErrorLog(sender As Object, e As EventArgs) Handles btnErrorLog.Click
+        If IO.File.Exists(Application.StartupPath & StringResources.LookupString(-2049134068)) Then
             My.Forms.fErrorLog.ShowDialog(Me)
         Else
             MessageBox.Show(Localizer.SettingsToolTip, Localizer.ErrorLogToolTip, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
 
-    Private Sub StartScan(sender As Object, e As EventArgs)
+    Private Sub StartScan(sender As Object, e As EventArgs) Handles btnUpdate.Click
         ' Toolbar controls are disabled before the scan starts. RunWorkerAsync throws if the
         ' worker is still busy.
         MenuStateManager.DisableToolbarControls()
-        Me.GetScanWorker().RunWorkerAsync()
+        Me.bwUpdate.RunWorkerAsync()
     End Sub
 
-    Private Sub RefreshControlStates(sender As Object, e As EventArgs)
+    Private Sub RefreshControlStates(sender As Object, e As EventArgs) Handles btnSupportedEntries.Click
         ' The three buttons stay disabled while WriteReport runs, so navigation can't happen
         ' during the write.
-        Me.GetCloseButton().Enabled = False
-        Me.GetNextButton().Enabled = False
-        Me.GetCancelButton().Enabled = False
+        Me.b_btnBackup.Enabled = False
+        Me.b_btnRefresh.Enabled = False
+        Me.r_btnRestore.Enabled = False
 
         PageListing.WriteReport()
 
-        Me.GetCloseButton().Enabled = True
-        Me.GetNextButton().Enabled = True
-        Me.GetCancelButton().Enabled = True
+        Me.b_btnBackup.Enabled = True
+        Me.b_btnRefresh.Enabled = True
+        Me.r_btnRestore.Enabled = True
     End Sub
 
-    Private Sub OnViewIndexChanged(sender As Object, e As EventArgs)
+    Private Sub OnViewIndexChanged(sender As Object, e As EventArgs) Handles tabMain.SelectedIndexChanged
         ' Tab 0 focuses the project list and tab 1 the archive list. Any other tab leaves focus
         ' where it is.
-        Select Case Me.GetTabs().SelectedIndex
+        Select Case Me.tabMain.SelectedIndex
             Case 0
-                Me.GetFileListView().Select()
+                Me.b_alvDetected.Select()
             Case 1
-                Me.GetResultsListView().Select()
+                Me.r_alvDetected.Select()
         End Select
     End Sub
 
-    Friend Sub ReloadFirstList(sender As Object, e As EventArgs)
+    Friend Sub ReloadFirstList(sender As Object, e As EventArgs) Handles b_btnRefresh.Click
         ' The next button stays disabled for the whole reload. It is enabled again only at the
         ' end.
-        Me.GetNextButton().Enabled = False
-        Me.GetStatusLabel2().Text = Localizer.ItemNameLabel
+        Me.b_btnRefresh.Enabled = False
+        Me.b_lblDetected.Text = Localizer.ItemNameLabel
         ' DoEvents lets the status label repaint before the long reload. It also processes pending
         ' input, so other handlers can run at this point.
         Application.DoEvents()
 
         ' Column widths are saved before the columns are rebuilt and resized below.
-        ListViewPopulator.SavePrimaryColumnWidths()
+        ListViewManager.SaveLeftColumnWidths()
         DataLoader.Reload()
 
-        Me.GetFileListView().Items.Clear()
+        Me.b_alvDetected.Items.Clear()
         Application.DoEvents()
 
-        ListFileStorage.LoadLines()
+        LogFile.LoadLogFile()
         ' ProjectEntries is emptied before LoadSavedState refills it. Item text is the key used by
         ' the tooltip and context menu handlers.
         PageListing.ProjectEntries.Clear()
 
         ' BeginUpdate and EndUpdate suppress repainting while columns and items are rebuilt. They
         ' must stay paired.
-        Me.GetFileListView().BeginUpdate()
-        ListViewPopulator.BuildPrimaryColumns()
+        Me.b_alvDetected.BeginUpdate()
+        ListViewManager.ConfigureLeftColumns()
         PageListing.LoadSavedState()
-        ListViewPopulator.SizePrimaryColumns()
-        Me.GetFileListView().EndUpdate()
+        ListViewManager.LoadLeftColumnWidths()
+        Me.b_alvDetected.EndUpdate()
 
-        ListFileStorage.UpdateStatusLabel()
+        LogFile.UpdateStatusLabel()
 
-        Me.GetNextButton().Enabled = True
-        Me.GetFileListView().Select()
+        Me.b_btnRefresh.Enabled = True
+        Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub OnStartClick(sender As Object, e As EventArgs)
+    Private Sub OnStartClick(sender As Object, e As EventArgs) Handles b_btnBackup.Click
         ' With an invalid path, the message box is skipped in silent mode. The logo shows the
         ' error image, and the path box is reset.
-        If Not ArchiveChecker.IsValidPath(Me.GetPathBox().Text) Then
+        If Not ArchiveChecker.IsValidPath(Me.txtBackupPath.Text) Then
 
             If Not AppLauncher._silentMode Then
                 MessageBox.Show(Localizer.FolderPromptText, Localizer.FilePromptText, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
-            Me.GetLogo().Image = IconLibrary.GetErrorImage()
-            Me.GetPathBox().Text = Localizer.DefaultPathText
+            Me.pctSPV.Image = My.Resources.GetErrorImage()
+            Me.txtBackupPath.Text = Localizer.DefaultPathText
 
             ' A minimized start has no user to correct the path, so the application exits.
             If AppLauncher._startMinimized Then
@@ -109,7 +109,7 @@ Partial Public Class fMain
 
         ' Recojo items, los añado a la lista
         Dim itemSeleccionado As ListViewItem
-        For Each itemSeleccionado In Me.GetFileListView().CheckedItems
+        For Each itemSeleccionado In Me.b_alvDetected.CheckedItems
             AppState.SelectedNames.Add(itemSeleccionado.Text)
         Next
 
@@ -128,109 +128,109 @@ Partial Public Class fMain
 
         ' The target path is captured at start, so the worker uses the path as it was when the
         ' button was clicked.
-        AppState.TargetPath = Me.GetPathBox().Text
+        AppState.TargetPath = Me.txtBackupPath.Text
 
-        Me.GetFileListView().Select()
+        Me.b_alvDetected.Select()
 
         ' Main controls are disabled first. RunWorkerAsync throws if the backup worker is already
         ' busy.
-        Me.GetBackupWorker().RunWorkerAsync()
+        Me.bwBackup.RunWorkerAsync()
     End Sub
 
-    Private Sub OnCancelClick(sender As Object, e As EventArgs)
-        Me.GetRefreshButton().Enabled = False
+    Private Sub OnCancelClick(sender As Object, e As EventArgs) Handles b_btnStop.Click
+        Me.b_btnStop.Enabled = False
         ' Both the shared flag and CancelAsync are set. CancelAsync only records a pending request
         ' that the running work has to poll for.
-        AppState.CancelRequested = True
-        Me.GetBackupWorker().CancelAsync()
-        Me.GetFileListView().Select()
+        AppState.Cancelled = True
+        Me.bwBackup.CancelAsync()
+        Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub CheckAllFirstItems(sender As Object, e As EventArgs)
+    Private Sub CheckAllFirstItems(sender As Object, e As EventArgs) Handles b_btnSelectAll.Click
         Dim itemSeleccionado As ListViewItem
-        For Each itemSeleccionado In Me.GetFileListView().Items
+        For Each itemSeleccionado In Me.b_alvDetected.Items
             itemSeleccionado.Checked = True
         Next
 
-        Me.GetFileListView().Select()
+        Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub UncheckAllFirstItems(sender As Object, e As EventArgs)
+    Private Sub UncheckAllFirstItems(sender As Object, e As EventArgs) Handles b_btnSelectNone.Click
         Dim itemSeleccionado As ListViewItem
-        For Each itemSeleccionado In Me.GetFileListView().Items
+        For Each itemSeleccionado In Me.b_alvDetected.Items
             itemSeleccionado.Checked = False
         Next
 
-        Me.GetFileListView().Select()
+        Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub OnFirstColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub OnFirstColumnClick(sender As Object, e As ColumnClickEventArgs) Handles b_alvDetected.ColumnClick
         Dim ev As ColumnClickEventArgs = e
 
         ' Clicking the current sort column flips the order. A different column starts ascending.
-        If ev.Column = ListViewPopulator.PrimaryItemSorter.ColumnToSort Then
-            If ListViewPopulator.PrimaryItemSorter.OrderOfSort = SortOrder.Ascending Then
-                ListViewPopulator.PrimaryItemSorter.OrderOfSort = SortOrder.Descending
+        If ev.Column = AppState.LeftSorter.SortColumn Then
+            If AppState.LeftSorter.Order = SortOrder.Ascending Then
+                AppState.LeftSorter.Order = SortOrder.Descending
             Else
-                ListViewPopulator.PrimaryItemSorter.OrderOfSort = SortOrder.Ascending
+                AppState.LeftSorter.Order = SortOrder.Ascending
             End If
         Else
-            ListViewPopulator.PrimaryItemSorter.ColumnToSort = e.Column
-            ListViewPopulator.PrimaryItemSorter.OrderOfSort = SortOrder.Ascending
+            AppState.LeftSorter.SortColumn = e.Column
+            AppState.LeftSorter.Order = SortOrder.Ascending
         End If
 
-        Me.GetFileListView().Sort()
+        Me.b_alvDetected.Sort()
     End Sub
 
-    Private Sub UpdateLastAccessLabel(sender As Object, e As EventArgs)
+    Private Sub UpdateLastAccessLabel(sender As Object, e As EventArgs) Handles r_alvDetected.SelectedIndexChanged
         ' The last access time is shown only when exactly one archive is selected. Zero or several
         ' selections clear the label.
-        Dim totalSelecteds As Integer = Me.GetResultsListView().SelectedItems.Count
+        Dim totalSelecteds As Integer = Me.r_alvDetected.SelectedItems.Count
         If totalSelecteds = 1 Then
-            Dim selectedIndex As Integer = Me.GetResultsListView().SelectedIndices(0)
+            Dim selectedIndex As Integer = Me.r_alvDetected.SelectedIndices(0)
             ' The archive path is the path box, a separator, the item text with one substring
             ' replaced, and an extension. OpenSelectedFile and DeleteSelectedFile build the same
             ' path and must stay in sync.
-            If IO.File.Exists(Me.GetPathBox().Text & StringTable.GetString(-2049138052) & Me.GetResultsListView().Items(selectedIndex).Text.Replace(StringTable.GetString(-2049138076), StringTable.GetString(-2049133855)) & StringTable.GetString(-2049138067)) Then
-                Me.GetCountLabel().Text = Localizer.SearchHintText & StringTable.GetString(-2049133190) & IO.File.GetLastAccessTime(Me.GetPathBox().Text & StringTable.GetString(-2049138052) & Me.GetResultsListView().Items(selectedIndex).Text.Replace(StringTable.GetString(-2049138076), StringTable.GetString(-2049133855)) & StringTable.GetString(-2049138067))
+            If IO.File.Exists(Me.txtBackupPath.Text & StringResources.LookupString(-2049138052) & Me.r_alvDetected.Items(selectedIndex).Text.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) & StringResources.LookupString(-2049138067)) Then
+                Me.r_lblModDate.Text = Localizer.SearchHintText & StringResources.LookupString(-2049133190) & IO.File.GetLastAccessTime(Me.txtBackupPath.Text & StringResources.LookupString(-2049138052) & Me.r_alvDetected.Items(selectedIndex).Text.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) & StringResources.LookupString(-2049138067))
             Else
-                Me.GetCountLabel().Text = Localizer.SearchEmptyText
+                Me.r_lblModDate.Text = Localizer.SearchEmptyText
             End If
         Else
-            Me.GetCountLabel().Text = String.Empty
+            Me.r_lblModDate.Text = String.Empty
         End If
     End Sub
 
-    Private Sub ReloadSecondList(sender As Object, e As EventArgs)
-        Me.GetBackButton().Enabled = False
-        Me.GetTitleLabel().Text = Localizer.ItemNameLabel
+    Private Sub ReloadSecondList(sender As Object, e As EventArgs) Handles r_btnRefresh.Click
+        Me.r_btnRefresh.Enabled = False
+        Me.r_lblDetected.Text = Localizer.ItemNameLabel
 
         ' Secondary widths are saved before the columns are rebuilt and resized.
-        ListViewPopulator.SaveSecondaryColumnWidths()
+        ListViewManager.SaveRightColumnWidths()
 
-        Me.GetResultsListView().Items.Clear()
+        Me.r_alvDetected.Items.Clear()
         Application.DoEvents()
 
         ' ArchivedEntries is emptied before ScanArchives refills it, keyed by item text.
         PageListing.ArchivedEntries.Clear()
 
-        Me.GetResultsListView().BeginUpdate()
-        ListViewPopulator.BuildSecondaryColumns()
+        Me.r_alvDetected.BeginUpdate()
+        ListViewManager.ConfigureRightColumns()
         PageListing.ScanArchives()
-        ListViewPopulator.SizeSecondaryColumns()
-        Me.GetResultsListView().EndUpdate()
+        ListViewManager.LoadRightColumnWidths()
+        Me.r_alvDetected.EndUpdate()
 
         ' The title shows how many archives are listed after the scan.
-        Me.GetTitleLabel().Text = Localizer.ItemCountPrefix & StringTable.GetString(-2049133190) & Me.GetResultsListView().Items.Count
-        Me.GetBackButton().Enabled = True
-        Me.GetResultsListView().Select()
+        Me.r_lblDetected.Text = Localizer.ItemCountPrefix & StringResources.LookupString(-2049133190) & Me.r_alvDetected.Items.Count
+        Me.r_btnRefresh.Enabled = True
+        Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub OnStartSecondClick(sender As Object, e As EventArgs)
+    Private Sub OnStartSecondClick(sender As Object, e As EventArgs) Handles r_btnRestore.Click
         Dim itemSeleccionado As ListViewItem
         AppState.SelectedNames.Clear()
 
-        For Each itemSeleccionado In Me.GetResultsListView().CheckedItems
+        For Each itemSeleccionado In Me.r_alvDetected.CheckedItems
             AppState.SelectedNames.Add(itemSeleccionado.Text)
         Next
 
@@ -243,215 +243,215 @@ Partial Public Class fMain
         ' throws if the worker is busy.
         MenuStateManager.DisableSecondaryControls()
 
-        AppState.TargetPath = Me.GetPathBox().Text
+        AppState.TargetPath = Me.txtBackupPath.Text
 
-        Me.GetResultsListView().Select()
+        Me.r_alvDetected.Select()
 
-        Me.GetArchiveWorker().RunWorkerAsync()
+        Me.bwRestore.RunWorkerAsync()
     End Sub
 
-    Private Sub OnCancelSecondClick(sender As Object, e As EventArgs)
-        Me.GetCancelSecondButton().Enabled = False
+    Private Sub OnCancelSecondClick(sender As Object, e As EventArgs) Handles r_btnStop.Click
+        Me.r_btnStop.Enabled = False
         ' The shared flag and CancelAsync are both set, as in OnCancelClick.
-        AppState.CancelRequested = True
+        AppState.Cancelled = True
 
-        Me.GetArchiveWorker().CancelAsync()
+        Me.bwRestore.CancelAsync()
 
-        Me.GetResultsListView().Select()
+        Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub CheckAllSecondItems(sender As Object, e As EventArgs)
+    Private Sub CheckAllSecondItems(sender As Object, e As EventArgs) Handles r_btnSelectAll.Click
         Dim itemSeleccionado As ListViewItem
-        For Each itemSeleccionado In Me.GetResultsListView().Items
+        For Each itemSeleccionado In Me.r_alvDetected.Items
             itemSeleccionado.Checked = True
         Next
 
-        Me.GetResultsListView().Select()
+        Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub UncheckAllSecondItems(sender As Object, e As EventArgs)
+    Private Sub UncheckAllSecondItems(sender As Object, e As EventArgs) Handles r_btnSelectNone.Click
         Dim itemSeleccionado As ListViewItem
-        For Each itemSeleccionado In Me.GetResultsListView().Items
+        For Each itemSeleccionado In Me.r_alvDetected.Items
             itemSeleccionado.Checked = False
         Next
 
-        Me.GetResultsListView().Select()
+        Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub OnSecondColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub OnSecondColumnClick(sender As Object, e As ColumnClickEventArgs) Handles r_alvDetected.ColumnClick
         Dim ev As ColumnClickEventArgs = e
 
-        If ev.Column = ListViewPopulator.SecondaryItemSorter.ColumnToSort Then
-            If ListViewPopulator.SecondaryItemSorter.OrderOfSort = SortOrder.Ascending Then
-                ListViewPopulator.SecondaryItemSorter.OrderOfSort = SortOrder.Descending
+        If ev.Column = AppState.RightSorter.SortColumn Then
+            If AppState.RightSorter.Order = SortOrder.Ascending Then
+                AppState.RightSorter.Order = SortOrder.Descending
             Else
-                ListViewPopulator.SecondaryItemSorter.OrderOfSort = SortOrder.Ascending
+                AppState.RightSorter.Order = SortOrder.Ascending
             End If
         Else
-            ListViewPopulator.SecondaryItemSorter.ColumnToSort = e.Column
-            ListViewPopulator.SecondaryItemSorter.OrderOfSort = SortOrder.Ascending
+            AppState.RightSorter.SortColumn = e.Column
+            AppState.RightSorter.Order = SortOrder.Ascending
         End If
 
-        Me.GetResultsListView().Sort()
+        Me.r_alvDetected.Sort()
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs)
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         Localizer.LoadLanguage()
         Localizer.ApplyLanguage()
 
         ' The language selected after loading is written back to the settings file.
-        AppState.Config.WriteString(StringTable.GetString(-2049131909), StringTable.GetString(-2049131771), CStr(Me.GetLanguageComboBox().SelectedItem))
+        AppState.Config.WriteString(StringResources.LookupString(45761546), StringResources.LookupString(45761607), CStr(Me.o_cmbLanguage.SelectedItem))
 
-        ListFileStorage.UpdateStatusLabel()
+        LogFile.UpdateStatusLabel()
 
         ' The labels turn green when the version label matches the running product version, and
         ' red otherwise.
         If Localizer.ProductVersionLabel = Application.ProductVersion Then
-            Me.GetNoteLabel().ForeColor = Color.Green
-            Me.GetProgressLabel().ForeColor = Color.Green
+            Me.o_lblTranslatedBy.ForeColor = Color.Green
+            Me.o_lblVersion.ForeColor = Color.Green
         Else
-            Me.GetNoteLabel().ForeColor = Color.Red
-            Me.GetProgressLabel().ForeColor = Color.Red
+            Me.o_lblTranslatedBy.ForeColor = Color.Red
+            Me.o_lblVersion.ForeColor = Color.Red
         End If
     End Sub
 
-    Private Sub OnOptionOneChecked(sender As Object, e As EventArgs)
-        WindowSettings.ShowStartupDialog = Me.GetIncludeSubfoldersCheckBox().Checked
+    Private Sub OnOptionOneChecked(sender As Object, e As EventArgs) Handles o_chkAutoUpdate.CheckedChanged
+        AppSettings.PreviewEnabled = Me.o_chkAutoUpdate.Checked
 
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131880), StringTable.GetString(-2049138017), WindowSettings.ShowStartupDialog)
+        AppState.Config.WriteBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), AppSettings.PreviewEnabled)
     End Sub
 
-    Private Sub OnOptionTwoChecked(sender As Object, e As EventArgs)
-        WindowSettings.AppendNumberIfExists = Me.GetBackup().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131376), StringTable.GetString(-2049138036), WindowSettings.AppendNumberIfExists)
+    Private Sub OnOptionTwoChecked(sender As Object, e As EventArgs) Handles o_chkNoBackupOverwrite.CheckedChanged
+        AppSettings.AppendCounterSuffix = Me.o_chkNoBackupOverwrite.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760710), AppSettings.AppendCounterSuffix)
     End Sub
 
-    Private Sub OnOptionThreeChecked(sender As Object, e As EventArgs)
-        WindowSettings.UseDateStamp = Me.GetNotify().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131376), StringTable.GetString(-2049138012), WindowSettings.UseDateStamp)
+    Private Sub OnOptionThreeChecked(sender As Object, e As EventArgs) Handles o_chkAddDatestamp.CheckedChanged
+        AppSettings.AppendDateSuffix = Me.o_chkAddDatestamp.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760750), AppSettings.AppendDateSuffix)
     End Sub
 
-    Private Sub OnOptionFourChecked(sender As Object, e As EventArgs)
-        WindowSettings.EnableLogging = Me.GetShowHidden().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131585), StringTable.GetString(-2049137957), WindowSettings.EnableLogging)
+    Private Sub OnOptionFourChecked(sender As Object, e As EventArgs) Handles o_chkDetectCustomDB.CheckedChanged
+        AppSettings.UseAlternateLayout = Me.o_chkDetectCustomDB.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), AppSettings.UseAlternateLayout)
 
     End Sub
 
-    Private Sub OnAdvancedOptionChecked(sender As Object, e As EventArgs)
+    Private Sub OnAdvancedOptionChecked(sender As Object, e As EventArgs) Handles o_chkDetectStandardDB.CheckedChanged
 
-        WindowSettings.EnableAdvancedOptions = Me.GetArchive().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131585), StringTable.GetString(-2049137974), WindowSettings.EnableAdvancedOptions)
+        AppSettings.EnableSubOptions = Me.o_chkDetectStandardDB.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), AppSettings.EnableSubOptions)
 
         ' The five sub-options are editable only while the advanced option is checked. Their saved
         ' values are kept while they are disabled.
-        If WindowSettings.EnableAdvancedOptions Then
-            Me.GetFirstAdvancedOption().Enabled = True
-            Me.GetCompress().Enabled = True
-            Me.GetEncrypt().Enabled = True
-            Me.GetVerify().Enabled = True
-            Me.GetOverwrite().Enabled = True
+        If AppSettings.EnableSubOptions Then
+            Me.o_chkDetectApplications.Enabled = True
+            Me.o_chkDetectFlash.Enabled = True
+            Me.o_chkDetectCache.Enabled = True
+            Me.o_chkDetectGames.Enabled = True
+            Me.o_chkDetectCloud.Enabled = True
         Else
-            Me.GetFirstAdvancedOption().Enabled = False
-            Me.GetCompress().Enabled = False
-            Me.GetEncrypt().Enabled = False
-            Me.GetVerify().Enabled = False
-            Me.GetOverwrite().Enabled = False
+            Me.o_chkDetectApplications.Enabled = False
+            Me.o_chkDetectFlash.Enabled = False
+            Me.o_chkDetectCache.Enabled = False
+            Me.o_chkDetectGames.Enabled = False
+            Me.o_chkDetectCloud.Enabled = False
         End If
 
     End Sub
 
-    Private Sub OnAdvancedOptionOneChecked(sender As Object, e As EventArgs)
-        WindowSettings.AdvancedOptionOne = Me.GetFirstAdvancedOption().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131585), StringTable.GetString(-2049132412), WindowSettings.AdvancedOptionOne)
+    Private Sub OnAdvancedOptionOneChecked(sender As Object, e As EventArgs) Handles o_chkDetectApplications.CheckedChanged
+        AppSettings.SubOptionOne = Me.o_chkDetectApplications.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), AppSettings.SubOptionOne)
     End Sub
 
-    Private Sub OnAdvancedOptionTwoChecked(sender As Object, e As EventArgs)
-        WindowSettings.AdvancedOptionTwo = Me.GetCompress().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131585), StringTable.GetString(-2049132217), WindowSettings.AdvancedOptionTwo)
+    Private Sub OnAdvancedOptionTwoChecked(sender As Object, e As EventArgs) Handles o_chkDetectFlash.CheckedChanged
+        AppSettings.SubOptionTwo = Me.o_chkDetectFlash.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), AppSettings.SubOptionTwo)
     End Sub
 
-    Private Sub OnAdvancedOptionThreeChecked(sender As Object, e As EventArgs)
-        WindowSettings.AdvancedOptionThree = Me.GetEncrypt().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131585), StringTable.GetString(-2049131578), WindowSettings.AdvancedOptionThree)
+    Private Sub OnAdvancedOptionThreeChecked(sender As Object, e As EventArgs) Handles o_chkDetectCache.CheckedChanged
+        AppSettings.SubOptionThree = Me.o_chkDetectCache.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), AppSettings.SubOptionThree)
     End Sub
 
-    Private Sub OnAdvancedOptionFourChecked(sender As Object, e As EventArgs)
-        WindowSettings.AdvancedOptionFour = Me.GetOverwrite().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131585), StringTable.GetString(-2049137925), WindowSettings.AdvancedOptionFour)
+    Private Sub OnAdvancedOptionFourChecked(sender As Object, e As EventArgs) Handles o_chkDetectCloud.CheckedChanged
+        AppSettings.SubOptionFour = Me.o_chkDetectCloud.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), AppSettings.SubOptionFour)
     End Sub
 
-    Private Sub OnAdvancedOptionFiveChecked(sender As Object, e As EventArgs)
-        WindowSettings.AdvancedOptionFive = Me.GetVerify().Checked
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049131585), StringTable.GetString(-2049137944), WindowSettings.AdvancedOptionFive)
+    Private Sub OnAdvancedOptionFiveChecked(sender As Object, e As EventArgs) Handles o_chkDetectGames.CheckedChanged
+        AppSettings.SubOptionFive = Me.o_chkDetectGames.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), AppSettings.SubOptionFive)
     End Sub
 
-    Private Sub OpenFirstLink(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        Process.Start(StringTable.GetString(-2049137895))
+    Private Sub OpenFirstLink(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles a_lnkForum.LinkClicked
+        Process.Start(StringResources.LookupString(-2049137895))
     End Sub
 
-    Private Sub OpenSecondLink(sender As Object, e As EventArgs)
-        Process.Start(StringTable.GetString(-2049137885))
+    Private Sub OpenSecondLink(sender As Object, e As EventArgs) Handles a_pctPayPalDonate.Click
+        Process.Start(StringResources.LookupString(-2049137885))
     End Sub
 
-    Private Sub ShowFirstListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs)
+    Private Sub ShowFirstListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs) Handles b_alvDetected.ItemMouseHover
         ' Item text is the key into ProjectEntries, so every item in the project list needs an
         ' entry.
         Dim strTooltipTitulo As String = PageListing.ProjectEntries(e.Item.Text).Name
         Dim strTooltipText As String = PageListing.ProjectEntries(e.Item.Text).Warning
 
         If Not String.IsNullOrEmpty(strTooltipText) Then
-            strTooltipText = strTooltipText.Replace(StringTable.GetString(-2049133781), Environment.NewLine)
+            strTooltipText = strTooltipText.Replace(StringResources.LookupString(-2049133781), Environment.NewLine)
         End If
 
         ' In Visual Basic a Nothing string equals String.Empty here, so an item with no warning
         ' clears all tooltips.
         If strTooltipText = String.Empty Then
-            Me.GetToolTip().RemoveAll()
+            Me.tipNote.RemoveAll()
         End If
 
         If strTooltipText <> String.Empty Then
             ' Tooltips are shown only while the Cp column is hidden.
-            If WindowSettings.ShowColumnCp = False Then
-                Me.GetToolTip().ToolTipTitle = strTooltipTitulo
-                Me.GetToolTip().SetToolTip(Me.GetFileListView(), strTooltipText)
+            If AppSettings.ShowFifthColumn = False Then
+                Me.tipNote.ToolTipTitle = strTooltipTitulo
+                Me.tipNote.SetToolTip(Me.b_alvDetected, strTooltipText)
             End If
         End If
     End Sub
 
-    Private Sub ShowSecondListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs)
+    Private Sub ShowSecondListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs) Handles r_alvDetected.ItemMouseHover
         Dim strTooltipTitulo As String = PageListing.ArchivedEntries(e.Item.Text).Name
-        Dim strTooltipText As String = PageListing.ArchivedEntries(e.Item.Text).Warning.Replace(StringTable.GetString(-2049133781), Environment.NewLine)
+        Dim strTooltipText As String = PageListing.ArchivedEntries(e.Item.Text).Warning.Replace(StringResources.LookupString(-2049133781), Environment.NewLine)
 
         If Not String.IsNullOrEmpty(strTooltipText) Then
-            strTooltipText = strTooltipText.Replace(StringTable.GetString(-2049133781), Environment.NewLine)
+            strTooltipText = strTooltipText.Replace(StringResources.LookupString(-2049133781), Environment.NewLine)
         End If
 
         If strTooltipText = String.Empty Then
-            Me.GetToolTip().RemoveAll()
+            Me.tipNote.RemoveAll()
         End If
 
         If strTooltipText <> String.Empty Then
-            If WindowSettings.ShowColumnCp = False Then
-                Me.GetToolTip().ToolTipTitle = strTooltipTitulo
-                Me.GetToolTip().SetToolTip(Me.GetResultsListView(), strTooltipText)
+            If AppSettings.ShowFifthColumn = False Then
+                Me.tipNote.ToolTipTitle = strTooltipTitulo
+                Me.tipNote.SetToolTip(Me.r_alvDetected, strTooltipText)
             End If
         End If
     End Sub
 
-    Private Sub OnFirstMenuOpening(sender As Object, e As CancelEventArgs)
+    Private Sub OnFirstMenuOpening(sender As Object, e As CancelEventArgs) Handles b_cxmDetected.Opening
         ' The menu opens only when exactly one item is selected. The menu handlers below read
         ' SelectedItems(0) and rely on this check.
-        If Me.GetFileListView().SelectedItems.Count <> 1 Then
+        If Me.b_alvDetected.SelectedItems.Count <> 1 Then
             e.Cancel = True
             Exit Sub
         End If
 
-        Dim itemSeleccionado As ListViewItem = Me.GetFileListView().SelectedItems(0)
-        Me.GetFirstMenuTitle().Text = itemSeleccionado.Text
+        Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
+        Me.b_cxmName.Text = itemSeleccionado.Text
     End Sub
 
-    Private Sub OpenFirstItemFolder(sender As Object, e As EventArgs)
-        Dim itemSeleccionado As ListViewItem = Me.GetFileListView().SelectedItems(0)
+    Private Sub OpenFirstItemFolder(sender As Object, e As EventArgs) Handles b_cxmOpenDataPath.Click
+        Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
 
         Dim t As PageListing.PageEntry = PageListing.ProjectEntries(itemSeleccionado.Text)
 
@@ -462,50 +462,50 @@ Partial Public Class fMain
 
     End Sub
 
-    Private Sub RemoveFirstListItem(sender As Object, e As EventArgs)
-        Dim itemSeleccionado As ListViewItem = Me.GetFileListView().SelectedItems(0)
+    Private Sub RemoveFirstListItem(sender As Object, e As EventArgs) Handles b_cxmIgnore.Click
+        Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
 
         ' The name is appended to the list file only when it is not already in CachedLines, which
         ' keeps duplicate lines out.
-        If Not ListFileStorage.CachedLines.Contains(itemSeleccionado.Text) Then
+        If Not LogFile._lines.Contains(itemSeleccionado.Text) Then
             ' The list file is created before the writer opens it in append mode.
             ArchiveChecker.CreateListFile()
 
             Try
-                Using sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & StringTable.GetString(-2049137698), True)
+                Using sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & StringResources.LookupString(45761012), True)
                     sw.BaseStream.Seek(0, SeekOrigin.End)
                     sw.Write(itemSeleccionado.Text)
                     sw.WriteLine()
                 End Using
             Catch ex As Exception
                 ' A failed write is only logged. The item is still removed from the view below.
-                DiagnosticLog.WriteDetailedLog(StringTable.GetString(-2049137675), ex.Message)
+                DiagnosticLog.WriteDetailedLog(StringResources.LookupString(-2049137675), ex.Message)
             End Try
 
         End If
 
         PageListing.ProjectEntries.Remove(itemSeleccionado.Text)
-        Me.GetFileListView().Items.Remove(itemSeleccionado)
+        Me.b_alvDetected.Items.Remove(itemSeleccionado)
 
         ' Lines are reloaded so the next removal's CachedLines check sees the name just written.
-        ListFileStorage.LoadLines()
-        ListFileStorage.UpdateStatusLabel()
+        LogFile.LoadLogFile()
+        LogFile.UpdateStatusLabel()
     End Sub
 
-    Private Sub OnSecondMenuOpening(sender As Object, e As CancelEventArgs)
+    Private Sub OnSecondMenuOpening(sender As Object, e As CancelEventArgs) Handles r_cxmDetected.Opening
         ' This is the same single-selection rule as OnFirstMenuOpening, which the archive menu
         ' handlers rely on.
-        If Me.GetResultsListView().SelectedItems.Count <> 1 Then
+        If Me.r_alvDetected.SelectedItems.Count <> 1 Then
             e.Cancel = True
             Exit Sub
         End If
 
-        Dim itemSeleccionado As ListViewItem = Me.GetResultsListView().SelectedItems(0)
-        Me.GetExportMenuItem().Text = itemSeleccionado.Text
+        Dim itemSeleccionado As ListViewItem = Me.r_alvDetected.SelectedItems(0)
+        Me.r_cxmName.Text = itemSeleccionado.Text
     End Sub
 
-    Private Sub OpenSecondItemFolder(sender As Object, e As EventArgs)
-        Dim itemSeleccionado As ListViewItem = Me.GetResultsListView().SelectedItems(0)
+    Private Sub OpenSecondItemFolder(sender As Object, e As EventArgs) Handles r_cxmOpenDataPath.Click
+        Dim itemSeleccionado As ListViewItem = Me.r_alvDetected.SelectedItems(0)
 
         Dim t As PageListing.PageEntry = PageListing.ArchivedEntries(itemSeleccionado.Text)
 
@@ -514,9 +514,9 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub OpenSelectedFile(sender As Object, e As EventArgs)
-        Dim itemSeleccionado As ListViewItem = Me.GetResultsListView().SelectedItems(0)
-        Dim pathfile As String = Me.GetPathBox().Text & StringTable.GetString(-2049138052) & itemSeleccionado.Text.Replace(StringTable.GetString(-2049138076), StringTable.GetString(-2049133855)) & StringTable.GetString(-2049138067)
+    Private Sub OpenSelectedFile(sender As Object, e As EventArgs) Handles r_cxmOpenArchive.Click
+        Dim itemSeleccionado As ListViewItem = Me.r_alvDetected.SelectedItems(0)
+        Dim pathfile As String = Me.txtBackupPath.Text & StringResources.LookupString(-2049138052) & itemSeleccionado.Text.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) & StringResources.LookupString(-2049138067)
 
         ' A missing archive is ignored and nothing is opened.
         If File.Exists(pathfile) Then
@@ -524,10 +524,10 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub DeleteSelectedFile(sender As Object, e As EventArgs)
-        Dim itemSeleccionado As ListViewItem = Me.GetResultsListView().SelectedItems(0)
+    Private Sub DeleteSelectedFile(sender As Object, e As EventArgs) Handles r_cxmConfirmDelete.Click
+        Dim itemSeleccionado As ListViewItem = Me.r_alvDetected.SelectedItems(0)
 
-        Dim pathfile As String = Me.GetPathBox().Text & StringTable.GetString(-2049138052) & itemSeleccionado.Text.Replace(StringTable.GetString(-2049138076), StringTable.GetString(-2049133855)) & StringTable.GetString(-2049138067)
+        Dim pathfile As String = Me.txtBackupPath.Text & StringResources.LookupString(-2049138052) & itemSeleccionado.Text.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) & StringResources.LookupString(-2049138067)
 
         ' The entry and the list item are removed only after the file is deleted. A missing file
         ' leaves the list and count unchanged.
@@ -535,115 +535,115 @@ Partial Public Class fMain
             File.Delete(pathfile)
 
             PageListing.ArchivedEntries.Remove(itemSeleccionado.Text)
-            Me.GetResultsListView().Items.Remove(itemSeleccionado)
+            Me.r_alvDetected.Items.Remove(itemSeleccionado)
 
             ' The count in the title is refreshed to match the list after the removal.
-            Me.GetTitleLabel().Text = Localizer.ItemCountPrefix & StringTable.GetString(-2049133190) & Me.GetResultsListView().Items.Count
+            Me.r_lblDetected.Text = Localizer.ItemCountPrefix & StringResources.LookupString(-2049133190) & Me.r_alvDetected.Items.Count
         End If
     End Sub
 
-    Private Sub ToggleFirstColumnWidths(sender As Object, e As EventArgs)
-        If Me.GetOpenMenuItem().Checked = False Then
+    Private Sub ToggleFirstColumnWidths(sender As Object, e As EventArgs) Handles cxmDataPath.Click
+        If Me.cxmDataPath.Checked = False Then
             ' When shown, both widths come from the settings file. The default of -1 makes Windows
             ' Forms size the column to its longest item.
-            WindowSettings.ShowColumnCd = True
+            AppSettings.ShowSecondColumn = True
 
-            ListViewPopulator.PrimaryColumnCd.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138678), -1)
-            ListViewPopulator.SecondaryColumnCd.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138640), -1)
+            ListViewManager.LeftColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), -1)
+            ListViewManager.RightColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), -1)
 
-            Me.GetOpenMenuItem().Checked = True
+            Me.cxmDataPath.Checked = True
         Else
-            WindowSettings.ShowColumnCd = False
+            AppSettings.ShowSecondColumn = False
 
             ' When hidden, the current widths are saved first so that showing the column again
             ' restores them.
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138678), ListViewPopulator.PrimaryColumnCd.Width)
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138640), ListViewPopulator.SecondaryColumnCd.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), ListViewManager.LeftColumnTwo.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), ListViewManager.RightColumnTwo.Width)
 
-            Me.GetOpenMenuItem().Checked = False
+            Me.cxmDataPath.Checked = False
         End If
 
         ' The menu check state is saved as the visibility setting for the Cd columns.
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049138626), StringTable.GetString(-2049138648), Me.GetOpenMenuItem().Checked)
+        AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45760874), Me.cxmDataPath.Checked)
 
         ' One toggle affects both lists, so both are repopulated. The same applies to the three
         ' toggles below.
-        ListViewPopulator.PopulatePrimaryList()
-        ListViewPopulator.PopulateSecondaryList()
+        ListViewManager.PopulateLeftList()
+        ListViewManager.PopulateRightList()
     End Sub
 
-    Private Sub ToggleSecondColumnWidths(sender As Object, e As EventArgs)
-        If Me.GetSecondColumnsMenuItem().Checked = False Then
+    Private Sub ToggleSecondColumnWidths(sender As Object, e As EventArgs) Handles cxmMask.Click
+        If Me.cxmMask.Checked = False Then
             ' Same pattern as the Cd toggle: restore saved widths on show, defaulting to -1
             ' (auto-size), and save current widths on hide.
-            WindowSettings.ShowColumnCi = True
+            AppSettings.ShowThirdColumn = True
 
-            ListViewPopulator.PrimaryColumnCi.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138597), -1)
-            ListViewPopulator.SecondaryColumnCi.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138624), -1)
+            ListViewManager.LeftColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), -1)
+            ListViewManager.RightColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), -1)
 
-            Me.GetSecondColumnsMenuItem().Checked = True
+            Me.cxmMask.Checked = True
         Else
-            WindowSettings.ShowColumnCi = False
+            AppSettings.ShowThirdColumn = False
 
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138597), ListViewPopulator.PrimaryColumnCi.Width)
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138624), ListViewPopulator.SecondaryColumnCi.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), ListViewManager.LeftColumnThree.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), ListViewManager.RightColumnThree.Width)
 
-            Me.GetSecondColumnsMenuItem().Checked = False
+            Me.cxmMask.Checked = False
         End If
 
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049138626), StringTable.GetString(-2049130596), Me.GetSecondColumnsMenuItem().Checked)
+        AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45766945), Me.cxmMask.Checked)
 
-        ListViewPopulator.PopulatePrimaryList()
-        ListViewPopulator.PopulateSecondaryList()
+        ListViewManager.PopulateLeftList()
+        ListViewManager.PopulateRightList()
     End Sub
 
-    Private Sub ToggleThirdColumnWidths(sender As Object, e As EventArgs)
-        If Me.GetThirdColumnsMenuItem().Checked = False Then
+    Private Sub ToggleThirdColumnWidths(sender As Object, e As EventArgs) Handles cxmRegPath.Click
+        If Me.cxmRegPath.Checked = False Then
             ' Same pattern for the Co columns of both lists.
-            WindowSettings.ShowColumnCo = True
+            AppSettings.ShowFourthColumn = True
 
-            ListViewPopulator.PrimaryColumnCo.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138615), -1)
-            ListViewPopulator.SecondaryColumnCo.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138569), -1)
+            ListViewManager.LeftColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), -1)
+            ListViewManager.RightColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), -1)
 
-            Me.GetThirdColumnsMenuItem().Checked = True
+            Me.cxmRegPath.Checked = True
         Else
-            WindowSettings.ShowColumnCo = False
+            AppSettings.ShowFourthColumn = False
 
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138615), ListViewPopulator.PrimaryColumnCo.Width)
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138569), ListViewPopulator.SecondaryColumnCo.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), ListViewManager.LeftColumnFour.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), ListViewManager.RightColumnFour.Width)
 
-            Me.GetThirdColumnsMenuItem().Checked = False
+            Me.cxmRegPath.Checked = False
         End If
 
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049138626), StringTable.GetString(-2049138563), Me.GetThirdColumnsMenuItem().Checked)
+        AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45761169), Me.cxmRegPath.Checked)
 
-        ListViewPopulator.PopulatePrimaryList()
-        ListViewPopulator.PopulateSecondaryList()
+        ListViewManager.PopulateLeftList()
+        ListViewManager.PopulateRightList()
     End Sub
 
-    Private Sub ToggleFourthColumnWidths(sender As Object, e As EventArgs)
-        If Me.GetFourthColumnsMenuItem().Checked = False Then
+    Private Sub ToggleFourthColumnWidths(sender As Object, e As EventArgs) Handles cxmNote.Click
+        If Me.cxmNote.Checked = False Then
             ' Turning on the Cp columns also suppresses the item tooltips in both list handlers,
             ' since those check ShowColumnCp.
-            WindowSettings.ShowColumnCp = True
+            AppSettings.ShowFifthColumn = True
 
-            ListViewPopulator.PrimaryColumnCp.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138577), -1)
-            ListViewPopulator.SecondaryColumnCp.Width = AppState.Config.ReadInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138539), -1)
+            ListViewManager.LeftColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), -1)
+            ListViewManager.RightColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), -1)
 
-            Me.GetFourthColumnsMenuItem().Checked = True
+            Me.cxmNote.Checked = True
         Else
-            WindowSettings.ShowColumnCp = False
+            AppSettings.ShowFifthColumn = False
 
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138577), ListViewPopulator.PrimaryColumnCp.Width)
-            AppState.Config.WriteInteger(StringTable.GetString(-2049138665), StringTable.GetString(-2049138539), ListViewPopulator.SecondaryColumnCp.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), ListViewManager.LeftColumnFive.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), ListViewManager.RightColumnFive.Width)
 
-            Me.GetFourthColumnsMenuItem().Checked = False
+            Me.cxmNote.Checked = False
         End If
 
-        AppState.Config.WriteBoolean(StringTable.GetString(-2049138626), StringTable.GetString(-2049130558), Me.GetFourthColumnsMenuItem().Checked)
+        AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45767011), Me.cxmNote.Checked)
 
-        ListViewPopulator.PopulatePrimaryList()
-        ListViewPopulator.PopulateSecondaryList()
+        ListViewManager.PopulateLeftList()
+        ListViewManager.PopulateRightList()
     End Sub
 
 End Class

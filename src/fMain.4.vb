@@ -13,46 +13,46 @@ Partial Public Class fMain
 #Region "Backup"
 
     'BW: Backup DoWork
-	Private Sub RunBackup(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+	Private Sub RunBackup(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwBackup.DoWork
 
 		'Init variable
-		AppState.df = String.Empty
+		AppState.SelectedKey = String.Empty
 
 		'Set first
 		_detectedCount = 0
-		_selectedCount = AppState.dg.Count
+		_selectedCount = AppState.SelectedNames.Count
 
 		'Backup each selected items
 		Dim backupName As String = String.Empty
-		For no = 0 To AppState.dg.Count - 1
+		For no = 0 To AppState.SelectedNames.Count - 1
 
 			'Set object active
-			AppState.df = AppState.dg.Item(no).ToString
+			AppState.SelectedKey = AppState.SelectedNames.Item(no).ToString
 
 			'Add first
 			_detectedCount = _detectedCount + 1
 
-			Dim job As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+			Dim job As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
 			If Not Directory.Exists(job.Location) Then
 
 				'Report error
-                AppendLog(ItemLibrary.ProjectEntries(AppState.df).Name + Strings.ez(-2049133190) + Messages.ButtonOpenText + Environment.NewLine)
+                AppendLog(PageListing.ProjectEntries(AppState.SelectedKey).Name + StringResources.LookupString(-2049133190) + Localizer.ButtonOpenText + Environment.NewLine)
 
 			Else
 
 				'Set backup filename (datetime base)
-				backupName = PathHelper.BuildOutputFileName(backupName)
+				AppSettings.BuildOutputFileName() : backupName = AppState.OutputName
 
-				Dim current As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+				Dim current As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
 				If current.Summary <> String.Empty Then
-                    Dim encrypted As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
-                    ProcessRunner.fp(Strings.ez(-2049138557), Strings.ez(-2049138551) + Chr(34) + encrypted.Summary + Chr(34) + Strings.ez(-2049133190) + Chr(34) + encrypted.Location + Strings.ez(-2049138501) + Chr(34))
+                    Dim encrypted As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
+                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049138551) + Chr(34) + encrypted.Summary + Chr(34) + StringResources.LookupString(-2049133190) + Chr(34) + encrypted.Location + StringResources.LookupString(-2049138501) + Chr(34))
 				End If
 
 				'Making backup
 				Try
 
-					Using zipx As ZipFile = New ZipFile(AppState.de + Strings.ez(-2049138052) + backupName + Strings.ez(-2049138067))
+					Using zipx As ZipFile = New ZipFile(AppState.TargetPath + StringResources.LookupString(-2049138052) + backupName + StringResources.LookupString(-2049138067))
 
 						'Set ZIP option
 						With zipx
@@ -65,29 +65,29 @@ Partial Public Class fMain
 						    AddHandler .AddProgress, AddressOf OnAddProgress
 
                             'Get object property
-                            Dim entry As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+                            Dim entry As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
                             Dim mode As String = entry.Notes
-                            If mode = Strings.ez(-2049138520) Then
+                            If mode = StringResources.LookupString(-2049138520) Then
 
                                 'Zip all file to root backup
-                                Dim root As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+                                Dim root As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
                                 .UpdateDirectory(root.Location, String.Empty)
 
                             Else
 
                                 'Grab the files
-                                Dim source As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+                                Dim source As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
                                 Dim folder = New DirectoryInfo(source.Location)
-                                Dim files As IEnumerable = (From info As FileInfo In folder.GetFiles(Strings.ez(-2049132688), SearchOption.AllDirectories) Where _
-                                      Regex.IsMatch(info.FullName, ItemLibrary.ProjectEntries.Item(AppState.df).Timestamp, RegexOptions.IgnoreCase) AndAlso _
-                                      Not Regex.IsMatch(info.FullName, ItemLibrary.ProjectEntries.Item(AppState.df).Source, RegexOptions.IgnoreCase) Select info.FullName)
+                                Dim files As IEnumerable = (From info As FileInfo In folder.GetFiles(StringResources.LookupString(-2049132688), SearchOption.AllDirectories) Where _
+                                      Regex.IsMatch(info.FullName, PageListing.ProjectEntries.Item(AppState.SelectedKey).Timestamp, RegexOptions.IgnoreCase) AndAlso _
+                                      Not Regex.IsMatch(info.FullName, PageListing.ProjectEntries.Item(AppState.SelectedKey).Source, RegexOptions.IgnoreCase) Select info.FullName)
 
                                 'Adding updates to an existing zip archive
                                 For Each fileName As String In files
                                     Dim folderName As String = Path.GetDirectoryName(fileName)
-                                    Dim item As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+                                    Dim item As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
                                     folderName = folderName.Replace(item.Location, String.Empty)
-                                    If folderName.StartsWith(Strings.ez(-2049138052)) Then
+                                    If folderName.StartsWith(StringResources.LookupString(-2049138052)) Then
                                         folderName = folderName.Substring(1)
                                     End If
                                     .UpdateFile(fileName, folderName)
@@ -96,16 +96,16 @@ Partial Public Class fMain
                             End If
 
                             'Add password if any
-                            Dim secured As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+                            Dim secured As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
                             If secured.Summary <> String.Empty Then
-                                Dim secret As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
-                                If File.Exists(secret.Location + Strings.ez(-2049138501)) Then
-                                    .UpdateSelectedFiles(Strings.ez(-2049138474), ItemLibrary.ProjectEntries(AppState.df).Location, String.Empty, False)
+                                Dim secret As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
+                                If File.Exists(secret.Location + StringResources.LookupString(-2049138501)) Then
+                                    .UpdateSelectedFiles(StringResources.LookupString(-2049138474), PageListing.ProjectEntries(AppState.SelectedKey).Location, String.Empty, False)
                                 End If
                             End If
 
                             'Add comment
-                            .Comment = String.Format(Strings.ez(-2049138490), Environment.NewLine, Application.ProductVersion, ItemLibrary.ProjectEntries(AppState.df).Name, ItemLibrary.ProjectEntries(AppState.df).BasePath, ItemLibrary.ProjectEntries(AppState.df).Group, ItemLibrary.ProjectEntries(AppState.df).Origin.Replace(Strings.ez(-2049138316), String.Empty), ItemLibrary.ProjectEntries(AppState.df).Revision, ItemLibrary.ProjectEntries(AppState.df).Summary, ItemLibrary.ProjectEntries(AppState.df).Warning, ItemLibrary.ProjectEntries(AppState.df).Category)
+                            .Comment = String.Format(StringResources.LookupString(-2049138490), Environment.NewLine, Application.ProductVersion, PageListing.ProjectEntries(AppState.SelectedKey).Name, PageListing.ProjectEntries(AppState.SelectedKey).BasePath, PageListing.ProjectEntries(AppState.SelectedKey).Group, PageListing.ProjectEntries(AppState.SelectedKey).Origin.Replace(StringResources.LookupString(-2049138316), String.Empty), PageListing.ProjectEntries(AppState.SelectedKey).Revision, PageListing.ProjectEntries(AppState.SelectedKey).Summary, PageListing.ProjectEntries(AppState.SelectedKey).Warning, PageListing.ProjectEntries(AppState.SelectedKey).Category)
 
 							'Save the ZIP file
 							If .Entries.Count > 0 Then
@@ -117,21 +117,21 @@ Partial Public Class fMain
 					End Using
 
 				Catch ex As Exception
-                    ErrorReporter.WriteDetailedLog(Strings.ez(-2049138277) + Path.GetFileName(AppState.de + Strings.ez(-2049138052) + backupName + Strings.ez(-2049138067)), ex.Message)
+                    DiagnosticLog.WriteDetailedLog(StringResources.LookupString(-2049138277) + Path.GetFileName(AppState.TargetPath + StringResources.LookupString(-2049138052) + backupName + StringResources.LookupString(-2049138067)), ex.Message)
 				End Try
 
                 'Remove encrypted file
-                Dim cleanup As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
+                Dim cleanup As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
                 If cleanup.Summary <> String.Empty Then
-                    Dim target As ItemLibrary.BackupJob = ItemLibrary.ProjectEntries.Item(AppState.df)
-                    If File.Exists(target.Location + Strings.ez(-2049138501)) Then
-                        File.Delete(ItemLibrary.ProjectEntries.Item(AppState.df).Location + Strings.ez(-2049138501))
+                    Dim target As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
+                    If File.Exists(target.Location + StringResources.LookupString(-2049138501)) Then
+                        File.Delete(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501))
                     End If
                 End If
 
                 'Cancel
                 If bwBackup.CancellationPending Then
-                    AppState.dk = True
+                    AppState.Cancelled = True
                     Exit For
                 End If
 
@@ -142,16 +142,16 @@ Partial Public Class fMain
     End Sub
 
 	'BW: Backup RunWorkerCompleted
-	Private Sub OnBackupCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+	Private Sub OnBackupCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwBackup.RunWorkerCompleted
 
-		If AppState.dk Then
-            Me.GetHintLabel.Text = Messages.ButtonSaveText
+		If AppState.Cancelled Then
+            Me.lblStatus.Text = Localizer.ButtonSaveText
 		Else
-            Me.GetHintLabel.Text = Messages.ButtonCancelText
+            Me.lblStatus.Text = Localizer.ButtonCancelText
 		End If
 
-        StatusHelper.EnableMainControls()
-        If AppSettings._startMinimized Then
+        MenuStateManager.EnableMainControls()
+        If AppLauncher._startMinimized Then
             Windows.Forms.Application.Exit()
         End If
 
@@ -161,19 +161,19 @@ Partial Public Class fMain
 #Region "Restore"
 
 	'BW: Restore DoWork
-	Private Sub RunRestore(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+	Private Sub RunRestore(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwRestore.DoWork
 
 		'Init variable
-		AppState.df = String.Empty
+		AppState.SelectedKey = String.Empty
 
 		'Set first
 		_detectedCount = 0
-		_selectedCount = AppState.dg.Count
+		_selectedCount = AppState.SelectedNames.Count
 
-		For no As Integer = 0 To AppState.dg.Count - 1
+		For no As Integer = 0 To AppState.SelectedNames.Count - 1
 
 			'Set object active
-			AppState.df = AppState.dg.Item(no).ToString
+			AppState.SelectedKey = AppState.SelectedNames.Item(no).ToString
 
 			'Add first
 			_detectedCount = _detectedCount + 1
@@ -182,12 +182,12 @@ Partial Public Class fMain
 			_bytesDone = 0
 
 			'Set zip file
-            Dim zipName As String = AppState.de + Strings.ez(-2049138052) + ItemLibrary.ArchivedEntries.Item(AppState.df).Name.Replace(Strings.ez(-2049138076), Strings.ez(-2049133855)) + Strings.ez(-2049138067)
+            Dim zipName As String = AppState.TargetPath + StringResources.LookupString(-2049138052) + PageListing.ArchivedEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) + StringResources.LookupString(-2049138067)
 			If Not File.Exists(zipName) Then
 
                 'Report error
-                AppendLog(ItemLibrary.ArchivedEntries.Item(AppState.df).Name.Replace(Strings.ez(-2049138076), Strings.ez(-2049133855)) + Strings.ez(-2049138253) + Messages.ButtonOpenText + Environment.NewLine)
-				ErrorReporter.WriteDetailedLog(Strings.ez(-2049138270), ItemLibrary.ArchivedEntries.Item(AppState.df).Name.Replace(Strings.ez(-2049138076), Strings.ez(-2049133855)) + Strings.ez(-2049138230))
+                AppendLog(PageListing.ArchivedEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) + StringResources.LookupString(-2049138253) + Localizer.ButtonOpenText + Environment.NewLine)
+				DiagnosticLog.WriteDetailedLog(StringResources.LookupString(-2049138270), PageListing.ArchivedEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) + StringResources.LookupString(-2049138230))
 
 			Else
 
@@ -204,26 +204,26 @@ Partial Public Class fMain
                             For Each entry As ZipEntry In zipx
                                 _bytesDone = _bytesDone + entry.UncompressedSize
                             Next
-                            .ExtractAll(ItemLibrary.ArchivedEntries.Item(AppState.df).Location, ExtractExistingFileAction.OverwriteSilently)
+                            .ExtractAll(PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location, ExtractExistingFileAction.OverwriteSilently)
                         End With
 
                     End Using
 
                 Catch ex As Exception
-                    ErrorReporter.WriteDetailedLog(Strings.ez(-2049135050) + Path.GetFileName(ItemLibrary.ProjectEntries.Item(AppState.df).Name.Replace(Strings.ez(-2049138076), Strings.ez(-2049133855)) + Strings.ez(-2049138067)), ex.Message)
+                    DiagnosticLog.WriteDetailedLog(StringResources.LookupString(-2049135050) + Path.GetFileName(PageListing.ProjectEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) + StringResources.LookupString(-2049138067)), ex.Message)
                 End Try
 
                 'Remove decyrpted obj config file
-                If ItemLibrary.ArchivedEntries.Item(AppState.df).Summary <> String.Empty Then
-                    ProcessRunner.fp(Strings.ez(-2049138557), Strings.ez(-2049135057) + Chr(34) + ItemLibrary.ArchivedEntries.Item(AppState.df).Location + Strings.ez(-2049138501) + Chr(34))
-                    If File.Exists(ItemLibrary.ArchivedEntries.Item(AppState.df).Location + Strings.ez(-2049138501)) Then
-                        File.Delete(ItemLibrary.ArchivedEntries.Item(AppState.df).Location + Strings.ez(-2049138501))
+                If PageListing.ArchivedEntries.Item(AppState.SelectedKey).Summary <> String.Empty Then
+                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049135057) + Chr(34) + PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501) + Chr(34))
+                    If File.Exists(PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501)) Then
+                        File.Delete(PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501))
                     End If
                 End If
 
                 'Cancel
                 If bwRestore.CancellationPending Then
-                    AppState.dk = True
+                    AppState.Cancelled = True
                     Exit For
                 End If
 
@@ -235,15 +235,15 @@ Partial Public Class fMain
 
 
 	'BW: Restore RunWorkerCompleted
-	Private Sub OnRestoreCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+	Private Sub OnRestoreCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwRestore.RunWorkerCompleted
 
-		If AppState.dk Then
-            Me.GetHintLabel.Text = Messages.ButtonApplyText
+		If AppState.Cancelled Then
+            Me.lblStatus.Text = Localizer.ButtonApplyText
 		Else
-            Me.GetHintLabel.Text = Messages.ButtonCloseText
+            Me.lblStatus.Text = Localizer.ButtonCloseText
 		End If
 
-        StatusHelper.EnableSecondaryControls()
+        MenuStateManager.EnableSecondaryControls()
 
 	End Sub
 #End Region
@@ -259,7 +259,7 @@ Partial Public Class fMain
 
 		Select Case e.EventType
 			Case ZipProgressEventType.Adding_Started
-                AppendLog(Strings.ez(-2049135015) + _detectedCount.ToString + Strings.ez(-2049135039) + _selectedCount.ToString + Strings.ez(-2049135031) + Messages.CaptionOne + Strings.ez(-2049133190) + ItemLibrary.ProjectEntries.Item(AppState.df).Name.Replace(Strings.ez(-2049133855), Strings.ez(-2049138076)) + Strings.ez(-2049134986) + Environment.NewLine)
+                AppendLog(StringResources.LookupString(-2049135015) + _detectedCount.ToString + StringResources.LookupString(-2049135039) + _selectedCount.ToString + StringResources.LookupString(-2049135031) + Localizer.CaptionOne + StringResources.LookupString(-2049133190) + PageListing.ProjectEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049133855), StringResources.LookupString(-2049138076)) + StringResources.LookupString(-2049134986) + Environment.NewLine)
 		End Select
 
 	End Sub
@@ -273,7 +273,7 @@ Partial Public Class fMain
 
 		Select Case e.EventType
 			Case ZipProgressEventType.Saving_AfterWriteEntry
-                AppendLog(Strings.ez(-2049135015) + _detectedCount.ToString + Strings.ez(-2049135039) + _selectedCount.ToString + Strings.ez(-2049135031) + Messages.CaptionTwo + Strings.ez(-2049133190) + ItemLibrary.ProjectEntries.Item(AppState.df).Name.Replace(Strings.ez(-2049133855), Strings.ez(-2049138076)) + Environment.NewLine + CStr(CInt(Math.Truncate(100 * (CDbl(e.EntriesSaved) / CDbl(e.EntriesTotal))))) + Messages.ButtonHelpText)
+                AppendLog(StringResources.LookupString(-2049135015) + _detectedCount.ToString + StringResources.LookupString(-2049135039) + _selectedCount.ToString + StringResources.LookupString(-2049135031) + Localizer.CaptionTwo + StringResources.LookupString(-2049133190) + PageListing.ProjectEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049133855), StringResources.LookupString(-2049138076)) + Environment.NewLine + CStr(CInt(Math.Truncate(100 * (CDbl(e.EntriesSaved) / CDbl(e.EntriesTotal))))) + Localizer.ButtonHelpText)
 		End Select
 
     End Sub
@@ -288,7 +288,7 @@ Partial Public Class fMain
 		Select Case e.EventType
 			Case ZipProgressEventType.Extracting_EntryBytesWritten
 				_bytesTotal = e.BytesTransferred
-                AppendLog(Strings.ez(-2049135015) + _detectedCount.ToString + Strings.ez(-2049135039) + _selectedCount.ToString + Strings.ez(-2049135031) + Messages.CaptionThree + Strings.ez(-2049133190) + ItemLibrary.ArchivedEntries.Item(AppState.df).Name.Replace(Strings.ez(-2049133855), Strings.ez(-2049138076)) + Environment.NewLine + CStr(CInt(Math.Truncate((100 * (_bytesSkipped + _bytesTotal)) / _bytesDone))) + Messages.ButtonHelpText)
+                AppendLog(StringResources.LookupString(-2049135015) + _detectedCount.ToString + StringResources.LookupString(-2049135039) + _selectedCount.ToString + StringResources.LookupString(-2049135031) + Localizer.CaptionThree + StringResources.LookupString(-2049133190) + PageListing.ArchivedEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049133855), StringResources.LookupString(-2049138076)) + Environment.NewLine + CStr(CInt(Math.Truncate((100 * (_bytesSkipped + _bytesTotal)) / _bytesDone))) + Localizer.ButtonHelpText)
 			Case ZipProgressEventType.Extracting_AfterExtractEntry
 				_bytesSkipped = _bytesSkipped + _bytesTotal
 				_bytesTotal = 0
@@ -301,10 +301,10 @@ Partial Public Class fMain
 #Region "Version check"
 
     'BW: DoWork
-	Private Sub CheckForUpdates(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+	Private Sub CheckForUpdates(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwUpdate.DoWork
 
 		Dim separator As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
-		Dim currentVersion As Decimal = Application.ProductVersion.Replace(Strings.ez(-2049134980), separator)
+		Dim currentVersion As Decimal = Application.ProductVersion.Replace(StringResources.LookupString(-2049134980), separator)
 		Dim updateInfo As New Xml.XmlDocument
 
         'Initial data
@@ -312,63 +312,63 @@ Partial Public Class fMain
 		_filesUpdated = False
 
         'Report new version
-        AppendLog(Messages.MessageTitle)
+        AppendLog(Localizer.MessageTitle)
 
         Try
 
             Dim readerSettings As New Xml.XmlReaderSettings
             readerSettings.DtdProcessing = Xml.DtdProcessing.Ignore
-            Using reader As Xml.XmlReader = Xml.XmlReader.Create(Strings.ez(-2049135004), readerSettings)
+            Using reader As Xml.XmlReader = Xml.XmlReader.Create(StringResources.LookupString(-2049135004), readerSettings)
                 updateInfo.Load(reader)
             End Using
 
-            Dim versionNode As Xml.XmlNode = updateInfo.SelectSingleNode(Strings.ez(-2049134918))
-            If currentVersion >= CDec(versionNode.ChildNodes.Item(0).InnerText.Replace(Strings.ez(-2049134980), separator)) Then
+            Dim versionNode As Xml.XmlNode = updateInfo.SelectSingleNode(StringResources.LookupString(-2049134918))
+            If currentVersion >= CDec(versionNode.ChildNodes.Item(0).InnerText.Replace(StringResources.LookupString(-2049134980), separator)) Then
 
-                Dim programNode As Xml.XmlNode = updateInfo.SelectSingleNode(Strings.ez(-2049134895))
+                Dim programNode As Xml.XmlNode = updateInfo.SelectSingleNode(StringResources.LookupString(-2049134895))
                 Dim count As Integer = 0
-                If ItemLibrary.ItemCount < CInt(programNode.ChildNodes(0).InnerText) AndAlso IsPlainFileName(programNode.Attributes(0).InnerText) Then
+                If PageListing.ItemCount < CInt(programNode.ChildNodes(0).InnerText) AndAlso IsPlainFileName(programNode.Attributes(0).InnerText) Then
 
                     'Report
-                    AppendLog(Messages.GroupHeaderOne + Strings.ez(-2049133190) + programNode.Attributes(0).InnerText + Strings.ez(-2049134986))
+                    AppendLog(Localizer.GroupHeaderOne + StringResources.LookupString(-2049133190) + programNode.Attributes(0).InnerText + StringResources.LookupString(-2049134986))
 
                     'Download
                     count += 1
                     _isBackupRunning = True
-                    My.Computer.Network.DownloadFile(programNode.ChildNodes.Item(1).InnerText, Application.StartupPath + Strings.ez(-2049134903) + programNode.Attributes(0).InnerText, String.Empty, String.Empty, False, 10000, True)
+                    My.Computer.Network.DownloadFile(programNode.ChildNodes.Item(1).InnerText, Application.StartupPath + StringResources.LookupString(-2049134903) + programNode.Attributes(0).InnerText, String.Empty, String.Empty, False, 10000, True)
 
                 End If
 
                 'Get all database center
-                Dim databaseList As Xml.XmlNode = updateInfo.SelectSingleNode(Strings.ez(-2049134850))
+                Dim databaseList As Xml.XmlNode = updateInfo.SelectSingleNode(StringResources.LookupString(-2049134850))
                 For Each database As Xml.XmlNode In databaseList
                     If Not database.NodeType = Xml.XmlNodeType.Comment AndAlso IsPlainFileName(database.Attributes(0).InnerText) Then
-                        Dim ini = New IniFile(Application.StartupPath + Strings.ez(-2049134822) + database.Attributes(0).InnerText)
-                        If ini.ff(Strings.ez(-2049134837), Strings.ez(-2049134815), 0) < CInt(database.ChildNodes.Item(0).InnerText) Then
+                        Dim ini = New IniFile(Application.StartupPath + StringResources.LookupString(-2049134822) + database.Attributes(0).InnerText)
+                        If ini.ReadInteger(StringResources.LookupString(-2049134837), StringResources.LookupString(-2049134815), 0) < CInt(database.ChildNodes.Item(0).InnerText) Then
                             'Report
-                            AppendLog(Messages.GroupHeaderOne + Strings.ez(-2049133190) + database.Attributes(0).InnerText + Strings.ez(-2049134986))
+                            AppendLog(Localizer.GroupHeaderOne + StringResources.LookupString(-2049133190) + database.Attributes(0).InnerText + StringResources.LookupString(-2049134986))
                             count += 1
                             _filesUpdated = True
-                            My.Computer.Network.DownloadFile(database.ChildNodes.Item(1).InnerText, Application.StartupPath + Strings.ez(-2049134822) + database.Attributes(0).InnerText, String.Empty, String.Empty, False, 10000, True)
+                            My.Computer.Network.DownloadFile(database.ChildNodes.Item(1).InnerText, Application.StartupPath + StringResources.LookupString(-2049134822) + database.Attributes(0).InnerText, String.Empty, String.Empty, False, 10000, True)
                         End If
                     End If
                 Next
 
                 Select Case count
                     Case 0
-                        AppendLog(Messages.GroupHeaderTwo)
+                        AppendLog(Localizer.GroupHeaderTwo)
                     Case 1
-                        AppendLog(Messages.GroupHeaderThree + Environment.NewLine + count.ToString + Strings.ez(-2049133190) + Messages.GroupHeaderFour)
+                        AppendLog(Localizer.GroupHeaderThree + Environment.NewLine + count.ToString + StringResources.LookupString(-2049133190) + Localizer.GroupHeaderFour)
                     Case Else
-                        AppendLog(Messages.GroupHeaderThree + Environment.NewLine + count.ToString + Strings.ez(-2049133190) + Messages.GroupHeaderFive)
+                        AppendLog(Localizer.GroupHeaderThree + Environment.NewLine + count.ToString + StringResources.LookupString(-2049133190) + Localizer.GroupHeaderFive)
                 End Select
 
             Else
-                AppendLog(Messages.MessageBody + Environment.NewLine + Messages.MessageFooter)
+                AppendLog(Localizer.MessageBody + Environment.NewLine + Localizer.MessageFooter)
             End If
         Catch ex As Exception
-            ErrorReporter.WriteDetailedLog(Strings.ez(-2049134754), ex.Message)
-            AppendLog(Messages.GroupHeaderSix)
+            DiagnosticLog.WriteDetailedLog(StringResources.LookupString(-2049134754), ex.Message)
+            AppendLog(Localizer.GroupHeaderSix)
         End Try
 
 	End Sub
@@ -379,7 +379,7 @@ Partial Public Class fMain
 	End Function
 
 	'BW: RunWorkerCompleted
-	Private Sub OnUpdateCheckCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+	Private Sub OnUpdateCheckCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwUpdate.RunWorkerCompleted
 
 		'If new version
         If _isBackupRunning Then
@@ -387,14 +387,14 @@ Partial Public Class fMain
         End If
 
 		If _filesUpdated Then
-            Dim versionText As String = Me.lV.Text
-			Call Messages.oa()
-            Me.lV.Text = versionText
+            Dim versionText As String = Me.lblStatus.Text
+			Call Localizer.LoadLanguage()
+            Me.lblStatus.Text = versionText
 		End If
 
-        StatusHelper.EnableToolbarControls()
+        MenuStateManager.EnableToolbarControls()
 
-		If AppSettings._startMinimized Then
+		If AppLauncher._startMinimized Then
             OnStartClick(Me, Nothing)
         End If
 
@@ -405,10 +405,10 @@ Partial Public Class fMain
 	'Change control text
 	Private Delegate Sub AppendLogHandler(ByVal value As String)
 	Private Sub AppendLog(ByVal message As String)
-		If GetHintLabel.InvokeRequired Then
-            GetHintLabel.Invoke(New AppendLogHandler(AddressOf AppendLog), New Object() {message})
+		If lblStatus.InvokeRequired Then
+            lblStatus.Invoke(New AppendLogHandler(AddressOf AppendLog), New Object() {message})
 		Else
-			GetHintLabel.Text = message
+			lblStatus.Text = message
 		End If
 	End Sub
 

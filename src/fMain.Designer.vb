@@ -44,6 +44,7 @@ Partial Class fMain
     Friend WithEvents a_lblQUARANEX As System.Windows.Forms.Label
     Friend WithEvents a_pctSGBIcon2 As System.Windows.Forms.PictureBox
     Friend WithEvents a_lblAuthor As System.Windows.Forms.Label
+    Friend WithEvents a_lnkWebsite As System.Windows.Forms.LinkLabel
     Friend WithEvents a_lnkForum As System.Windows.Forms.LinkLabel
     Friend WithEvents a_lblForumInfo As System.Windows.Forms.Label
     Friend WithEvents a_pctPayPalDonate As System.Windows.Forms.PictureBox

@@ -46,7 +46,7 @@ Partial Class fOverrides
 		'
 		'btnResetAll
 		'
-		Me.btnResetAll.Image = CType(IconLibrary.Refresh(), System.Drawing.Image)
+		Me.btnResetAll.Image = CType(My.Resources.ImgRefresh, System.Drawing.Image)
 		Me.btnResetAll.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
 		Me.btnResetAll.Location = New System.Drawing.Point(13, 124)
 		Me.btnResetAll.Name = "btnResetAll"
@@ -60,7 +60,7 @@ Partial Class fOverrides
 		'btnHelp
 		'
 		Me.btnHelp.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.btnHelp.Image = CType(IconLibrary.Help(), System.Drawing.Image)
+		Me.btnHelp.Image = CType(My.Resources.ImgHelp, System.Drawing.Image)
 		Me.btnHelp.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
 		Me.btnHelp.Location = New System.Drawing.Point(13, 155)
 		Me.btnHelp.Name = "btnHelp"
@@ -85,7 +85,7 @@ Partial Class fOverrides
 		'
 		'btnReset
 		'
-		Me.btnReset.Image = CType(IconLibrary.Refresh(), System.Drawing.Image)
+		Me.btnReset.Image = CType(My.Resources.ImgRefresh, System.Drawing.Image)
 		Me.btnReset.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
 		Me.btnReset.Location = New System.Drawing.Point(140, 45)
 		Me.btnReset.Name = "btnReset"
@@ -98,7 +98,7 @@ Partial Class fOverrides
 		'
 		'btnBrowse
 		'
-		Me.btnBrowse.Image = CType(IconLibrary.OpenFolder(), System.Drawing.Image)
+		Me.btnBrowse.Image = CType(My.Resources.ImgOpenFolder, System.Drawing.Image)
 		Me.btnBrowse.ImeMode = System.Windows.Forms.ImeMode.NoControl
 		Me.btnBrowse.Location = New System.Drawing.Point(220, 17)
 		Me.btnBrowse.Name = "btnBrowse"
@@ -110,7 +110,7 @@ Partial Class fOverrides
 		'
 		'btnSet
 		'
-		Me.btnSet.Image = CType(IconLibrary.Accept(), System.Drawing.Image)
+		Me.btnSet.Image = CType(My.Resources.ImgAccept, System.Drawing.Image)
 		Me.btnSet.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
 		Me.btnSet.Location = New System.Drawing.Point(6, 45)
 		Me.btnSet.Name = "btnSet"

@@ -3,16 +3,16 @@ Public Class fOverrides
 #Region "Form Methods"
 
     Private OldText As String
-	Private Sub fOverrides_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		Me.Icon = IconLibrary.AppIcon()
-		Localizer.LoadStrings()
-		WindowSettings.LoadIgPosition()
+	Private Sub fOverrides_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+		Me.Icon = My.Resources.GetAppIcon()
+		Localizer.LoadLanguage()
+		AppSettings.LoadFifthWindowPosition()
 		cmbEVSelect.SelectedIndex = AppState.Config.ReadInteger("Interface", "lastOverride", 0)
         btnSet.Enabled = False
 	End Sub
 
-	Private Sub fOverrides_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
-		WindowSettings.SaveIgPosition()
+	Private Sub fOverrides_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+		AppSettings.SaveFifthWindowPosition()
 		AppState.Config.WriteInteger("Interface", "lastOverride", cmbEVSelect.SelectedIndex)
 		Me.Dispose()
 	End Sub
@@ -27,23 +27,23 @@ Public Class fOverrides
             Case Localizer.OverrideOptionThree
                 ' A missing key falls back to the AppState default. That is how a deleted key
                 ' shows its default again.
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_SearchPaths", AppState.DefaultOverrideThree))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_SearchPaths", AppState.DefaultOverrideThree))
             Case Localizer.OverrideOptionNine
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Auth_Title", AppState.DefaultOverrideNine))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Auth_Title", AppState.DefaultOverrideNine))
             Case Localizer.OverrideOptionTwo
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Arc_User", AppState.DefaultOverrideTwo))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_User", AppState.DefaultOverrideTwo))
             Case Localizer.OverrideOptionFour
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Arc_Url", AppState.DefaultOverrideFour))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_Url", AppState.DefaultOverrideFour))
             Case Localizer.OverrideOptionOne
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Creator_User", AppState.DefaultOverrideOne))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_User", AppState.DefaultOverrideOne))
             Case Localizer.OverrideOptionFive
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Creator_Url", AppState.DefaultOverrideFive))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Url", AppState.DefaultOverrideFive))
             Case Localizer.OverrideOptionSix
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Creator_Origin", AppState.DefaultOverrideSix))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Origin", AppState.DefaultOverrideSix))
             Case Localizer.OverrideOptionSeven
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Creator_Test", AppState.DefaultOverrideSeven))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Test", AppState.DefaultOverrideSeven))
             Case Localizer.OverrideOptionEight
-                txtEV.Text = ArchiveChecker.Balance(AppState.Config.ReadString(iniSection, "EVO_Ori_Ver", AppState.DefaultOverrideEight))
+                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Ori_Ver", AppState.DefaultOverrideEight))
         End Select
         ' Filling txtEV fires TextChanged while OldText still holds the previous option's value,
         ' which can enable Set. Recording the loaded text and then disabling Set leaves Set
@@ -132,7 +132,7 @@ Public Class fOverrides
     Private Sub txtEV_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEV.LostFocus
         ' Assigning Text fires TextChanged again, so colour and Set state follow the balanced
         ' value.
-        txtEV.Text = ArchiveChecker.Balance(txtEV.Text)
+        txtEV.Text = ArchiveChecker.NormalizePath(txtEV.Text)
     End Sub
 
 	Private Sub txtEV_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEV.TextChanged

@@ -1,0 +1,15 @@
+Imports System.IO
+
+''' <summary>
+''' Appends errors to the log file that the error log form shows, sends and deletes.
+''' </summary>
+Module DiagnosticLog
+
+    Friend Sub WriteDetailedLog(ByVal title As String, ByVal message As String)
+        Try
+            File.AppendAllText(Application.StartupPath & "\sgbError.log", DateTime.Now.ToString() & " " & Application.ProductVersion & " " & title & ": " & message & Environment.NewLine)
+        Catch ex As IOException
+        End Try
+    End Sub
+
+End Module
