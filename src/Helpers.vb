@@ -183,7 +183,9 @@ Module DataLoader
 
     Friend Sub Reload()
         For Each item As ListViewItem In My.Forms.fMain.b_alvDetected.Items
+            ' The list fillers read the states from these two sections: PageListing at start, ListViewManager on a rebuild
             AppState.CheckStates.WriteBoolean(StringResources.LookupString(45770347), item.Text, item.Checked)
+            AppState.CheckStates.WriteBoolean("", item.Text, item.Checked)
         Next
     End Sub
 

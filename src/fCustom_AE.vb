@@ -67,7 +67,7 @@ Partial Public Class fCustom_AE
                         Dim pAddEntry As New PageListing.PageEntry
                         pAddEntry = Create_Entry(pAddEntry)
                         My.Forms.fCustom.alvCustom.Items.Add(txtEntry.Text) : ListViewManager.UpdateLeftPanelState()
-                        Me.Dispose()
+                        Me.Close()
 
                     End If
 
@@ -82,7 +82,7 @@ Partial Public Class fCustom_AE
                         Dim pAddEntry As New PageListing.PageEntry
                         pAddEntry = Create_Entry(pAddEntry)
                         ListViewManager.UpdateLeftPanelState()
-                        Me.Dispose()
+                        Me.Close()
 
                     Else : If PageListing.ListedEntries.ContainsKey(txtEntry.Text) Then
                             MessageBox.Show(Localizer.CustomEighthText & Chr(34) & txtEntry.Text & Chr(34) & Localizer.CustomNinthText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
@@ -98,7 +98,7 @@ Partial Public Class fCustom_AE
                             My.Forms.fCustom.alvCustom.Items.RemoveAt(My.Forms.fCustom.alvCustom.SelectedIndices(0))
                             My.Forms.fCustom.alvCustom.Items.Add(txtEntry.Text)
                             ListViewManager.UpdateLeftPanelState()
-                            Me.Dispose()
+                            Me.Close()
 
                         End If
                     End If

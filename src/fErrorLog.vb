@@ -37,7 +37,7 @@ Public Class fErrorLog
         If IO.File.Exists(Application.StartupPath & "\sgbError.log") Then
             IO.File.Delete(Application.StartupPath & "\sgbError.log")
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub bwSend_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwSend.DoWork
@@ -103,7 +103,7 @@ Public Class fErrorLog
                 btnDeleteLog_Click(Me, e)
             Else
                 MessageBox.Show(sImportentMessage.Replace("\n", Environment.NewLine), Localizer.ErrorLogToolTip, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Me.Dispose()
+                Me.Close()
             End If
         End If
     End Sub

@@ -1,0 +1,167 @@
+Imports System.ComponentModel
+Imports System.Reflection
+Imports Ionic.Zip
+Imports quaranex
+
+' The main window's jobs, run through its own handlers.
+Public Class MainWindowTests
+    Implements IDisposable
+
+    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly _backups As String
+
+    Public Sub New()
+        _backups = Path.Combine(_folder, "backups")
+        Directory.CreateDirectory(_backups)
+        AppState.Config = New IniFile(Path.Combine(_folder, "Settings.ini"))
+        AppState.CheckStates = New IniFile(Path.Combine(_folder, "CheckStates.ini"))
+        PageListing.ProjectEntries.Clear()
+        PageListing.ArchivedEntries.Clear()
+        LogFile._lines.Clear()
+        MainForm.b_alvDetected.Items.Clear()
+        MainForm.r_alvDetected.Items.Clear()
+        MainForm.txtBackupPath.Text = _backups
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        MainForm.b_alvDetected.Handle.ToInt64()
+        MainForm.r_alvDetected.Handle.ToInt64()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(_folder, True)
+    End Sub
+
+    Private Shared ReadOnly Property MainForm As fMain
+        Get
+            Return quaranex.My.MyProject.Forms.fMain
+        End Get
+    End Property
+
+    Private Shared Sub Raise(ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
+        GetType(fMain).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(MainForm, {MainForm, If(e, EventArgs.Empty)})
+    End Sub
+
+    Private Shared Sub WaitFor(ByVal worker As BackgroundWorker)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
+        While worker.IsBusy AndAlso DateTime.Now < deadline
+            Application.DoEvents()
+        End While
+    End Sub
+
+    ' An entry backed up as its whole folder, listed and checked as the program lists it
+    Private Function AddEntry(ByVal name As String) As String
+        Dim data As String = Path.Combine(_folder, name)
+        Directory.CreateDirectory(data)
+        File.WriteAllText(Path.Combine(data, "save.dat"), name)
+        Dim entry As New PageListing.PageEntry With {.Name = name, .Location = data, .Origin = String.Empty, .Notes = StringResources.LookupString(-2049138520)}
+        PageListing.AddListItem(entry, PageListing.ProjectEntries, MainForm.b_alvDetected)
+        MainForm.b_alvDetected.Items(MainForm.b_alvDetected.Items.Count - 1).Checked = True
+        Return data
+    End Function
+
+    Private Function ArchivePath(ByVal name As String) As String
+        Return _backups & StringResources.LookupString(-2049138052) & name & StringResources.LookupString(-2049138067)
+    End Function
+
+    <Fact>
+    Public Sub BackupZipsEachCheckedEntryIntoTheBackupFolder()
+        AppSettings.AppendDateSuffix = False
+        AppSettings.AppendCounterSuffix = False
+        AddEntry("Alpha")
+        AddEntry("Beta")
+        MainForm.b_alvDetected.Items(1).Checked = False
+        Raise("OnStartClick")
+        WaitFor(MainForm.bwBackup)
+        Dim checkedName As String = MainForm.b_alvDetected.Items(0).Text
+        Using zip As ZipFile = ZipFile.Read(ArchivePath(checkedName))
+            Assert.Equal({"save.dat"}, zip.EntryFileNames.ToArray())
+        End Using
+        Assert.False(File.Exists(ArchivePath(MainForm.b_alvDetected.Items(1).Text)))
+        Assert.True(MainForm.b_btnBackup.Enabled)
+        Assert.False(MainForm.b_btnStop.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub RestoreExtractsEachCheckedArchiveIntoItsFolder()
+        Dim target As String = Path.Combine(_folder, "restored")
+        Using zip As New ZipFile(ArchivePath("Gamma"))
+            zip.AddEntry("save.dat", "gamma")
+            zip.Save()
+        End Using
+        PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Gamma", .Location = target, .Summary = String.Empty}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
+        MainForm.r_alvDetected.Items(0).Checked = True
+        Raise("OnStartSecondClick")
+        WaitFor(MainForm.bwRestore)
+        Assert.Equal("gamma", File.ReadAllText(Path.Combine(target, "save.dat")))
+        Assert.True(MainForm.r_btnRestore.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub NothingStartsWithAnInvalidFolderOrNoCheckedEntry()
+        AddEntry("Delta")
+        MainForm.txtBackupPath.Text = Path.Combine(_folder, "missing")
+        Assert.Equal(Drawing.Color.Red, MainForm.txtBackupPath.ForeColor)
+        Assert.False(MainForm.b_btnBackup.Enabled)
+        AppLauncher._silentMode = True
+        Try
+            Raise("OnStartClick")
+        Finally
+            AppLauncher._silentMode = False
+        End Try
+        Assert.False(MainForm.bwBackup.IsBusy)
+        MainForm.txtBackupPath.Text = _backups
+        Raise("UncheckAllFirstItems")
+        Raise("OnStartClick")
+        Assert.False(MainForm.bwBackup.IsBusy)
+        Assert.Empty(Directory.GetFiles(_backups))
+    End Sub
+
+    <Fact>
+    Public Sub AValidBackupFolderIsSavedAndRestoredAtTheNextStart()
+        Assert.Equal(Drawing.Color.Black, MainForm.txtBackupPath.ForeColor)
+        MainForm.txtBackupPath.Text = String.Empty
+        AppState.Config = New IniFile(Path.Combine(_folder, "Settings.ini"))
+        AppSettings.LoadMainWindowLayout()
+        Assert.Equal(_backups, MainForm.txtBackupPath.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AColumnChoiceShowsTheColumnOnBothListsAndIsSaved()
+        Dim shown As Boolean = MainForm.cxmDataPath.Checked
+        Raise("ToggleFirstColumnWidths")
+        Assert.Equal(Not shown, AppSettings.ShowSecondColumn)
+        Assert.Equal(If(shown, -1, 1), MainForm.b_alvDetected.Columns.IndexOf(ListViewManager.LeftColumnTwo))
+        Assert.Equal(If(shown, -1, 1), MainForm.r_alvDetected.Columns.IndexOf(ListViewManager.RightColumnTwo))
+        MainForm.cxmDataPath.Checked = shown
+        AppState.Config = New IniFile(Path.Combine(_folder, "Settings.ini"))
+        AppSettings.LoadMainWindowLayout()
+        Assert.Equal(Not shown, MainForm.cxmDataPath.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub IgnoringAnEntryTakesItOffTheListAndWritesTheIgnoreFile()
+        Dim ignoreFile As String = Application.StartupPath & StringResources.LookupString(45761012)
+        If File.Exists(ignoreFile) Then File.Delete(ignoreFile)
+        AddEntry("Epsilon")
+        MainForm.b_alvDetected.Items(0).Selected = True
+        Try
+            Raise("RemoveFirstListItem")
+            Assert.Empty(MainForm.b_alvDetected.Items)
+            Assert.False(PageListing.ProjectEntries.ContainsKey("Epsilon"))
+            Assert.Equal({"Epsilon"}, File.ReadAllLines(ignoreFile))
+            Assert.Equal({"Epsilon"}, LogFile._lines.ToArray())
+        Finally
+            File.Delete(ignoreFile)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAnArchiveRemovesItsFileAndItsRow()
+        File.WriteAllText(ArchivePath("Zeta"), "")
+        PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Zeta", .Location = _folder}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
+        MainForm.r_alvDetected.Items(0).Selected = True
+        Raise("DeleteSelectedFile")
+        Assert.False(File.Exists(ArchivePath("Zeta")))
+        Assert.Empty(MainForm.r_alvDetected.Items)
+    End Sub
+
+End Class
