@@ -7,7 +7,7 @@ Module DiagnosticLog
 
     Friend Sub WriteDetailedLog(ByVal title As String, ByVal message As String)
         Try
-            File.AppendAllText(Application.StartupPath & "\sgbError.log", DateTime.Now.ToString() & " " & Application.ProductVersion & " " & title & ": " & message & Environment.NewLine)
+            File.AppendAllText(Application.StartupPath & StringResources.LookupString(-2049134068), DateTime.Now.ToString() & " " & Application.ProductVersion & " " & title & ": " & message & Environment.NewLine)
         Catch ex As IOException
         End Try
     End Sub

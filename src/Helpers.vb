@@ -53,6 +53,7 @@ Module ArchiveChecker
 
     ' A full path without a trailing separator
     Friend Function NormalizePath(ByVal path As String) As String
+        If path = String.Empty Then Return path
         Dim fullPath As String = IO.Path.GetFullPath(path)
         If fullPath.Length > IO.Path.GetPathRoot(fullPath).Length Then fullPath = fullPath.TrimEnd(IO.Path.DirectorySeparatorChar, IO.Path.AltDirectorySeparatorChar)
         Return fullPath

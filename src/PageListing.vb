@@ -332,7 +332,8 @@ Module PageListing
                 writer.Indentation = 2
                 writer.WriteStartDocument()
                 writer.WriteWhitespace(Environment.NewLine)
-                writer.WriteStartElement("iogames")
+                writer.WriteStartElement("quaranex")
+                writer.WriteStartElement("sold")
                 ' Rows are written in ListView order. Each row's text must be a key in
                 ' ListedEntries, or the lookup throws and the writer is closed with a partial
                 ' file.

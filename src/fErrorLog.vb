@@ -34,8 +34,8 @@ Public Class fErrorLog
 
     Private Sub btnDeleteLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         txtErrorLog.Clear()
-        If IO.File.Exists(Application.StartupPath & "\sgbError.log") Then
-            IO.File.Delete(Application.StartupPath & "\sgbError.log")
+        If IO.File.Exists(Application.StartupPath & StringResources.LookupString(-2049134068)) Then
+            IO.File.Delete(Application.StartupPath & StringResources.LookupString(-2049134068))
         End If
         Me.Close()
     End Sub
@@ -62,14 +62,14 @@ Public Class fErrorLog
                 myXmlDoc.Load(reader)
             End Using
             xmlEntry = myXmlDoc.SelectSingleNode("Server")
-            Dim Server As String = xmlEntry.InnerText & xmlEntry.Attributes.Item("Folder").InnerText
-            Dim UserName As String = xmlEntry.Attributes.Item("User").InnerText
-            Dim Password As String = xmlEntry.Attributes.Item("Password").InnerText
+            Dim Server As String = xmlEntry.InnerText & xmlEntry.Attributes.ItemOf("Folder").InnerText
+            Dim UserName As String = xmlEntry.Attributes.ItemOf("User").InnerText
+            Dim Password As String = xmlEntry.Attributes.ItemOf("Password").InnerText
 
             xmlNodes = myXmlDoc.SelectNodes("AllowedUser")
             For Each PWD In xmlNodes
-                If Environment.UserName = PWD.Attributes.Item("Name").InnerText Then
-                    If PWD.Attributes.Item("Mac").InnerText = sMac Then
+                If Environment.UserName = PWD.Attributes.ItemOf("Name").InnerText Then
+                    If PWD.Attributes.ItemOf("Mac").InnerText = sMac Then
                         sImportentMessage = PWD.ChildNodes(0).InnerText
                         lImportent = True
                         Exit For
@@ -78,8 +78,8 @@ Public Class fErrorLog
             Next
             Try
                 Dim TargetNameLog As String = ArchiveChecker.ToSafeFileName(Environment.UserName & "_" & sMac & "_" & DateTime.Now.ToString) & ".log"
-                If System.IO.File.Exists(Application.StartupPath & "\sgbError.log") AndAlso Not lImportent Then
-                    My.Computer.Network.UploadFile(Application.StartupPath & "\sgbError.log", Server & TargetNameLog, UserName, Password)
+                If System.IO.File.Exists(Application.StartupPath & StringResources.LookupString(-2049134068)) AndAlso Not lImportent Then
+                    My.Computer.Network.UploadFile(Application.StartupPath & StringResources.LookupString(-2049134068), Server & TargetNameLog, UserName, Password)
                 End If
             Catch ex As Exception
                 DiagnosticLog.WriteDetailedLog("Upload error log", ex.Message)
@@ -112,8 +112,8 @@ Public Class fErrorLog
         Try
             With txtErrorLog
                 .Clear()
-                If IO.File.Exists(Application.StartupPath & "\sgbError.log") Then
-                    .Text = IO.File.ReadAllText(Application.StartupPath & "\sgbError.log").Trim
+                If IO.File.Exists(Application.StartupPath & StringResources.LookupString(-2049134068)) Then
+                    .Text = IO.File.ReadAllText(Application.StartupPath & StringResources.LookupString(-2049134068)).Trim
                 End If
                 .SelectionStart = txtErrorLog.TextLength
                 .ScrollToCaret()

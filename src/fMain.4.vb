@@ -210,7 +210,7 @@ Partial Public Class fMain
                     End Using
 
                 Catch ex As Exception
-                    DiagnosticLog.WriteDetailedLog(StringResources.LookupString(-2049135050) + Path.GetFileName(PageListing.ProjectEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) + StringResources.LookupString(-2049138067)), ex.Message)
+                    DiagnosticLog.WriteDetailedLog(StringResources.LookupString(-2049135050) + Path.GetFileName(PageListing.ArchivedEntries.Item(AppState.SelectedKey).Name.Replace(StringResources.LookupString(-2049138076), StringResources.LookupString(-2049133855)) + StringResources.LookupString(-2049138067)), ex.Message)
                 End Try
 
                 'Remove decyrpted obj config file

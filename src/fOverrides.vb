@@ -7,6 +7,7 @@ Public Class fOverrides
 		Me.Icon = My.Resources.GetAppIcon()
 		Localizer.LoadLanguage()
 		AppSettings.LoadFifthWindowPosition()
+		cmbEVSelect.Items.AddRange(New Object() {Localizer.OverrideOptionOne, Localizer.OverrideOptionTwo, Localizer.OverrideOptionThree, Localizer.OverrideOptionFour, Localizer.OverrideOptionFive, Localizer.OverrideOptionSix, Localizer.OverrideOptionSeven, Localizer.OverrideOptionEight, Localizer.OverrideOptionNine})
 		cmbEVSelect.SelectedIndex = AppState.Config.ReadInteger("Interface", "lastOverride", 0)
         btnSet.Enabled = False
 	End Sub
