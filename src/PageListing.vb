@@ -383,7 +383,12 @@ Module PageListing
     Friend Sub ScanArchives()
         If Not ArchiveChecker.IsValidPath(My.Forms.fMain.txtBackupPath.Text) Then Exit Sub
 
-        Dim archiveFiles As String() = Directory.GetFiles(My.Forms.fMain.txtBackupPath.Text, "", SearchOption.TopDirectoryOnly)
+        Dim archiveFiles As String() = {}
+        Try
+            archiveFiles = Directory.GetFiles(My.Forms.fMain.txtBackupPath.Text, "", SearchOption.TopDirectoryOnly)
+        Catch ex As ArgumentException
+            DiagnosticLog.WriteDetailedLog("ScanArchives", ex.Message)
+        End Try
         Dim singleGameData As PageEntry
         Dim lines As String()
 

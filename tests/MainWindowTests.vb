@@ -120,7 +120,7 @@ Public Class MainWindowTests
         Assert.Equal(Drawing.Color.Black, MainForm.txtBackupPath.ForeColor)
         MainForm.txtBackupPath.Text = String.Empty
         AppState.Config = New IniFile(Path.Combine(_folder, "Settings.ini"))
-        AppSettings.LoadMainWindowLayout()
+        Raise("OnMainFormLoad")
         Assert.Equal(_backups, MainForm.txtBackupPath.Text)
     End Sub
 
