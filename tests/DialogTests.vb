@@ -163,11 +163,14 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub TheLanguageFileGivesTheTextsAndCaptions()
+    Public Sub ChoosingALanguageLoadsAppliesAndSavesIt()
+        Forms.fMain.o_cmbLanguage.SelectedItem = Nothing
+        Forms.fMain.o_cmbLanguage.SelectedItem = "English"
         Assert.Equal("Archives found:", Localizer.ItemCountPrefix)
-        Localizer.ApplyLanguage()
         Assert.Equal("Backup", Forms.fMain.tabMain_Backup.Text)
         Assert.Equal("Open archive", Forms.fMain.r_cxmOpenArchive.Text)
+        Assert.Equal("English", AppState.Config.ReadString(StringResources.LookupString(45761546), StringResources.LookupString(45761607), Nothing))
+        Assert.Equal(Drawing.Color.Green, Forms.fMain.o_lblVersion.ForeColor)
     End Sub
 
     <Fact>

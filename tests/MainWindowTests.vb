@@ -21,6 +21,7 @@ Public Class MainWindowTests
         MainForm.b_alvDetected.Items.Clear()
         MainForm.r_alvDetected.Items.Clear()
         MainForm.txtBackupPath.Text = _backups
+        Localizer.LoadLanguage()
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         MainForm.b_alvDetected.Handle.ToInt64()
         MainForm.r_alvDetected.Handle.ToInt64()
@@ -162,6 +163,89 @@ Public Class MainWindowTests
         Raise("DeleteSelectedFile")
         Assert.False(File.Exists(ArchivePath("Zeta")))
         Assert.Empty(MainForm.r_alvDetected.Items)
+    End Sub
+
+    <Fact>
+    Public Sub StopEndsTheBackupAfterTheEntryInWork()
+        AppSettings.AppendDateSuffix = False
+        AppSettings.AppendCounterSuffix = False
+        For Each name As String In {"Eta", "Theta", "Iota"}
+            AddEntry(name)
+        Next
+        Raise("OnStartClick")
+        Raise("OnCancelClick")
+        WaitFor(MainForm.bwBackup)
+        Assert.True(AppState.Cancelled)
+        Assert.True(Directory.GetFiles(_backups).Length < 3)
+        Assert.True(MainForm.b_btnBackup.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ColumnClicksSortAndAClickOnTheSameColumnReverses()
+        For Each name As String In {"Beta", "Alpha", "Gamma"}
+            AddEntry(name)
+        Next
+        MainForm.b_alvDetected.ListViewItemSorter = AppState.LeftSorter
+        AppState.LeftSorter.SortColumn = 1
+        Raise("OnFirstColumnClick", New ColumnClickEventArgs(0))
+        Assert.Equal({"Alpha", "Beta", "Gamma"}, MainForm.b_alvDetected.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+        Raise("OnFirstColumnClick", New ColumnClickEventArgs(0))
+        Assert.Equal({"Gamma", "Beta", "Alpha"}, MainForm.b_alvDetected.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SelectAllAndNoneSetEveryCheckBox()
+        AddEntry("Kappa")
+        AddEntry("Lambda")
+        Raise("UncheckAllFirstItems")
+        Assert.Empty(MainForm.b_alvDetected.CheckedItems)
+        Raise("CheckAllFirstItems")
+        Assert.Equal(2, MainForm.b_alvDetected.CheckedItems.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheLastAccessLabelShowsForOneSelectedArchive()
+        File.WriteAllText(ArchivePath("Mu"), "")
+        PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Mu", .Location = _folder}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
+        PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Nu", .Location = _folder}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
+        MainForm.r_alvDetected.FindItemWithText("Mu").Selected = True
+        Raise("UpdateLastAccessLabel")
+        Assert.EndsWith(File.GetLastAccessTime(ArchivePath("Mu")).ToString(), MainForm.r_lblModDate.Text)
+        MainForm.r_alvDetected.FindItemWithText("Nu").Selected = True
+        Raise("UpdateLastAccessLabel")
+        Assert.Equal(Localizer.SearchEmptyText, MainForm.r_lblModDate.Text)
+        MainForm.r_alvDetected.FindItemWithText("Nu").Selected = False
+        Raise("UpdateLastAccessLabel")
+        Assert.Equal(String.Empty, MainForm.r_lblModDate.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheItemTooltipShowsTheEntrysNote()
+        PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Xi", .Location = _folder, .Summary = "Xi title", .Warning = "A note"}, PageListing.ProjectEntries, MainForm.b_alvDetected)
+        AppSettings.ShowFifthColumn = False
+        Raise("ShowFirstListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.b_alvDetected.Items(0)))
+        Assert.Equal("A note", MainForm.tipNote.GetToolTip(MainForm.b_alvDetected))
+    End Sub
+
+    <Fact>
+    Public Sub TheDatabaseSwitchTurnsItsFiveSubSwitchesOnAndOff()
+        MainForm.o_chkDetectStandardDB.Checked = True
+        MainForm.o_chkDetectStandardDB.Checked = False
+        Assert.False(MainForm.o_chkDetectGames.Enabled)
+        Assert.False(AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), True))
+        MainForm.o_chkDetectStandardDB.Checked = True
+        Assert.True(MainForm.o_chkDetectApplications.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckAndReportGiveTheControlsBack()
+        Raise("StartScan")
+        Assert.False(MainForm.pnlQuickAccess.Enabled)
+        WaitFor(MainForm.bwUpdate)
+        Assert.True(MainForm.pnlQuickAccess.Enabled)
+        Assert.Equal(Localizer.GroupHeaderSix, MainForm.lblStatus.Text)
+        Raise("RefreshControlStates")
+        Assert.True(MainForm.b_btnBackup.Enabled)
     End Sub
 
 End Class
