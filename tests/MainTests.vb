@@ -90,11 +90,16 @@ Public Class MainTests
         AppSettings.BuildOutputFileName()
         Assert.Equal("Entry", AppState.OutputName)
         File.WriteAllText(_folder & StringResources.LookupString(-2049138052) & "Entry" & StringResources.LookupString(-2049138067), "")
+        Dim second As String = _folder & StringResources.LookupString(-2049138052) & "Entry" & StringResources.LookupString(45761343) & "2" & StringResources.LookupString(45768951)
         Try
             AppSettings.BuildOutputFileName()
             Assert.Equal("Entry" & StringResources.LookupString(45761343) & "2" & StringResources.LookupString(45763663), AppState.OutputName)
+            File.WriteAllText(second, "")
+            AppSettings.BuildOutputFileName()
+            Assert.Equal("Entry" & StringResources.LookupString(45761343) & "3" & StringResources.LookupString(45763663), AppState.OutputName)
         Finally
             File.Delete(_folder & StringResources.LookupString(-2049138052) & "Entry" & StringResources.LookupString(-2049138067))
+            File.Delete(second)
         End Try
         AppSettings.AppendCounterSuffix = False
         AppSettings.AppendDateSuffix = True
