@@ -295,7 +295,7 @@ Partial Public Class fMain
         Me.r_alvDetected.Sort()
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles o_cmbLanguage.SelectedIndexChanged
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load, o_cmbLanguage.SelectedIndexChanged
         Localizer.LoadLanguage()
         Localizer.ApplyLanguage()
 
