@@ -120,20 +120,20 @@ Module MenuStateManager
 
     Friend Sub DisableMainControls()
         AppState.Cancelled = False
-        SetMainControls(False)
+        SetTabControls(My.Forms.fMain.tabMain_Backup, My.Forms.fMain.b_btnStop, False)
     End Sub
 
     Friend Sub EnableMainControls()
-        SetMainControls(True)
+        SetTabControls(My.Forms.fMain.tabMain_Backup, My.Forms.fMain.b_btnStop, True)
     End Sub
 
     Friend Sub DisableSecondaryControls()
         AppState.Cancelled = False
-        SetSecondaryControls(False)
+        SetTabControls(My.Forms.fMain.tabMain_Restore, My.Forms.fMain.r_btnStop, False)
     End Sub
 
     Friend Sub EnableSecondaryControls()
-        SetSecondaryControls(True)
+        SetTabControls(My.Forms.fMain.tabMain_Restore, My.Forms.fMain.r_btnStop, True)
     End Sub
 
     Friend Sub DisableToolbarControls()
@@ -144,26 +144,12 @@ Module MenuStateManager
         SetToolbarControls(True)
     End Sub
 
-    ' The Stop button is on only while the run is
-    Private Sub SetMainControls(ByVal enabled As Boolean)
-        With My.Forms.fMain
-            .b_btnBackup.Enabled = enabled
-            .b_btnRefresh.Enabled = enabled
-            .b_btnSelectAll.Enabled = enabled
-            .b_btnSelectNone.Enabled = enabled
-            .b_btnStop.Enabled = Not enabled
-        End With
-        SetToolbarControls(enabled)
-    End Sub
-
-    Private Sub SetSecondaryControls(ByVal enabled As Boolean)
-        With My.Forms.fMain
-            .r_btnRestore.Enabled = enabled
-            .r_btnRefresh.Enabled = enabled
-            .r_btnSelectAll.Enabled = enabled
-            .r_btnSelectNone.Enabled = enabled
-            .r_btnStop.Enabled = Not enabled
-        End With
+    ' The buttons of a tab are off while its run goes on; its Stop button is on only then
+    Private Sub SetTabControls(ByVal page As TabPage, ByVal stopButton As Button, ByVal enabled As Boolean)
+        For Each pageButton As Button In page.Controls.OfType(Of Button)()
+            pageButton.Enabled = enabled
+        Next
+        stopButton.Enabled = Not enabled
         SetToolbarControls(enabled)
     End Sub
 
