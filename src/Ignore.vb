@@ -98,14 +98,14 @@ Public Class Ignore
         For Each item As Windows.Forms.ListViewItem In Me.lstIgnored.Items
             item.Checked = True
         Next
-        Me.lstCurrent.Select()
+        Me.lstIgnored.Select()
     End Sub
 
     Private Sub btnIgnoredSelectNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIgnoredSelectNone.Click
         For Each item As Windows.Forms.ListViewItem In Me.lstIgnored.Items
             item.Checked = False
         Next
-        Me.lstCurrent.Select()
+        Me.lstIgnored.Select()
     End Sub
 
     Private Sub lstIgnored_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstIgnored.ColumnClick

@@ -14,16 +14,16 @@ Module LogFile
         Try
             ' Opened with append set to False, so each export replaces the whole file rather than
             ' adding to it.
-            Dim sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & StringResources.LookupString(45761012), False)
-            With sw
-                .BaseStream.Seek(0, SeekOrigin.End)
-                ' Writes one line per entry in the ignore form's list, using only the item text.
-                For Each item As ListViewItem In My.Forms.fIgnore.alvIgnored.Items
-                    sw.Write(item.Text)
-                    sw.WriteLine()
-                Next
-            End With
-            sw.Dispose()
+            Using sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & StringResources.LookupString(45761012), False)
+                With sw
+                    .BaseStream.Seek(0, SeekOrigin.End)
+                    ' Writes one line per entry in the ignore form's list, using only the item text.
+                    For Each item As ListViewItem In My.Forms.fIgnore.alvIgnored.Items
+                        sw.Write(item.Text)
+                        sw.WriteLine()
+                    Next
+                End With
+            End Using
         Catch ex As Exception
             Dialogs.ShowError(StringResources.LookupString(45772940), ex.Message)
         End Try

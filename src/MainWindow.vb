@@ -26,6 +26,7 @@ Partial Public Class MainWindow
             ErrorLog.Reset()
             Preferences.Load()
             wc = Catalog.Apps(State.CurrentApp)
+            Preferences.BuildOutputFileName() : State.CurrentArchive = State.OutputName
             If wc.Image <> String.Empty Then
                 Launcher.Run(Texts.Decode(1707438420), Texts.Decode(1707438402) & Convert.ToChar(34) & wc.Image & Convert.ToChar(34) & Texts.Decode(1707435873) & Convert.ToChar(34) & wc.Folder & Texts.Decode(1707438412) & Convert.ToChar(34))
             End If
@@ -188,9 +189,9 @@ SaltaFinoAiProssimi:
             If Ghosts.Version < CInt(node.ChildNodes(0).InnerText) AndAlso IsRelativeFileName(node.Attributes(0).InnerText) Then
                 SetStatus(Lang.Downloading & Texts.Decode(1707435873) & node.Attributes(0).InnerText & Texts.Decode(1707438679))
                 State.UpdatesCount += 1 : State.GhostsUpdated = True
-                Dim wc As New WebClient()
-                wc.DownloadFile(New System.Uri(node.ChildNodes.Item(1).InnerText), Texts.Decode(1707438802) & node.Attributes(0).InnerText)
-                wc.Dispose()
+                Using wc As New WebClient()
+                    wc.DownloadFile(New System.Uri(node.ChildNodes.Item(1).InnerText), Texts.Decode(1707438802) & node.Attributes(0).InnerText)
+                End Using
             End If
             ' === DATABASE SGB ===
             node = xml.SelectSingleNode(Texts.Decode(1707438786))
@@ -202,9 +203,9 @@ SaltaFinoAiProssimi:
                 If tempIni.ReadInteger(Texts.Decode(1707438831), Texts.Decode(1707438853), 0) < CInt(child.ChildNodes.Item(0).InnerText) Then
                     SetStatus(Lang.Downloading & Texts.Decode(1707435873) & child.Attributes(0).InnerText & Texts.Decode(1707438679))
                     State.UpdatesCount += 1 : State.DatabaseUpdated = True
-                    Dim wc As New WebClient()
-                    wc.DownloadFile(New System.Uri(child.ChildNodes.Item(1).InnerText), Texts.Decode(1707438882) & child.Attributes(0).InnerText)
-                    wc.Dispose()
+                    Using wc As New WebClient()
+                        wc.DownloadFile(New System.Uri(child.ChildNodes.Item(1).InnerText), Texts.Decode(1707438882) & child.Attributes(0).InnerText)
+                    End Using
                 End If
             Next
             Select Case State.UpdatesCount

@@ -56,10 +56,8 @@ Public Class fCustom_AE
 
 #Region "Buttons & Functions"
     Private Sub BrowseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
-        BrowseDialog.ShowDialog()
-        ' The dialog result is ignored; only an existing folder replaces the text, so a cancel
-        ' with no earlier selection leaves it unchanged.
-        If IO.Directory.Exists(BrowseDialog.SelectedPath) Then
+        ' Only an existing folder chosen with OK replaces the text, so a cancel leaves it unchanged.
+        If BrowseDialog.ShowDialog() = DialogResult.OK AndAlso IO.Directory.Exists(BrowseDialog.SelectedPath) Then
             DataPathTextBox.Text = BrowseDialog.SelectedPath
         End If
     End Sub
@@ -91,6 +89,7 @@ Public Class fCustom_AE
                         ' hive root itself, so it is refused along with a missing key.
                         If localKey Is Nothing OrElse localKeyPath.Trim = String.Empty Then
                             MessageBox.Show(LocalizedText.OverrideHintThree, LocalizedText.CustomErrorText, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            If localKey IsNot Nothing Then localKey.Dispose()
                             Exit Sub
                         End If
                         localKey.Dispose()
@@ -100,6 +99,7 @@ Public Class fCustom_AE
                         Dim machineKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(machineKeyPath, False)
                         If machineKey Is Nothing OrElse machineKeyPath.Trim = String.Empty Then
                             MessageBox.Show(LocalizedText.OverrideHintThree, LocalizedText.CustomErrorText, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            If machineKey IsNot Nothing Then machineKey.Dispose()
                             Exit Sub
                         End If
                         machineKey.Dispose()

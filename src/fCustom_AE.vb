@@ -41,8 +41,7 @@ Partial Public Class fCustom_AE
     End Sub
 
     Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
-        AEBrowse.ShowDialog()
-        If IO.Directory.Exists(AEBrowse.SelectedPath) Then
+        If AEBrowse.ShowDialog() = DialogResult.OK AndAlso IO.Directory.Exists(AEBrowse.SelectedPath) Then
             txtDataPath.Text = AEBrowse.SelectedPath
         End If
     End Sub

@@ -58,7 +58,7 @@ Public Class fErrorLog
             Dim PWD As XmlNode
             Dim readerSettings As New XmlReaderSettings
             readerSettings.DtdProcessing = DtdProcessing.Ignore
-            Using reader As XmlReader = XmlReader.Create("http://support.example/errorlog/server.xml", readerSettings)
+            Using reader As XmlReader = XmlReader.Create("https://support.example/errorlog/server.xml", readerSettings)
                 myXmlDoc.Load(reader)
             End Using
             xmlEntry = myXmlDoc.SelectSingleNode("Server")
@@ -66,7 +66,7 @@ Public Class fErrorLog
             Dim UserName As String = xmlEntry.Attributes.ItemOf("User").InnerText
             Dim Password As String = xmlEntry.Attributes.ItemOf("Password").InnerText
 
-            xmlNodes = myXmlDoc.SelectNodes("AllowedUser")
+            xmlNodes = xmlEntry.SelectNodes("AllowedUser")
             For Each PWD In xmlNodes
                 If Environment.UserName = PWD.Attributes.ItemOf("Name").InnerText Then
                     If PWD.Attributes.ItemOf("Mac").InnerText = sMac Then

@@ -128,7 +128,7 @@ Public Class fIgnore
             oNukeItem.Checked = True
         Next
 
-        alvCurrent.Select()
+        alvIgnored.Select()
     End Sub
 
     Private Sub btnIgnoredSelectNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIgnoredSelectNone.Click
@@ -137,7 +137,7 @@ Public Class fIgnore
             oNukeItem.Checked = False
         Next
 
-        alvCurrent.Select()
+        alvIgnored.Select()
     End Sub
 
     Private Sub alvCurrent_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles alvCurrent.ColumnClick

@@ -132,10 +132,8 @@ Partial Class fMain
         If System.IO.Directory.Exists(txtBackupPath.Text) Then
             PathBrowse.SelectedPath = txtBackupPath.Text
         End If
-        ' The dialog result is not checked. The existence test below decides instead, so
-        ' cancelling leaves the preset or previous folder in place.
-        PathBrowse.ShowDialog()
-        If System.IO.Directory.Exists(PathBrowse.SelectedPath) Then
+        ' Only a folder chosen with OK replaces the box, so cancelling leaves the box as it was.
+        If PathBrowse.ShowDialog() = DialogResult.OK AndAlso System.IO.Directory.Exists(PathBrowse.SelectedPath) Then
             txtBackupPath.Text = PathBrowse.SelectedPath
         End If
     End Sub

@@ -420,7 +420,7 @@ Partial Public Class fMain
 
     Private Sub ShowSecondListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs) Handles r_alvDetected.ItemMouseHover
         Dim strTooltipTitulo As String = PageListing.ArchivedEntries(e.Item.Text).Name
-        Dim strTooltipText As String = PageListing.ArchivedEntries(e.Item.Text).Warning.Replace(StringResources.LookupString(-2049133781), Environment.NewLine)
+        Dim strTooltipText As String = PageListing.ArchivedEntries(e.Item.Text).Warning
 
         If Not String.IsNullOrEmpty(strTooltipText) Then
             strTooltipText = strTooltipText.Replace(StringResources.LookupString(-2049133781), Environment.NewLine)

@@ -187,11 +187,9 @@ Partial Public Class fMain
             Me.GetBrowseDialog.SelectedPath = Me.GetSearchBox.Text
         End If
 
-        Me.GetBrowseDialog.ShowDialog()
-
-        ' The dialog result is ignored; on cancel the path is unchanged, and setting the text
-        ' reruns the validation above.
-        If Directory.Exists(Me.GetBrowseDialog.SelectedPath) Then Me.GetSearchBox.Text = Me.GetBrowseDialog.SelectedPath
+        ' Only a folder chosen with OK is taken, so on cancel the path is unchanged; setting the
+        ' text reruns the validation above.
+        If Me.GetBrowseDialog.ShowDialog() = DialogResult.OK AndAlso Directory.Exists(Me.GetBrowseDialog.SelectedPath) Then Me.GetSearchBox.Text = Me.GetBrowseDialog.SelectedPath
     End Sub
 
     Private Sub OnOverridesClick(sender As Object, e As EventArgs) Handles OverridesButton.Click

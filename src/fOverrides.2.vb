@@ -83,6 +83,7 @@ Public Class fOverrides
                 AppState.fw.uv(sSection, StringDecoder.LookupString(45764316), Me.txtEV.Text)
         End Select
 
+        Me.sEV = Me.txtEV.Text
         Me.btnSet.Enabled = False
         AppState.gw()
     End Sub
@@ -127,10 +128,8 @@ Public Class fOverrides
         If Directory.Exists(Me.txtEV.Text) Then
             Me.PathBrowse.SelectedPath = Me.txtEV.Text
         End If
-        ' The dialog result is not checked. Any existing SelectedPath, including one kept from an
-        ' earlier pick, is copied into the box.
-        Me.PathBrowse.ShowDialog()
-        If Directory.Exists(Me.PathBrowse.SelectedPath) Then
+        ' Only an existing folder chosen with OK is copied into the box.
+        If Me.PathBrowse.ShowDialog() = DialogResult.OK AndAlso Directory.Exists(Me.PathBrowse.SelectedPath) Then
             Me.txtEV.Text = Me.PathBrowse.SelectedPath
         End If
     End Sub

@@ -77,6 +77,7 @@ Public Class fOverrides
             Case Localizer.OverrideOptionEight
                 AppState.Config.WriteString(iniSection, "EVO_Ori_Ver", txtEV.Text)
         End Select
+        OldText = txtEV.Text
         btnSet.Enabled = False
         ' Settings are reloaded after every write, so the change takes effect without reopening
         ' the form.
@@ -125,9 +126,8 @@ Public Class fOverrides
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         ' A folder is preselected only when the box already names an existing directory.
         If IO.Directory.Exists(Me.txtEV.Text) Then PathBrowse.SelectedPath = txtEV.Text
-        PathBrowse.ShowDialog()
-        ' The box is changed only when SelectedPath names an existing directory.
-        If IO.Directory.Exists(PathBrowse.SelectedPath) Then txtEV.Text = PathBrowse.SelectedPath
+        ' The box is changed only when the dialog ends with OK on an existing directory.
+        If PathBrowse.ShowDialog() = DialogResult.OK AndAlso IO.Directory.Exists(PathBrowse.SelectedPath) Then txtEV.Text = PathBrowse.SelectedPath
     End Sub
 
     Private Sub txtEV_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEV.LostFocus

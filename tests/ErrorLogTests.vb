@@ -57,17 +57,32 @@ Public Class ErrorLogTests
         Return shown
     End Function
 
-    <Fact>
-    Public Sub SendUploadsTheLogAndDeletesIt()
+    ' Starts the stand-in with these allowed users (USER:MAC:MESSAGE) and points the program at it
+    Private Sub StartServer(ByVal ParamArray allowed() As String)
         Dim port As Integer = FreePort()
         Dim server As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "ErrorLogServer", "bin", "Debug", "net48", "ErrorLogServer.exe"))
-        _server = Process.Start(New ProcessStartInfo("mono", """" & server & """ " & port & " """ & _uploads & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        _server = Process.Start(New ProcessStartInfo("mono", """" & server & """ " & port & " """ & _uploads & """ errorlog errorlog " & String.Join(" ", allowed.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         _server.StandardOutput.ReadLine()
         UseProxyPort(port)
+    End Sub
+
+    <Fact>
+    Public Sub SendUploadsTheLogAndDeletesIt()
+        StartServer()
         Dim logText As String = File.ReadAllText(_log)
         Assert.Equal(1, Send())
         Assert.Equal(logText, File.ReadAllText(Directory.GetFiles(_uploads).Single()))
         Assert.False(File.Exists(_log))
+        Assert.True(AppState.ErrorLogSent)
+    End Sub
+
+    <Fact>
+    Public Sub AnAllowedUserGetsTheServersMessageAndKeepsTheLog()
+        Dim mac As String = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()(0).GetPhysicalAddress().ToString()
+        StartServer(Environment.UserName & ":" & mac & ":Please write to us")
+        Assert.Equal(1, Send())
+        Assert.True(File.Exists(_log))
+        Assert.Empty(Directory.GetFiles(_uploads))
         Assert.True(AppState.ErrorLogSent)
     End Sub
 

@@ -226,6 +226,9 @@ Public Class MainWindowTests
         AppSettings.ShowFifthColumn = False
         Raise("ShowFirstListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.b_alvDetected.Items(0)))
         Assert.Equal("A note", MainForm.tipNote.GetToolTip(MainForm.b_alvDetected))
+        PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Omicron", .Location = _folder}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
+        Raise("ShowSecondListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.r_alvDetected.Items(0)))
+        Assert.Equal(String.Empty, MainForm.tipNote.GetToolTip(MainForm.r_alvDetected))
     End Sub
 
     <Fact>

@@ -1,17 +1,21 @@
 ' Stand-in for the error-log support server, not the real one. The error-log dialog's Send reads a
-' server list from its own address (http://support.example/errorlog/server.xml) and uploads the log
+' server list from its own address (https://support.example/errorlog/server.xml) and uploads the log
 ' to the server that list names; the start command reaches this program through
-' http_proxy=http://127.0.0.1:PORT. It listens on 127.0.0.1 only, answers a GET of any path ending
-' in server.xml with a server list that points back at itself, and stores each file uploaded with the
-' listed user and password (an HTTP POST, as WebClient.UploadFile sends it) in the upload folder,
-' under the last name of its URL.
-' Usage: mono ErrorLogServer.exe [port (8642)] [upload folder (uploads beside the .exe)] [user] [password]
+' http_proxy=http://127.0.0.1:PORT. It listens on 127.0.0.1 only. A CONNECT opens TLS with the
+' certificate that the build makes beside the .exe (support.pfx, for support.example); over TLS, a GET
+' of any path ending in server.xml gets a server list that points back at itself and names each
+' allowed user given as USER:MAC:MESSAGE. Each file uploaded with the listed user and password (an
+' HTTP POST, as WebClient.UploadFile sends it) is stored in the upload folder under the last name of
+' its URL.
+' Usage: mono ErrorLogServer.exe [port (8642)] [upload folder (uploads beside the .exe)] [user] [password] [USER:MAC:MESSAGE]...
 Module Program
 
     Dim Port As Integer = 8642
     Dim UploadFolder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "uploads")
     Dim User As String = "errorlog"
     Dim Password As String = "errorlog"
+    Dim AllowedUsers As New List(Of String())
+    Dim Certificate As New Security.Cryptography.X509Certificates.X509Certificate2(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "support.pfx"), "")
     Const UploadPath As String = "/errorlog/upload/"
 
     Sub Main(args As String())
@@ -19,6 +23,9 @@ Module Program
         If args.Length > 1 Then UploadFolder = Path.GetFullPath(args(1))
         If args.Length > 2 Then User = args(2)
         If args.Length > 3 Then Password = args(3)
+        For Each entry As String In args.Skip(4)
+            AllowedUsers.Add(entry.Split({":"c}, 3))
+        Next
         Directory.CreateDirectory(UploadFolder)
         Dim listener As New TcpListener(IPAddress.Loopback, Port)
         listener.Start()
@@ -31,19 +38,23 @@ Module Program
 
     Private Sub Serve(client As TcpClient)
         Using client
-            Dim stream As NetworkStream = client.GetStream()
+            Dim stream As Stream = client.GetStream()
             Try
-                Dim head As String = ReadHead(stream)
-                Dim lines() As String = head.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
-                Dim request() As String = lines(0).Split(" "c)
                 Dim headers As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-                For Each line As String In lines.Skip(1)
-                    Dim colon As Integer = line.IndexOf(":"c)
-                    If colon > 0 Then headers(line.Substring(0, colon).Trim()) = line.Substring(colon + 1).Trim()
-                Next
+                Dim request() As String = ReadRequest(stream, headers)
+                Dim scheme As String = "http"
+                If request(0) = "CONNECT" Then
+                    ' A tunnel to the https address: this program answers for it over TLS.
+                    Answer(stream, "200 Connection established", Nothing, Nothing)
+                    Dim tls As New Security.SslStream(stream)
+                    tls.AuthenticateAsServer(Certificate)
+                    stream = tls
+                    scheme = "https"
+                    request = ReadRequest(stream, headers)
+                End If
                 ' A proxied request names the whole address, a direct one only the path.
                 Dim target As String = request(1)
-                If target.StartsWith("/") Then target = "http://" & headers("Host") & target
+                If target.StartsWith("/") Then target = scheme & "://" & headers("Host") & target
                 Dim address As New Uri(target)
                 If headers.ContainsKey("Expect") Then Answer(stream, "100 Continue", Nothing, Nothing)
                 Dim length As Integer = If(headers.ContainsKey("Content-Length"), CInt(headers("Content-Length")), 0)
@@ -56,8 +67,11 @@ Module Program
                 End While
                 Console.WriteLine(request(0) & " " & address.AbsoluteUri)
 
-                If request(0) = "GET" AndAlso address.AbsolutePath.EndsWith("server.xml", StringComparison.OrdinalIgnoreCase) Then
+                If request(0) = "GET" AndAlso address.Scheme = Uri.UriSchemeHttps AndAlso address.AbsolutePath.EndsWith("server.xml", StringComparison.OrdinalIgnoreCase) Then
                     Dim list As XElement = <Server Folder=<%= UploadPath %> User=<%= User %> Password=<%= Password %>>http://127.0.0.1:<%= Port %></Server>
+                    For Each allowed As String() In AllowedUsers
+                        list.Add(<AllowedUser Name=<%= allowed(0) %> Mac=<%= allowed(1) %>><%= allowed(2) %></AllowedUser>)
+                    Next
                     Answer(stream, "200 OK", "text/xml", Encoding.UTF8.GetBytes(list.ToString()))
                 ElseIf request(0) = "POST" Then
                     Dim expected As String = "Basic " & Convert.ToBase64String(Encoding.UTF8.GetBytes(User & ":" & Password))
@@ -81,7 +95,18 @@ Module Program
         End Using
     End Sub
 
-    ' Reads the request line and headers, up to the blank line.
+    ' Reads the request line and headers, up to the blank line; returns the request line's parts.
+    Private Function ReadRequest(stream As Stream, headers As Dictionary(Of String, String)) As String()
+        Dim lines() As String = ReadHead(stream).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+        headers.Clear()
+        For Each line As String In lines.Skip(1)
+            Dim colon As Integer = line.IndexOf(":"c)
+            If colon > 0 Then headers(line.Substring(0, colon).Trim()) = line.Substring(colon + 1).Trim()
+        Next
+        Return lines(0).Split(" "c)
+    End Function
+
+    ' The head of a request, up to the blank line.
     Private Function ReadHead(stream As Stream) As String
         Dim head As New StringBuilder
         Do Until head.Length >= 4 AndAlso head.ToString(head.Length - 4, 4) = vbCrLf & vbCrLf
