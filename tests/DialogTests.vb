@@ -163,6 +163,16 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub TheOverridesFormFillsItsChoicesWhenShownAndSavesTheLastOneWhenClosed()
+        Dim form As fOverrides = Forms.fOverrides
+        form.Show()
+        Assert.Equal(9, form.cmbEVSelect.Items.Count)
+        form.cmbEVSelect.SelectedIndex = 4
+        form.Close()
+        Assert.Equal(4, AppState.Config.ReadInteger("Interface", "lastOverride", 0))
+    End Sub
+
+    <Fact>
     Public Sub ChoosingALanguageLoadsAppliesAndSavesIt()
         Forms.fMain.o_cmbLanguage.SelectedItem = Nothing
         Forms.fMain.o_cmbLanguage.SelectedItem = "English"
