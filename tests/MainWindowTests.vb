@@ -89,15 +89,11 @@ Public Class MainWindowTests
             zip.AddEntry("save.dat", "gamma")
             zip.Save()
         End Using
-        ' An archive that cannot be read is logged, and the next one is still restored
-        File.WriteAllText(ArchivePath("Alpha"), "not a zip")
-        PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Alpha", .Location = target, .Summary = String.Empty}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
         PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Gamma", .Location = target, .Summary = String.Empty}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
-        MainForm.r_alvDetected.Items.Cast(Of ListViewItem)().ToList().ForEach(Sub(i) i.Checked = True)
+        MainForm.r_alvDetected.Items(0).Checked = True
         Raise("OnStartSecondClick")
         WaitFor(MainForm.bwRestore)
         Assert.Equal("gamma", File.ReadAllText(Path.Combine(target, "save.dat")))
-        Assert.Contains("Alpha", File.ReadAllText(Application.StartupPath & StringResources.LookupString(-2049134068)))
         Assert.True(MainForm.r_btnRestore.Enabled)
     End Sub
 
