@@ -145,7 +145,7 @@ Public Class fOverrides
             Me.txtEV.ForeColor = Color.Red
         End If
         ' Set is enabled only when the path is writable (black text) and differs from sEV, the
-        ' value last loaded for the selected option. The text colour is the flag here, so both
+        ' value last loaded or set for the selected option. The text colour is the flag here, so both
         ' checks must change together.
         If Me.txtEV.ForeColor = Color.Black AndAlso Me.txtEV.Text <> Me.sEV Then
             Me.btnSet.Enabled = True
