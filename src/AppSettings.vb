@@ -9,20 +9,20 @@ Module AppSettings
 #Region " Form Shared Variables "
 
     ' Stores window metrics settings
-    Friend PrimaryWindowLeft As Integer
-    Friend PrimaryWindowTop As Integer
-    Friend SecondaryWindowLeft As Integer
-    Friend SecondaryWindowTop As Integer
-    Friend ThirdWindowLeft As Integer
-    Friend ThirdWindowTop As Integer
-    Friend FourthWindowTop As Integer
-    Friend FourthWindowLeft As Integer
+    Friend CustomEditorWindowLeft As Integer
+    Friend CustomEditorWindowTop As Integer
+    Friend CustomWindowLeft As Integer
+    Friend CustomWindowTop As Integer
+    Friend ErrorLogWindowLeft As Integer
+    Friend ErrorLogWindowTop As Integer
+    Friend IgnoreWindowTop As Integer
+    Friend IgnoreWindowLeft As Integer
     Friend MainWindowLeft As Integer
     Friend MainWindowTop As Integer
-    Friend FifthWindowLeft As Integer
-    Friend FifthWindowTop As Integer
-    Friend ThirdWindowHeight As Integer
-    Friend ThirdWindowWidth As Integer
+    Friend OverridesWindowLeft As Integer
+    Friend OverridesWindowTop As Integer
+    Friend ErrorLogWindowHeight As Integer
+    Friend ErrorLogWindowWidth As Integer
     Friend MainWindowHeight As Integer
     Friend MainWindowWidth As Integer
     Friend MainWindowState As String
@@ -180,22 +180,22 @@ Module AppSettings
 #Region " Custom Form Handlers"
 
     ' Sets the inital custom form position
-    Public Sub LoadSecondaryWindowPosition()
+    Public Sub LoadCustomWindowPosition()
 
-        SecondaryWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770601), 0)
-        SecondaryWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770623), 0)
+        CustomWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770601), 0)
+        CustomWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770623), 0)
 
         ' Same rule as the main form: a zero in either stored coordinate keeps the default
         ' position.
-        If SecondaryWindowLeft <> 0 AndAlso SecondaryWindowTop <> 0 Then
-            My.Forms.fCustom.Left = SecondaryWindowLeft
-            My.Forms.fCustom.Top = SecondaryWindowTop
+        If CustomWindowLeft <> 0 AndAlso CustomWindowTop <> 0 Then
+            My.Forms.fCustom.Left = CustomWindowLeft
+            My.Forms.fCustom.Top = CustomWindowTop
         End If
 
     End Sub
 
     ' Saves the custom form position
-    Public Sub SaveSecondaryWindowPosition()
+    Public Sub SaveCustomWindowPosition()
 
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770601), My.Forms.fCustom.Left)
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770623), My.Forms.fCustom.Top)
@@ -204,24 +204,24 @@ Module AppSettings
 
 #End Region
 
-#Region " Details Form Handlers"
+#Region " Custom Editor Form Handlers"
 
-    ' Sets the inital details form position
-    Public Sub LoadPrimaryWindowPosition()
+    ' Sets the inital custom editor form position
+    Public Sub LoadCustomEditorWindowPosition()
 
-        PrimaryWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768845), 0)
-        PrimaryWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768834), 0)
+        CustomEditorWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768845), 0)
+        CustomEditorWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768834), 0)
 
-        ' Both coordinates must be non-zero before the details form is moved.
-        If PrimaryWindowLeft <> 0 AndAlso PrimaryWindowTop <> 0 Then
-            My.Forms.fCustom_AE.Left = PrimaryWindowLeft
-            My.Forms.fCustom_AE.Top = PrimaryWindowTop
+        ' Both coordinates must be non-zero before the custom editor form is moved.
+        If CustomEditorWindowLeft <> 0 AndAlso CustomEditorWindowTop <> 0 Then
+            My.Forms.fCustom_AE.Left = CustomEditorWindowLeft
+            My.Forms.fCustom_AE.Top = CustomEditorWindowTop
         End If
 
     End Sub
 
-    ' Saves the details form position
-    Public Sub SavePrimaryWindowPosition()
+    ' Saves the custom editor form position
+    Public Sub SaveCustomEditorWindowPosition()
 
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768845), My.Forms.fCustom_AE.Left)
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768834), My.Forms.fCustom_AE.Top)
@@ -230,33 +230,33 @@ Module AppSettings
 
 #End Region
 
-#Region " Filter Form Handlers"
+#Region " Error Log Form Handlers"
 
-    ' Sets the inital filter form settings
-    Public Sub LoadThirdWindowLayout()
+    ' Sets the inital error log form settings
+    Public Sub LoadErrorLogWindowLayout()
 
-        ThirdWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768851), 0)
-        ThirdWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768867), 0)
+        ErrorLogWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768851), 0)
+        ErrorLogWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768867), 0)
 
         ' The position and size checks are separate, so a stored size can apply without a stored
         ' position, and the other way round.
-        If ThirdWindowLeft <> 0 AndAlso ThirdWindowTop <> 0 Then
-            My.Forms.fErrorLog.Left = ThirdWindowLeft
-            My.Forms.fErrorLog.Top = ThirdWindowTop
+        If ErrorLogWindowLeft <> 0 AndAlso ErrorLogWindowTop <> 0 Then
+            My.Forms.fErrorLog.Left = ErrorLogWindowLeft
+            My.Forms.fErrorLog.Top = ErrorLogWindowTop
         End If
 
-        ThirdWindowHeight = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768883), 0)
-        ThirdWindowWidth = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768899), 0)
+        ErrorLogWindowHeight = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768883), 0)
+        ErrorLogWindowWidth = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768899), 0)
 
-        If ThirdWindowHeight <> 0 AndAlso ThirdWindowWidth <> 0 Then
-            My.Forms.fErrorLog.Height = ThirdWindowHeight
-            My.Forms.fErrorLog.Width = ThirdWindowWidth
+        If ErrorLogWindowHeight <> 0 AndAlso ErrorLogWindowWidth <> 0 Then
+            My.Forms.fErrorLog.Height = ErrorLogWindowHeight
+            My.Forms.fErrorLog.Width = ErrorLogWindowWidth
         End If
 
     End Sub
 
-    ' Saves the filter form settings
-    Public Sub SaveThirdWindowLayout()
+    ' Saves the error log form settings
+    Public Sub SaveErrorLogWindowLayout()
 
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768851), My.Forms.fErrorLog.Left)
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768867), My.Forms.fErrorLog.Top)
@@ -270,21 +270,21 @@ Module AppSettings
 #Region " Ignore Form Handlers"
 
     ' Sets the inital ignore form position
-    Public Sub LoadFourthWindowPosition()
+    Public Sub LoadIgnoreWindowPosition()
 
-        FourthWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768915), 0)
-        FourthWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768929), 0)
+        IgnoreWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768915), 0)
+        IgnoreWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768929), 0)
 
         ' A position that was never stored reads as zero, and the form keeps its default position.
-        If FourthWindowLeft <> 0 AndAlso FourthWindowTop <> 0 Then
-            My.Forms.fIgnore.Left = FourthWindowLeft
-            My.Forms.fIgnore.Top = FourthWindowTop
+        If IgnoreWindowLeft <> 0 AndAlso IgnoreWindowTop <> 0 Then
+            My.Forms.fIgnore.Left = IgnoreWindowLeft
+            My.Forms.fIgnore.Top = IgnoreWindowTop
         End If
 
     End Sub
 
     ' Saves the ignore form position
-    Public Sub SaveFourthWindowPosition()
+    Public Sub SaveIgnoreWindowPosition()
 
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768915), My.Forms.fIgnore.Left)
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768929), My.Forms.fIgnore.Top)
@@ -324,25 +324,25 @@ Module AppSettings
 
     End Sub
 
-#Region " Options Form Handlers"
+#Region " Overrides Form Handlers"
 
-    ' Sets the inital options form position
-    Public Sub LoadFifthWindowPosition()
+    ' Sets the inital overrides form position
+    Public Sub LoadOverridesWindowPosition()
 
-        FifthWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768708), 0)
-        FifthWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768727), 0)
+        OverridesWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768708), 0)
+        OverridesWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768727), 0)
 
-        ' Zero in either coordinate counts as "not stored", and the options form keeps its default
+        ' Zero in either coordinate counts as "not stored", and the overrides form keeps its default
         ' position.
-        If FifthWindowLeft <> 0 AndAlso FifthWindowTop <> 0 Then
-            My.Forms.fOverrides.Left = FifthWindowLeft
-            My.Forms.fOverrides.Top = FifthWindowTop
+        If OverridesWindowLeft <> 0 AndAlso OverridesWindowTop <> 0 Then
+            My.Forms.fOverrides.Left = OverridesWindowLeft
+            My.Forms.fOverrides.Top = OverridesWindowTop
         End If
 
     End Sub
 
-    ' Saves the options form position
-    Public Sub SaveFifthWindowPosition()
+    ' Saves the overrides form position
+    Public Sub SaveOverridesWindowPosition()
 
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768708), My.Forms.fOverrides.Left)
         AppState.Config.WriteInteger(StringResources.LookupString(45770722), StringResources.LookupString(45768727), My.Forms.fOverrides.Top)

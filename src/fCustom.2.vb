@@ -32,7 +32,7 @@ Public Class fCustom
 
         ' - load window position
         ' ----------------------------------------------
-        Call AppSettings.LoadSecondaryWindowPosition()
+        Call AppSettings.LoadCustomWindowPosition()
 
         ' - load reference lists
         ' ----------------------------------------------
@@ -51,7 +51,7 @@ Public Class fCustom
 
         ' - save window position
         ' ----------------------------------------------
-        Call AppSettings.SaveSecondaryWindowPosition()
+        Call AppSettings.SaveCustomWindowPosition()
 
         ' - save reference lists
         ' ----------------------------------------------

@@ -12,13 +12,13 @@ Public Class fCustom
         ' Set before the list is loaded, so sorting uses this sorter from the first item.
         alvCustom.ListViewItemSorter = LVSorter
         Localizer.LoadLanguage()
-        AppSettings.LoadSecondaryWindowPosition()
+        AppSettings.LoadCustomWindowPosition()
         PageListing.LoadListView()
         ListViewManager.UpdateLeftPanelState()
     End Sub
 
     Private Sub fCustom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        AppSettings.SaveSecondaryWindowPosition()
+        AppSettings.SaveCustomWindowPosition()
         PageListing.SaveListView()
         ' Cleared only after saving, or the save would see an empty list.
         PageListing.ListedEntries.Clear()

@@ -4,10 +4,10 @@ Public Class fCustom_AE
     Private Sub fCustom_AE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Resources2.GetIcon()
         LocalizedText.ApplyCustomAEForm()
-        AppSettings.LoadPrimaryWindowPosition()
+        AppSettings.LoadCustomEditorWindowPosition()
     End Sub
     Private Sub fCustom_AE_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        AppSettings.SavePrimaryWindowPosition()
+        AppSettings.SaveCustomEditorWindowPosition()
         Me.Dispose()
     End Sub
 #End Region

@@ -4,11 +4,11 @@ Partial Public Class fCustom_AE
 
     Private Sub fCustom_AE_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Me.Icon = My.Resources.GetAppIcon()
-        Localizer.LoadLanguage() : AppSettings.LoadPrimaryWindowPosition()
+        Localizer.LoadLanguage() : AppSettings.LoadCustomEditorWindowPosition()
     End Sub
 
     Private Sub fCustom_AE_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        AppSettings.SavePrimaryWindowPosition()
+        AppSettings.SaveCustomEditorWindowPosition()
         Me.Dispose()
     End Sub
 

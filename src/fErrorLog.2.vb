@@ -8,7 +8,7 @@ Public Class fErrorLog
     Dim error_message As String
     Private Sub fErrorLog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Resources2.GetIcon()
-        AppSettings.LoadThirdWindowLayout()
+        AppSettings.LoadErrorLogWindowLayout()
         LocalizedText.ApplyErrorLogForm()
         If AppState2.SyncOk Then btnSend.Enabled = False
     End Sub
@@ -19,7 +19,7 @@ Public Class fErrorLog
         LoadLogs()
     End Sub
     Private Sub fErrorLog_Close(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
-        AppSettings.SaveThirdWindowLayout()
+        AppSettings.SaveErrorLogWindowLayout()
         Me.Dispose()
     End Sub
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click

@@ -9,7 +9,7 @@ Public Class fErrorLog
 
     Private Sub fErrorLog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.GetAppIcon()
-        AppSettings.LoadThirdWindowLayout()
+        AppSettings.LoadErrorLogWindowLayout()
         Localizer.LoadLanguage()
         If AppState.ErrorLogSent Then
             btnSend.Enabled = False
@@ -21,7 +21,7 @@ Public Class fErrorLog
     End Sub
 
     Private Sub fErrorLog_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        AppSettings.SaveThirdWindowLayout()
+        AppSettings.SaveErrorLogWindowLayout()
         Me.Dispose()
     End Sub
 

@@ -20,7 +20,7 @@ Public Class fIgnore
         Me.alvIgnored.ListViewItemSorter = sortIgnored
 
         Messages.ApplyIgnoreForm()
-        Session.LoadFourthWindowPosition()
+        Session.LoadIgnoreWindowPosition()
 
         ' fill currently ignored positions...
         For Each strName As String In IgnoreStore._lines
@@ -40,7 +40,7 @@ Public Class fIgnore
         Me.alvCurrent.Select()
     End Sub
     Private Sub fIgnore_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Session.SaveFourthWindowPosition()
+        Session.SaveIgnoreWindowPosition()
         ' The list is exported before it is reloaded, so the reload reads the file just written.
         IgnoreStore.ExportLogToFile()
         IgnoreStore.LoadLogFile()

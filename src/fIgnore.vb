@@ -22,7 +22,7 @@ Public Class fIgnore
         alvIgnored.ListViewItemSorter = oIgnore
 
         Localizer.LoadLanguage()
-        AppSettings.LoadFourthWindowPosition()
+        AppSettings.LoadIgnoreWindowPosition()
 
         ' The ignored list is filled first so the loop below can leave out names that are already
         ' ignored.
@@ -44,7 +44,7 @@ Public Class fIgnore
 
     Private Sub Form_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        AppSettings.SaveFourthWindowPosition()
+        AppSettings.SaveIgnoreWindowPosition()
         LogFile.ExportLogToFile()
         LogFile.LoadLogFile()
 

@@ -10,7 +10,7 @@ Public Class fOverrides
     Private Sub fOverrides_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Images.GetIcon()
         Messages.ApplyOverridesForm()
-        Session.LoadFifthWindowPosition()
+        Session.LoadOverridesWindowPosition()
 
         Me.cmbEVSelect.SelectedIndex = AppState.fw.ut(StringDecoder.LookupString(45764066), StringDecoder.LookupString(45764083), 0)
         ' Setting SelectedIndex above runs the selection handler, whose text assignment can enable
@@ -18,7 +18,7 @@ Public Class fOverrides
         Me.btnSet.Enabled = False
     End Sub
     Private Sub fOverrides_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Session.SaveFifthWindowPosition()
+        Session.SaveOverridesWindowPosition()
         ' The selected index is stored here and restored on the next load.
         AppState.fw.uw(StringDecoder.LookupString(45764066), StringDecoder.LookupString(45764083), Me.cmbEVSelect.SelectedIndex)
         Me.Dispose()

@@ -6,14 +6,14 @@ Public Class fOverrides
 	Private Sub fOverrides_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Me.Icon = My.Resources.GetAppIcon()
 		Localizer.LoadLanguage()
-		AppSettings.LoadFifthWindowPosition()
+		AppSettings.LoadOverridesWindowPosition()
 		cmbEVSelect.Items.AddRange(New Object() {Localizer.OverrideOptionOne, Localizer.OverrideOptionTwo, Localizer.OverrideOptionThree, Localizer.OverrideOptionFour, Localizer.OverrideOptionFive, Localizer.OverrideOptionSix, Localizer.OverrideOptionSeven, Localizer.OverrideOptionEight, Localizer.OverrideOptionNine})
 		cmbEVSelect.SelectedIndex = AppState.Config.ReadInteger("Interface", "lastOverride", 0)
         btnSet.Enabled = False
 	End Sub
 
 	Private Sub fOverrides_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-		AppSettings.SaveFifthWindowPosition()
+		AppSettings.SaveOverridesWindowPosition()
 		AppState.Config.WriteInteger("Interface", "lastOverride", cmbEVSelect.SelectedIndex)
 		Me.Dispose()
 	End Sub

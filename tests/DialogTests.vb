@@ -187,10 +187,10 @@ Public Class DialogTests
     Public Sub DialogPositionsAreSavedAndRestored()
         Forms.fIgnore.Left = 123
         Forms.fIgnore.Top = 45
-        AppSettings.SaveFourthWindowPosition()
+        AppSettings.SaveIgnoreWindowPosition()
         Forms.fIgnore.Left = 1
         AppState.Config = New IniFile(Path.Combine(_folder, "Settings.ini"))
-        AppSettings.LoadFourthWindowPosition()
+        AppSettings.LoadIgnoreWindowPosition()
         Assert.Equal(123, Forms.fIgnore.Left)
         Assert.Equal(45, Forms.fIgnore.Top)
     End Sub
