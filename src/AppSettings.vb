@@ -29,20 +29,20 @@ Module AppSettings
     Friend LastSavedPath As String
 
     ' Stores option settings
-    Friend PreviewEnabled As Boolean
+    Friend CheckForUpdatesAtStartup As Boolean
     Friend AppendDateSuffix As Boolean
     Friend AppendCounterSuffix As Boolean
-    Friend UseAlternateLayout As Boolean
-    Friend EnableSubOptions As Boolean
-    Friend SubOptionOne As Boolean
-    Friend SubOptionTwo As Boolean
-    Friend SubOptionThree As Boolean
-    Friend SubOptionFour As Boolean
-    Friend SubOptionFive As Boolean
-    Friend ShowSecondColumn As Boolean
-    Friend ShowThirdColumn As Boolean
-    Friend ShowFourthColumn As Boolean
-    Friend ShowFifthColumn As Boolean
+    Friend DetectCustomDB As Boolean
+    Friend DetectStandardDB As Boolean
+    Friend DetectApplications As Boolean
+    Friend DetectFlash As Boolean
+    Friend DetectCache As Boolean
+    Friend DetectCloud As Boolean
+    Friend DetectGames As Boolean
+    Friend ShowDataPathColumn As Boolean
+    Friend ShowMaskColumn As Boolean
+    Friend ShowRegPathColumn As Boolean
+    Friend ShowNoteColumn As Boolean
 
 #End Region
 
@@ -101,27 +101,27 @@ Module AppSettings
         My.Forms.fMain.o_chkAddDatestamp.Checked = AppendDateSuffix
 
         ' With no stored setting, the second column is shown and the third to fifth are hidden.
-        ShowSecondColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45760874), True)
-        My.Forms.fMain.cxmDataPath.Checked = ShowSecondColumn
+        ShowDataPathColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45760874), True)
+        My.Forms.fMain.cxmDataPath.Checked = ShowDataPathColumn
 
-        ShowThirdColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45766945), False)
-        My.Forms.fMain.cxmMask.Checked = ShowThirdColumn
+        ShowMaskColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45766945), False)
+        My.Forms.fMain.cxmMask.Checked = ShowMaskColumn
 
-        ShowFourthColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45761169), False)
-        My.Forms.fMain.cxmRegPath.Checked = ShowFourthColumn
+        ShowRegPathColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45761169), False)
+        My.Forms.fMain.cxmRegPath.Checked = ShowRegPathColumn
 
-        ShowFifthColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45767011), False)
-        My.Forms.fMain.cxmNote.Checked = ShowFifthColumn
+        ShowNoteColumn = AppState.Config.ReadBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45767011), False)
+        My.Forms.fMain.cxmNote.Checked = ShowNoteColumn
 
-        UseAlternateLayout = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), True)
-        My.Forms.fMain.o_chkDetectCustomDB.Checked = UseAlternateLayout
+        DetectCustomDB = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), True)
+        My.Forms.fMain.o_chkDetectCustomDB.Checked = DetectCustomDB
 
-        EnableSubOptions = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), True)
-        My.Forms.fMain.o_chkDetectStandardDB.Checked = EnableSubOptions
+        DetectStandardDB = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), True)
+        My.Forms.fMain.o_chkDetectStandardDB.Checked = DetectStandardDB
 
-        ' The sub-option boxes are disabled here but still get their stored values below, so
+        ' The detection boxes under the standard database are disabled here but still get their stored values below, so
         ' enabling them again shows the saved choices.
-        If Not EnableSubOptions Then
+        If Not DetectStandardDB Then
             My.Forms.fMain.o_chkDetectApplications.Enabled = False
             My.Forms.fMain.o_chkDetectFlash.Enabled = False
             My.Forms.fMain.o_chkDetectCache.Enabled = False
@@ -129,28 +129,28 @@ Module AppSettings
             My.Forms.fMain.o_chkDetectGames.Enabled = False
         End If
 
-        SubOptionOne = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), True)
-        My.Forms.fMain.o_chkDetectApplications.Checked = SubOptionOne
+        DetectApplications = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), True)
+        My.Forms.fMain.o_chkDetectApplications.Checked = DetectApplications
 
-        SubOptionTwo = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), False)
-        My.Forms.fMain.o_chkDetectFlash.Checked = SubOptionTwo
+        DetectFlash = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), False)
+        My.Forms.fMain.o_chkDetectFlash.Checked = DetectFlash
 
-        SubOptionThree = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), True)
-        My.Forms.fMain.o_chkDetectCache.Checked = SubOptionThree
+        DetectCache = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), True)
+        My.Forms.fMain.o_chkDetectCache.Checked = DetectCache
 
-        SubOptionFour = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), True)
-        My.Forms.fMain.o_chkDetectCloud.Checked = SubOptionFour
+        DetectCloud = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), True)
+        My.Forms.fMain.o_chkDetectCloud.Checked = DetectCloud
 
-        SubOptionFive = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), True)
-        My.Forms.fMain.o_chkDetectGames.Checked = SubOptionFive
+        DetectGames = AppState.Config.ReadBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), True)
+        My.Forms.fMain.o_chkDetectGames.Checked = DetectGames
 
     End Sub
 
-    ' Sets the preview option on the main form
-    Public Sub LoadPreviewSetting()
+    ' Sets the startup update check option on the main form
+    Public Sub LoadUpdateCheckSetting()
 
-        PreviewEnabled = AppState.Config.ReadBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), False)
-        My.Forms.fMain.o_chkAutoUpdate.Checked = PreviewEnabled
+        CheckForUpdatesAtStartup = AppState.Config.ReadBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), False)
+        My.Forms.fMain.o_chkAutoUpdate.Checked = CheckForUpdatesAtStartup
 
     End Sub
 
@@ -172,8 +172,8 @@ Module AppSettings
         AppState.Config.WriteString(StringResources.LookupString(45770722), StringResources.LookupString(45770552), My.Forms.fMain.WindowState.ToString)
 
         ' Save values for list-view headers
-        ListViewManager.SaveLeftColumnWidths()
-        ListViewManager.SaveRightColumnWidths()
+        ListViewManager.SaveBackupColumnWidths()
+        ListViewManager.SaveRestoreColumnWidths()
 
     End Sub
 
@@ -297,7 +297,7 @@ Module AppSettings
     Public Sub BuildOutputFileName()
 
         Dim counter As Integer
-        ' SelectedKey must be a key in ListRecords before this is called.
+        ' SelectedKey must be a key in ProjectEntries before this is called.
         Dim record As PageListing.PageEntry = PageListing.ProjectEntries(AppState.SelectedKey)
         AppState.OutputName = record.Name.Replace(StringResources.LookupString(45760686), StringResources.LookupString(45764660))
 

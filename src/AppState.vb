@@ -15,8 +15,8 @@ Module AppState
     Friend OutputName As String
     Friend Cancelled As Boolean
 
-    Friend LeftSorter As New ListViewColumnSorter
-    Friend RightSorter As New ListViewColumnSorter
+    Friend BackupSorter As New ListViewColumnSorter
+    Friend RestoreSorter As New ListViewColumnSorter
 
     ' Set by the database reader before it opens the database archive
     Friend ZipPassword As String

@@ -5,77 +5,75 @@
 Module ListViewManager
 
     ' Create main form column headers
-    Friend LeftColumnOne As New ColumnHeader
-    Friend RightColumnOne As New ColumnHeader
-    Friend LeftColumnTwo As New ColumnHeader
-    Friend RightColumnTwo As New ColumnHeader
-    Friend LeftColumnThree As New ColumnHeader
-    Friend RightColumnThree As New ColumnHeader
-    Friend LeftColumnFour As New ColumnHeader
-    Friend RightColumnFour As New ColumnHeader
-    Friend LeftColumnFive As New ColumnHeader
-    Friend RightColumnFive As New ColumnHeader
+    Friend BackupNameColumn As New ColumnHeader
+    Friend RestoreNameColumn As New ColumnHeader
+    Friend BackupDataPathColumn As New ColumnHeader
+    Friend RestoreDataPathColumn As New ColumnHeader
+    Friend BackupMaskColumn As New ColumnHeader
+    Friend RestoreMaskColumn As New ColumnHeader
+    Friend BackupRegPathColumn As New ColumnHeader
+    Friend RestoreRegPathColumn As New ColumnHeader
+    Friend BackupNoteColumn As New ColumnHeader
+    Friend RestoreNoteColumn As New ColumnHeader
 
-    ' Gets the saved widths of the left list columns
-    Public Sub LoadLeftColumnWidths()
+    ' Gets the saved widths of the backup list columns
+    Public Sub LoadBackupColumnWidths()
 
         ' Sets width for first column
-        Dim chkBoxInt As Integer = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), -2)
         ' The default of -2 sizes the column to its header text when no width has been stored yet.
-        LeftColumnOne.Width = chkBoxInt
+        BackupNameColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), -2)
         ' Gets saved width of remaining columns
-        LeftColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), -2)
-        LeftColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), -2)
-        LeftColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), -2)
-        LeftColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), -2)
+        BackupDataPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), -2)
+        BackupMaskColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), -2)
+        BackupRegPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), -2)
+        BackupNoteColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), -2)
 
     End Sub
 
-    ' Saves the column widths of the left list
-    Public Sub SaveLeftColumnWidths()
+    ' Saves the column widths of the backup list
+    Public Sub SaveBackupColumnWidths()
 
         ' An empty list saves nothing, so an unfilled list never overwrites widths stored from an
         ' earlier session.
         If My.Forms.fMain.b_alvDetected.Items.Count = 0 Then Exit Sub
 
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), LeftColumnOne.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), LeftColumnTwo.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), LeftColumnThree.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), LeftColumnFour.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), LeftColumnFive.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770314), BackupNameColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), BackupDataPathColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), BackupMaskColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), BackupRegPathColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), BackupNoteColumn.Width)
 
     End Sub
 
-    ' Gets the saved widths of the right list columns
-    Public Sub LoadRightColumnWidths()
+    ' Gets the saved widths of the restore list columns
+    Public Sub LoadRestoreColumnWidths()
 
         ' Sets width for first column
-        Dim chkBoxInt As Integer = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770332), -2)
-        RightColumnOne.Width = chkBoxInt
+        RestoreNameColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770332), -2)
         ' Gets saved width of remaining columns
-        RightColumnOne.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), -2)
-        RightColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), -2)
-        RightColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), -2)
-        RightColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), -2)
-        RightColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), -2)
+        RestoreNameColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), -2)
+        RestoreDataPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), -2)
+        RestoreMaskColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), -2)
+        RestoreRegPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), -2)
+        RestoreNoteColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), -2)
 
     End Sub
 
-    ' Saves the column widths of the right list
-    Public Sub SaveRightColumnWidths()
+    ' Saves the column widths of the restore list
+    Public Sub SaveRestoreColumnWidths()
 
         If My.Forms.fMain.r_alvDetected.Items.Count = 0 Then Exit Sub
 
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), RightColumnOne.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), RightColumnTwo.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), RightColumnThree.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), RightColumnFour.Width)
-        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), RightColumnFive.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45770321), RestoreNameColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), RestoreDataPathColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), RestoreMaskColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), RestoreRegPathColumn.Width)
+        AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), RestoreNoteColumn.Width)
 
     End Sub
 
-    ' Adds the columns of the left list
-    Public Sub ConfigureLeftColumns()
+    ' Adds the columns of the backup list
+    Public Sub ConfigureBackupColumns()
 
         ' Clear and Add Lists
         My.Forms.fMain.b_alvDetected.Clear()
@@ -84,49 +82,49 @@ Module ListViewManager
         My.Forms.fMain.b_alvDetected.BeginUpdate()
 
         ' The first column is always added. The others follow the visibility flags in a fixed
-        ' order that PopulateLeftList repeats when adding subitems, so each subitem lines up under
+        ' order that PopulateBackupList repeats when adding subitems, so each subitem lines up under
         ' its column.
-        My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnOne)
-        If ShowSecondColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnTwo)
-        If ShowThirdColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnThree)
-        If ShowFourthColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnFour)
-        If ShowFifthColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(LeftColumnFive)
+        My.Forms.fMain.b_alvDetected.Columns.Add(BackupNameColumn)
+        If ShowDataPathColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(BackupDataPathColumn)
+        If ShowMaskColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(BackupMaskColumn)
+        If ShowRegPathColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(BackupRegPathColumn)
+        If ShowNoteColumn Then My.Forms.fMain.b_alvDetected.Columns.Add(BackupNoteColumn)
 
         My.Forms.fMain.b_alvDetected.EndUpdate()
 
     End Sub
 
-    ' Adds the columns of the right list
-    Public Sub ConfigureRightColumns()
+    ' Adds the columns of the restore list
+    Public Sub ConfigureRestoreColumns()
 
         ' Clear and Add Lists
         My.Forms.fMain.r_alvDetected.Clear()
         My.Forms.fMain.r_alvDetected.BeginUpdate()
 
-        ' Same order and flags as PopulateRightList uses for subitems; changing one side requires
+        ' Same order and flags as PopulateRestoreList uses for subitems; changing one side requires
         ' changing the other.
-        My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnOne)
-        If ShowSecondColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnTwo)
-        If ShowThirdColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnThree)
-        If ShowFourthColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnFour)
-        If ShowFifthColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RightColumnFive)
+        My.Forms.fMain.r_alvDetected.Columns.Add(RestoreNameColumn)
+        If ShowDataPathColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RestoreDataPathColumn)
+        If ShowMaskColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RestoreMaskColumn)
+        If ShowRegPathColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RestoreRegPathColumn)
+        If ShowNoteColumn Then My.Forms.fMain.r_alvDetected.Columns.Add(RestoreNoteColumn)
 
         My.Forms.fMain.r_alvDetected.EndUpdate()
 
     End Sub
 
-    ' Fills the left list from the record catalog
-    Public Sub PopulateLeftList()
+    ' Fills the backup list from the record catalog
+    Public Sub PopulateBackupList()
 
         DataLoader.Reload()
-        ' The current widths are saved before ConfigureLeftColumns clears the columns, and they
+        ' The current widths are saved before ConfigureBackupColumns clears the columns, and they
         ' are read back after the items are added. Swapping these steps would store or apply
         ' widths on a rebuilt, empty header set.
-        SaveLeftColumnWidths()
-        ConfigureLeftColumns()
+        SaveBackupColumnWidths()
+        ConfigureBackupColumns()
         ' Each refill resets sorting to the first column, ascending.
-        AppState.LeftSorter.SortColumn = 0
-        AppState.LeftSorter.Order = SortOrder.Ascending
+        AppState.BackupSorter.SortColumn = 0
+        AppState.BackupSorter.Order = SortOrder.Ascending
 
         For Each listEntry As KeyValuePair(Of String, PageListing.PageEntry) In PageListing.ProjectEntries
 
@@ -136,13 +134,13 @@ Module ListViewManager
             tempListIt.Text = record.Name
             ' Subitems are added under the same flags as the columns. A hidden column adds no
             ' subitem, so later values move left by one position.
-            If ShowSecondColumn Then tempListIt.SubItems.Add(record.Location)
-            If ShowThirdColumn Then tempListIt.SubItems.Add(record.Revision)
-            If ShowFourthColumn Then tempListIt.SubItems.Add(record.Summary)
-            If ShowFifthColumn Then tempListIt.SubItems.Add(record.Warning)
+            If ShowDataPathColumn Then tempListIt.SubItems.Add(record.Location)
+            If ShowMaskColumn Then tempListIt.SubItems.Add(record.Revision)
+            If ShowRegPathColumn Then tempListIt.SubItems.Add(record.Summary)
+            If ShowNoteColumn Then tempListIt.SubItems.Add(record.Warning)
 
             ' Colors items with an error text that is not shown
-            If record.Warning <> String.Empty AndAlso Not ShowFifthColumn Then
+            If record.Warning <> String.Empty AndAlso Not ShowNoteColumn Then
                 tempListIt.ForeColor = Color.FromName(StringResources.LookupString(45762422))
             End If
 
@@ -155,32 +153,32 @@ Module ListViewManager
 
         ' Widths are applied after the items are added, so the column layout is settled before the
         ' stored values go in.
-        LoadLeftColumnWidths()
+        LoadBackupColumnWidths()
 
     End Sub
 
-    ' Fills the right list from the record catalog
-    Public Sub PopulateRightList()
+    ' Fills the restore list from the record catalog
+    Public Sub PopulateRestoreList()
 
-        SaveRightColumnWidths()
-        ConfigureRightColumns()
-        AppState.RightSorter.SortColumn = 0
-        AppState.RightSorter.Order = SortOrder.Ascending
+        SaveRestoreColumnWidths()
+        ConfigureRestoreColumns()
+        AppState.RestoreSorter.SortColumn = 0
+        AppState.RestoreSorter.Order = SortOrder.Ascending
 
-        ' Unlike the left list, no check state is restored for these items.
+        ' Unlike the backup list, no check state is restored for these items.
         For Each listEntry As KeyValuePair(Of String, PageListing.PageEntry) In PageListing.ArchivedEntries
 
             Dim record As PageListing.PageEntry = listEntry.Value
 
             Dim tempListIt As New ListViewItem
             tempListIt.Text = record.Name
-            If ShowSecondColumn Then tempListIt.SubItems.Add(record.Location)
-            If ShowThirdColumn Then tempListIt.SubItems.Add(record.Revision)
-            If ShowFourthColumn Then tempListIt.SubItems.Add(record.Summary)
-            If ShowFifthColumn Then tempListIt.SubItems.Add(record.Warning)
+            If ShowDataPathColumn Then tempListIt.SubItems.Add(record.Location)
+            If ShowMaskColumn Then tempListIt.SubItems.Add(record.Revision)
+            If ShowRegPathColumn Then tempListIt.SubItems.Add(record.Summary)
+            If ShowNoteColumn Then tempListIt.SubItems.Add(record.Warning)
 
             ' Colors items with an error text that is not shown
-            If record.Warning <> String.Empty AndAlso Not ShowFifthColumn Then
+            If record.Warning <> String.Empty AndAlso Not ShowNoteColumn Then
                 tempListIt.ForeColor = Color.FromName(StringResources.LookupString(45762422))
             End If
 
@@ -188,12 +186,12 @@ Module ListViewManager
 
         Next   ' End looping through dictionary
 
-        LoadRightColumnWidths()
+        LoadRestoreColumnWidths()
 
     End Sub
 
     ' Updates the column and buttons of the custom form
-    Friend Sub UpdateLeftPanelState()
+    Friend Sub UpdateCustomFormState()
         With My.Forms.fCustom
             ' On the last column, -2 fills the remaining width of the list; the next line keeps
             ' the column 2 pixels short of that width.
@@ -210,7 +208,7 @@ Module ListViewManager
     End Sub
 
     ' Updates the columns and buttons of the ignore form
-    Friend Sub UpdateAllPanelStates()
+    Friend Sub UpdateIgnoreFormState()
         With My.Forms.fIgnore
             ' Each column is first sized with -2 and then made 2 pixels narrower, the same as on
             ' the custom form.

@@ -51,7 +51,7 @@ Module PageListing
     Friend Sub LoadSavedState()
         Dim c As XmlNode
 
-        If AppSettings.UseAlternateLayout Then
+        If AppSettings.DetectCustomDB Then
 
             If IO.File.Exists(Application.StartupPath & "") Then
                 Try
@@ -103,16 +103,16 @@ Module PageListing
             Try
                 ' One Try covers every group, so an exception outside the importers' own handlers
                 ' skips all groups that follow it.
-                If AppSettings.EnableSubOptions Then
-                    If AppSettings.SubOptionThree Then
+                If AppSettings.DetectStandardDB Then
+                    If AppSettings.DetectCache Then
                         ImportEntries(xDoc.SelectNodes("/keyfile/owngames/own"), "own")
                         ImportEntries(xDoc.SelectNodes("/keyfile/owngames/failed"), "own")
                         ImportEntries(xDoc.SelectNodes("/keyfile/owngames/failed_ul"), "own")
                     End If
-                    If AppSettings.SubOptionTwo Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/game"), "sold")
-                    If AppSettings.SubOptionOne Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/hidden/game"), "hidden-sold")
-                    If AppSettings.SubOptionFour AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/other/game"), AppState.GamePath & "", "other")
-                    If AppSettings.SubOptionFive AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/hidden-other/other/game"), AppState.GamePath & "", "hidden-other")
+                    If AppSettings.DetectFlash Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/game"), "sold")
+                    If AppSettings.DetectApplications Then ImportEntries(xDoc.SelectNodes("/keyfile/sold/hidden/game"), "hidden-sold")
+                    If AppSettings.DetectCloud AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/other/game"), AppState.GamePath & "", "other")
+                    If AppSettings.DetectGames AndAlso Directory.Exists(AppState.GamePath & "") Then ImportFolderEntries(xDoc.SelectNodes("/keyfile/hidden-other/other/game"), AppState.GamePath & "", "hidden-other")
                 End If
             Catch ex As Exception
                 DiagnosticLog.WriteDetailedLog("Cfgload", ex.Message)
@@ -467,14 +467,14 @@ Module PageListing
 
         ' Subitems appear only for enabled columns, so their positions shift with the settings.
         ' The ListView columns must follow the same flags in the same order.
-        If AppSettings.ShowSecondColumn Then listItem.SubItems.Add(singleGameData.Location)
-        If AppSettings.ShowThirdColumn Then listItem.SubItems.Add(singleGameData.Revision)
-        If AppSettings.ShowFourthColumn Then listItem.SubItems.Add(singleGameData.Summary)
-        If AppSettings.ShowFifthColumn Then listItem.SubItems.Add(singleGameData.Warning)
+        If AppSettings.ShowDataPathColumn Then listItem.SubItems.Add(singleGameData.Location)
+        If AppSettings.ShowMaskColumn Then listItem.SubItems.Add(singleGameData.Revision)
+        If AppSettings.ShowRegPathColumn Then listItem.SubItems.Add(singleGameData.Summary)
+        If AppSettings.ShowNoteColumn Then listItem.SubItems.Add(singleGameData.Warning)
 
         ' Colour marks a warning only when the Warning column is hidden. Otherwise the text itself
         ' shows it.
-        If singleGameData.Warning <> String.Empty AndAlso Not AppSettings.ShowFifthColumn Then
+        If singleGameData.Warning <> String.Empty AndAlso Not AppSettings.ShowNoteColumn Then
             listItem.ForeColor = Color.FromName("")
         End If
 

@@ -40,7 +40,7 @@ Public Class fCustom
 
         ' - update panel state
         ' ----------------------------------------------
-        Call ListViewManager.UpdateLeftPanelState()
+        Call ListViewManager.UpdateCustomFormState()
 
     End Sub
 
@@ -118,7 +118,7 @@ Public Class fCustom
                 RecordCatalog.Customs.Remove(item.Text)
                 Me.alvCustom.Items.RemoveAt(Me.alvCustom.SelectedIndices(0))
             End If
-            Call ListViewManager.UpdateLeftPanelState()
+            Call ListViewManager.UpdateCustomFormState()
 
         End If
     End Sub
@@ -132,7 +132,7 @@ Public Class fCustom
             ' Catalog and list are emptied together, keeping both in step.
             RecordCatalog.Customs.Clear()
             Me.alvCustom.Items.Clear()
-            Call ListViewManager.UpdateLeftPanelState()
+            Call ListViewManager.UpdateCustomFormState()
             ' With no items left nothing can be selected, so Edit and Remove are turned off
             ' directly.
             Me.btnRemove.Enabled = False

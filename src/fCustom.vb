@@ -14,7 +14,7 @@ Public Class fCustom
         Localizer.LoadLanguage()
         AppSettings.LoadCustomWindowPosition()
         PageListing.LoadListView()
-        ListViewManager.UpdateLeftPanelState()
+        ListViewManager.UpdateCustomFormState()
     End Sub
 
     Private Sub fCustom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -59,7 +59,7 @@ Public Class fCustom
                 alvCustom.Items.RemoveAt(alvCustom.SelectedIndices(0))
             End If
             ' Runs on Yes even when nothing was selected.
-            ListViewManager.UpdateLeftPanelState()
+            ListViewManager.UpdateCustomFormState()
         End If
     End Sub
 
@@ -68,7 +68,7 @@ Public Class fCustom
         If msgRemove = DialogResult.Yes Then
             PageListing.ListedEntries.Clear()
             alvCustom.Items.Clear()
-            ListViewManager.UpdateLeftPanelState()
+            ListViewManager.UpdateCustomFormState()
             btnRemove.Enabled = False
             btnEdit.Enabled = False
         End If

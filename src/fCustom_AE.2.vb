@@ -121,7 +121,7 @@ Public Class fCustom_AE
                         defAE = RecordCatalog.AddInfo(EntryTextBox.Text, DataPathTextBox.Text, MaskTextBox.Text, RegPathTextBox.Text, NoteTextBox.Text, defAE)
                         RecordCatalog.Entries.Add(EntryTextBox.Text, defAE)
                         MyForms.GetForms().fMain.EntryListView.Items.Add(EntryTextBox.Text)
-                        ListViewManager.UpdateLeftPanelState()
+                        ListViewManager.UpdateCustomFormState()
                         Me.Dispose()
                     End If
 
@@ -133,7 +133,7 @@ Public Class fCustom_AE
                         uAE = New AppState.EntryRecord
                         uAE = RecordCatalog.AddInfo(EntryTextBox.Text, DataPathTextBox.Text, MaskTextBox.Text, RegPathTextBox.Text, NoteTextBox.Text, uAE)
                         RecordCatalog.Entries.Add(EntryTextBox.Text, uAE)
-                        ListViewManager.UpdateLeftPanelState()
+                        ListViewManager.UpdateCustomFormState()
                         Me.Dispose()
                     Else
                         If RecordCatalog.Entries.ContainsKey(EntryTextBox.Text) Then
@@ -150,7 +150,7 @@ Public Class fCustom_AE
                             ' The renamed item is appended at the end of the list, not put back in
                             ' its old position.
                             MyForms.GetForms().fMain.EntryListView.Items.Add(EntryTextBox.Text)
-                            ListViewManager.UpdateLeftPanelState()
+                            ListViewManager.UpdateCustomFormState()
                             Me.Dispose()
                         End If
                     End If

@@ -65,7 +65,7 @@ Partial Public Class fCustom_AE
 
                         Dim pAddEntry As New PageListing.PageEntry
                         pAddEntry = Create_Entry(pAddEntry)
-                        My.Forms.fCustom.alvCustom.Items.Add(txtEntry.Text) : ListViewManager.UpdateLeftPanelState()
+                        My.Forms.fCustom.alvCustom.Items.Add(txtEntry.Text) : ListViewManager.UpdateCustomFormState()
                         Me.Close()
 
                     End If
@@ -80,7 +80,7 @@ Partial Public Class fCustom_AE
                         PageListing.ListedEntries.Remove(txtEntry.Text)
                         Dim pAddEntry As New PageListing.PageEntry
                         pAddEntry = Create_Entry(pAddEntry)
-                        ListViewManager.UpdateLeftPanelState()
+                        ListViewManager.UpdateCustomFormState()
                         Me.Close()
 
                     Else : If PageListing.ListedEntries.ContainsKey(txtEntry.Text) Then
@@ -96,7 +96,7 @@ Partial Public Class fCustom_AE
 
                             My.Forms.fCustom.alvCustom.Items.RemoveAt(My.Forms.fCustom.alvCustom.SelectedIndices(0))
                             My.Forms.fCustom.alvCustom.Items.Add(txtEntry.Text)
-                            ListViewManager.UpdateLeftPanelState()
+                            ListViewManager.UpdateCustomFormState()
                             Me.Close()
 
                         End If

@@ -34,7 +34,7 @@ Public Class fIgnore
             If Not Catalog.HasItemText(Me.alvIgnored, lviItem.Text) Then Me.alvCurrent.Items.Add(lviItem.Text)
         Next
 
-        Catalog.UpdateAllPanelStates()
+        Catalog.UpdateIgnoreFormState()
 
         ' set focus
         Me.alvCurrent.Select()
@@ -78,7 +78,7 @@ Public Class fIgnore
         Next
 
         ' change focus
-        Catalog.UpdateAllPanelStates()
+        Catalog.UpdateIgnoreFormState()
         Me.alvCurrent.Select()
     End Sub
 
@@ -92,7 +92,7 @@ Public Class fIgnore
         Next
 
         ' change focus
-        Catalog.UpdateAllPanelStates()
+        Catalog.UpdateIgnoreFormState()
         Me.alvIgnored.Select()
     End Sub
 

@@ -36,7 +36,7 @@ Public Class fIgnore
             End If
         Next
 
-        ListViewManager.UpdateAllPanelStates()
+        ListViewManager.UpdateIgnoreFormState()
 
         alvCurrent.Select()
 
@@ -84,7 +84,7 @@ Public Class fIgnore
             alvCurrent.Items.Remove(oNukeItem)
         Next
 
-        ListViewManager.UpdateAllPanelStates()
+        ListViewManager.UpdateIgnoreFormState()
         alvCurrent.Select()
     End Sub
 
@@ -96,7 +96,7 @@ Public Class fIgnore
             alvIgnored.Items.Remove(oNukeItem)
         Next
 
-        ListViewManager.UpdateAllPanelStates()
+        ListViewManager.UpdateIgnoreFormState()
         alvIgnored.Select()
     End Sub
 

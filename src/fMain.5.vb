@@ -63,24 +63,24 @@ Partial Public Class fMain
         ' The sorter is set before filling, so items are placed in order as they are added.
         Me.PrimaryListView.ListViewItemSorter = AppState2.BackupComparer
         ' Columns must exist before items are added and before saved widths are applied.
-        ListViewManager.ConfigureLeftColumns()
+        ListViewManager.ConfigureBackupColumns()
         AppState.FillBackupList()
         AppState.MarkBackupStates()
-        ListViewManager.LoadLeftColumnWidths()
+        ListViewManager.LoadBackupColumnWidths()
         Me.PrimaryListView.EndUpdate()
 
         LogFile.UpdateStatusLabel()
 
         Me.SecondaryListView.BeginUpdate()
         Me.SecondaryListView.ListViewItemSorter = AppState2.RestoreComparer
-        ListViewManager.ConfigureRightColumns()
+        ListViewManager.ConfigureRestoreColumns()
         AppState.FillRestoreList()
-        ListViewManager.LoadRightColumnWidths()
+        ListViewManager.LoadRestoreColumnWidths()
         Me.SecondaryListView.EndUpdate()
         Me.CountLabel.Text = LocalizedText.ProfileCountPrefix & StringResources.LookupString(45766648) & CStr(Me.SecondaryListView.Items.Count)
 
         'Finalize
-        AppSettings.LoadPreviewSetting()
+        AppSettings.LoadUpdateCheckSetting()
         FileUtilities.ClearTemporaryFiles()
 
         ' The window is hidden from the taskbar only when started by auto-run with start-minimized
@@ -91,7 +91,7 @@ Partial Public Class fMain
         End If
 
         ' Preview takes precedence; auto-run processing starts only when preview is off.
-        If AppSettings.PreviewEnabled Then
+        If AppSettings.CheckForUpdatesAtStartup Then
             StartWorker(Me, Nothing)
         ElseIf AppStarter.AutoRun Then
             ProcessCheckedItems(Me, Nothing)

@@ -58,7 +58,7 @@ Partial Public Class fMain
         Application.DoEvents()
 
         ' Column widths are saved before the columns are rebuilt and resized below.
-        ListViewManager.SaveLeftColumnWidths()
+        ListViewManager.SaveBackupColumnWidths()
         DataLoader.Reload()
 
         Me.b_alvDetected.Items.Clear()
@@ -72,9 +72,9 @@ Partial Public Class fMain
         ' BeginUpdate and EndUpdate suppress repainting while columns and items are rebuilt. They
         ' must stay paired.
         Me.b_alvDetected.BeginUpdate()
-        ListViewManager.ConfigureLeftColumns()
+        ListViewManager.ConfigureBackupColumns()
         PageListing.LoadSavedState()
-        ListViewManager.LoadLeftColumnWidths()
+        ListViewManager.LoadBackupColumnWidths()
         Me.b_alvDetected.EndUpdate()
 
         LogFile.UpdateStatusLabel()
@@ -168,15 +168,15 @@ Partial Public Class fMain
         Dim ev As ColumnClickEventArgs = e
 
         ' Clicking the current sort column flips the order. A different column starts ascending.
-        If ev.Column = AppState.LeftSorter.SortColumn Then
-            If AppState.LeftSorter.Order = SortOrder.Ascending Then
-                AppState.LeftSorter.Order = SortOrder.Descending
+        If ev.Column = AppState.BackupSorter.SortColumn Then
+            If AppState.BackupSorter.Order = SortOrder.Ascending Then
+                AppState.BackupSorter.Order = SortOrder.Descending
             Else
-                AppState.LeftSorter.Order = SortOrder.Ascending
+                AppState.BackupSorter.Order = SortOrder.Ascending
             End If
         Else
-            AppState.LeftSorter.SortColumn = e.Column
-            AppState.LeftSorter.Order = SortOrder.Ascending
+            AppState.BackupSorter.SortColumn = e.Column
+            AppState.BackupSorter.Order = SortOrder.Ascending
         End If
 
         Me.b_alvDetected.Sort()
@@ -206,7 +206,7 @@ Partial Public Class fMain
         Me.r_lblDetected.Text = Localizer.ItemNameLabel
 
         ' Secondary widths are saved before the columns are rebuilt and resized.
-        ListViewManager.SaveRightColumnWidths()
+        ListViewManager.SaveRestoreColumnWidths()
 
         Me.r_alvDetected.Items.Clear()
         Application.DoEvents()
@@ -215,9 +215,9 @@ Partial Public Class fMain
         PageListing.ArchivedEntries.Clear()
 
         Me.r_alvDetected.BeginUpdate()
-        ListViewManager.ConfigureRightColumns()
+        ListViewManager.ConfigureRestoreColumns()
         PageListing.ScanArchives()
-        ListViewManager.LoadRightColumnWidths()
+        ListViewManager.LoadRestoreColumnWidths()
         Me.r_alvDetected.EndUpdate()
 
         ' The title shows how many archives are listed after the scan.
@@ -281,15 +281,15 @@ Partial Public Class fMain
     Private Sub OnSecondColumnClick(sender As Object, e As ColumnClickEventArgs) Handles r_alvDetected.ColumnClick
         Dim ev As ColumnClickEventArgs = e
 
-        If ev.Column = AppState.RightSorter.SortColumn Then
-            If AppState.RightSorter.Order = SortOrder.Ascending Then
-                AppState.RightSorter.Order = SortOrder.Descending
+        If ev.Column = AppState.RestoreSorter.SortColumn Then
+            If AppState.RestoreSorter.Order = SortOrder.Ascending Then
+                AppState.RestoreSorter.Order = SortOrder.Descending
             Else
-                AppState.RightSorter.Order = SortOrder.Ascending
+                AppState.RestoreSorter.Order = SortOrder.Ascending
             End If
         Else
-            AppState.RightSorter.SortColumn = e.Column
-            AppState.RightSorter.Order = SortOrder.Ascending
+            AppState.RestoreSorter.SortColumn = e.Column
+            AppState.RestoreSorter.Order = SortOrder.Ascending
         End If
 
         Me.r_alvDetected.Sort()
@@ -316,9 +316,9 @@ Partial Public Class fMain
     End Sub
 
     Private Sub OnOptionOneChecked(sender As Object, e As EventArgs) Handles o_chkAutoUpdate.CheckedChanged
-        AppSettings.PreviewEnabled = Me.o_chkAutoUpdate.Checked
+        AppSettings.CheckForUpdatesAtStartup = Me.o_chkAutoUpdate.Checked
 
-        AppState.Config.WriteBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), AppSettings.PreviewEnabled)
+        AppState.Config.WriteBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), AppSettings.CheckForUpdatesAtStartup)
     End Sub
 
     Private Sub OnOptionTwoChecked(sender As Object, e As EventArgs) Handles o_chkNoBackupOverwrite.CheckedChanged
@@ -332,19 +332,19 @@ Partial Public Class fMain
     End Sub
 
     Private Sub OnOptionFourChecked(sender As Object, e As EventArgs) Handles o_chkDetectCustomDB.CheckedChanged
-        AppSettings.UseAlternateLayout = Me.o_chkDetectCustomDB.Checked
-        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), AppSettings.UseAlternateLayout)
+        AppSettings.DetectCustomDB = Me.o_chkDetectCustomDB.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), AppSettings.DetectCustomDB)
 
     End Sub
 
     Private Sub OnAdvancedOptionChecked(sender As Object, e As EventArgs) Handles o_chkDetectStandardDB.CheckedChanged
 
-        AppSettings.EnableSubOptions = Me.o_chkDetectStandardDB.Checked
-        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), AppSettings.EnableSubOptions)
+        AppSettings.DetectStandardDB = Me.o_chkDetectStandardDB.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), AppSettings.DetectStandardDB)
 
-        ' The five sub-options are editable only while the advanced option is checked. Their saved
+        ' The five detection boxes are editable only while the standard database is checked. Their saved
         ' values are kept while they are disabled.
-        If AppSettings.EnableSubOptions Then
+        If AppSettings.DetectStandardDB Then
             Me.o_chkDetectApplications.Enabled = True
             Me.o_chkDetectFlash.Enabled = True
             Me.o_chkDetectCache.Enabled = True
@@ -361,28 +361,28 @@ Partial Public Class fMain
     End Sub
 
     Private Sub OnAdvancedOptionOneChecked(sender As Object, e As EventArgs) Handles o_chkDetectApplications.CheckedChanged
-        AppSettings.SubOptionOne = Me.o_chkDetectApplications.Checked
-        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), AppSettings.SubOptionOne)
+        AppSettings.DetectApplications = Me.o_chkDetectApplications.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), AppSettings.DetectApplications)
     End Sub
 
     Private Sub OnAdvancedOptionTwoChecked(sender As Object, e As EventArgs) Handles o_chkDetectFlash.CheckedChanged
-        AppSettings.SubOptionTwo = Me.o_chkDetectFlash.Checked
-        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), AppSettings.SubOptionTwo)
+        AppSettings.DetectFlash = Me.o_chkDetectFlash.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), AppSettings.DetectFlash)
     End Sub
 
     Private Sub OnAdvancedOptionThreeChecked(sender As Object, e As EventArgs) Handles o_chkDetectCache.CheckedChanged
-        AppSettings.SubOptionThree = Me.o_chkDetectCache.Checked
-        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), AppSettings.SubOptionThree)
+        AppSettings.DetectCache = Me.o_chkDetectCache.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), AppSettings.DetectCache)
     End Sub
 
     Private Sub OnAdvancedOptionFourChecked(sender As Object, e As EventArgs) Handles o_chkDetectCloud.CheckedChanged
-        AppSettings.SubOptionFour = Me.o_chkDetectCloud.Checked
-        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), AppSettings.SubOptionFour)
+        AppSettings.DetectCloud = Me.o_chkDetectCloud.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), AppSettings.DetectCloud)
     End Sub
 
     Private Sub OnAdvancedOptionFiveChecked(sender As Object, e As EventArgs) Handles o_chkDetectGames.CheckedChanged
-        AppSettings.SubOptionFive = Me.o_chkDetectGames.Checked
-        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), AppSettings.SubOptionFive)
+        AppSettings.DetectGames = Me.o_chkDetectGames.Checked
+        AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), AppSettings.DetectGames)
     End Sub
 
     Private Sub OpenFirstLink(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles a_lnkForum.LinkClicked
@@ -410,8 +410,8 @@ Partial Public Class fMain
         End If
 
         If strTooltipText <> String.Empty Then
-            ' Tooltips are shown only while the Cp column is hidden.
-            If AppSettings.ShowFifthColumn = False Then
+            ' Tooltips are shown only while the note column is hidden.
+            If AppSettings.ShowNoteColumn = False Then
                 Me.tipNote.ToolTipTitle = strTooltipTitulo
                 Me.tipNote.SetToolTip(Me.b_alvDetected, strTooltipText)
             End If
@@ -431,7 +431,7 @@ Partial Public Class fMain
         End If
 
         If strTooltipText <> String.Empty Then
-            If AppSettings.ShowFifthColumn = False Then
+            If AppSettings.ShowNoteColumn = False Then
                 Me.tipNote.ToolTipTitle = strTooltipTitulo
                 Me.tipNote.SetToolTip(Me.r_alvDetected, strTooltipText)
             End If
@@ -465,7 +465,7 @@ Partial Public Class fMain
     Private Sub RemoveFirstListItem(sender As Object, e As EventArgs) Handles b_cxmIgnore.Click
         Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
 
-        ' The name is appended to the list file only when it is not already in CachedLines, which
+        ' The name is appended to the list file only when it is not already in LogFile._lines, which
         ' keeps duplicate lines out.
         If Not LogFile._lines.Contains(itemSeleccionado.Text) Then
             ' The list file is created before the writer opens it in append mode.
@@ -487,7 +487,7 @@ Partial Public Class fMain
         PageListing.ProjectEntries.Remove(itemSeleccionado.Text)
         Me.b_alvDetected.Items.Remove(itemSeleccionado)
 
-        ' Lines are reloaded so the next removal's CachedLines check sees the name just written.
+        ' Lines are reloaded so the next removal's LogFile._lines check sees the name just written.
         LogFile.LoadLogFile()
         LogFile.UpdateStatusLabel()
     End Sub
@@ -546,104 +546,104 @@ Partial Public Class fMain
         If Me.cxmDataPath.Checked = False Then
             ' When shown, both widths come from the settings file. The default of -1 makes Windows
             ' Forms size the column to its longest item.
-            AppSettings.ShowSecondColumn = True
+            AppSettings.ShowDataPathColumn = True
 
-            ListViewManager.LeftColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), -1)
-            ListViewManager.RightColumnTwo.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), -1)
+            ListViewManager.BackupDataPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), -1)
+            ListViewManager.RestoreDataPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), -1)
 
             Me.cxmDataPath.Checked = True
         Else
-            AppSettings.ShowSecondColumn = False
+            AppSettings.ShowDataPathColumn = False
 
             ' When hidden, the current widths are saved first so that showing the column again
             ' restores them.
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), ListViewManager.LeftColumnTwo.Width)
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), ListViewManager.RightColumnTwo.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760840), ListViewManager.BackupDataPathColumn.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760834), ListViewManager.RestoreDataPathColumn.Width)
 
             Me.cxmDataPath.Checked = False
         End If
 
-        ' The menu check state is saved as the visibility setting for the Cd columns.
+        ' The menu check state is saved as the visibility setting for the data path columns.
         AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45760874), Me.cxmDataPath.Checked)
 
         ' One toggle affects both lists, so both are repopulated. The same applies to the three
         ' toggles below.
-        ListViewManager.PopulateLeftList()
-        ListViewManager.PopulateRightList()
+        ListViewManager.PopulateBackupList()
+        ListViewManager.PopulateRestoreList()
     End Sub
 
     Private Sub ToggleSecondColumnWidths(sender As Object, e As EventArgs) Handles cxmMask.Click
         If Me.cxmMask.Checked = False Then
-            ' Same pattern as the Cd toggle: restore saved widths on show, defaulting to -1
+            ' Same pattern as the data path toggle: restore saved widths on show, defaulting to -1
             ' (auto-size), and save current widths on hide.
-            AppSettings.ShowThirdColumn = True
+            AppSettings.ShowMaskColumn = True
 
-            ListViewManager.LeftColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), -1)
-            ListViewManager.RightColumnThree.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), -1)
+            ListViewManager.BackupMaskColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), -1)
+            ListViewManager.RestoreMaskColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), -1)
 
             Me.cxmMask.Checked = True
         Else
-            AppSettings.ShowThirdColumn = False
+            AppSettings.ShowMaskColumn = False
 
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), ListViewManager.LeftColumnThree.Width)
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), ListViewManager.RightColumnThree.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760891), ListViewManager.BackupMaskColumn.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45760882), ListViewManager.RestoreMaskColumn.Width)
 
             Me.cxmMask.Checked = False
         End If
 
         AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45766945), Me.cxmMask.Checked)
 
-        ListViewManager.PopulateLeftList()
-        ListViewManager.PopulateRightList()
+        ListViewManager.PopulateBackupList()
+        ListViewManager.PopulateRestoreList()
     End Sub
 
     Private Sub ToggleThirdColumnWidths(sender As Object, e As EventArgs) Handles cxmRegPath.Click
         If Me.cxmRegPath.Checked = False Then
-            ' Same pattern for the Co columns of both lists.
-            AppSettings.ShowFourthColumn = True
+            ' Same pattern for the registry path columns of both lists.
+            AppSettings.ShowRegPathColumn = True
 
-            ListViewManager.LeftColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), -1)
-            ListViewManager.RightColumnFour.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), -1)
+            ListViewManager.BackupRegPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), -1)
+            ListViewManager.RestoreRegPathColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), -1)
 
             Me.cxmRegPath.Checked = True
         Else
-            AppSettings.ShowFourthColumn = False
+            AppSettings.ShowRegPathColumn = False
 
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), ListViewManager.LeftColumnFour.Width)
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), ListViewManager.RightColumnFour.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761157), ListViewManager.BackupRegPathColumn.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761183), ListViewManager.RestoreRegPathColumn.Width)
 
             Me.cxmRegPath.Checked = False
         End If
 
         AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45761169), Me.cxmRegPath.Checked)
 
-        ListViewManager.PopulateLeftList()
-        ListViewManager.PopulateRightList()
+        ListViewManager.PopulateBackupList()
+        ListViewManager.PopulateRestoreList()
     End Sub
 
     Private Sub ToggleFourthColumnWidths(sender As Object, e As EventArgs) Handles cxmNote.Click
         If Me.cxmNote.Checked = False Then
-            ' Turning on the Cp columns also suppresses the item tooltips in both list handlers,
-            ' since those check ShowColumnCp.
-            AppSettings.ShowFifthColumn = True
+            ' Turning on the note columns also suppresses the item tooltips in both list handlers,
+            ' since those check ShowNoteColumn.
+            AppSettings.ShowNoteColumn = True
 
-            ListViewManager.LeftColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), -1)
-            ListViewManager.RightColumnFive.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), -1)
+            ListViewManager.BackupNoteColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), -1)
+            ListViewManager.RestoreNoteColumn.Width = AppState.Config.ReadInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), -1)
 
             Me.cxmNote.Checked = True
         Else
-            AppSettings.ShowFifthColumn = False
+            AppSettings.ShowNoteColumn = False
 
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), ListViewManager.LeftColumnFive.Width)
-            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), ListViewManager.RightColumnFive.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761191), ListViewManager.BackupNoteColumn.Width)
+            AppState.Config.WriteInteger(StringResources.LookupString(45760831), StringResources.LookupString(45761209), ListViewManager.RestoreNoteColumn.Width)
 
             Me.cxmNote.Checked = False
         End If
 
         AppState.Config.WriteBoolean(StringResources.LookupString(45760852), StringResources.LookupString(45767011), Me.cxmNote.Checked)
 
-        ListViewManager.PopulateLeftList()
-        ListViewManager.PopulateRightList()
+        ListViewManager.PopulateBackupList()
+        ListViewManager.PopulateRestoreList()
     End Sub
 
 End Class

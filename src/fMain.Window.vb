@@ -13,21 +13,21 @@ Partial Class fMain
         ' Sorter and columns are set up inside BeginUpdate/EndUpdate, before loading, so items are
         ' sorted as they are added and the list redraws once.
         b_alvDetected.BeginUpdate()
-        b_alvDetected.ListViewItemSorter = AppState.LeftSorter
-        ListViewManager.ConfigureLeftColumns()
+        b_alvDetected.ListViewItemSorter = AppState.BackupSorter
+        ListViewManager.ConfigureBackupColumns()
         PageListing.LoadSavedState()
-        ListViewManager.LoadLeftColumnWidths()
+        ListViewManager.LoadBackupColumnWidths()
         b_alvDetected.EndUpdate()
         LogFile.UpdateStatusLabel()
         r_alvDetected.BeginUpdate()
-        r_alvDetected.ListViewItemSorter = AppState.RightSorter
-        ListViewManager.ConfigureRightColumns()
+        r_alvDetected.ListViewItemSorter = AppState.RestoreSorter
+        ListViewManager.ConfigureRestoreColumns()
         PageListing.ScanArchives()
-        ListViewManager.LoadRightColumnWidths()
+        ListViewManager.LoadRestoreColumnWidths()
         r_alvDetected.EndUpdate()
         ' Uses the restore list count, so it must run after ScanArchives has filled that list.
         r_lblDetected.Text = Localizer.ItemCountPrefix & StringResources.LookupString(-2049133190) & CStr(r_alvDetected.Items.Count)
-        AppSettings.LoadPreviewSetting()
+        AppSettings.LoadUpdateCheckSetting()
         ArchiveChecker.EnsureStorageDirectories()
         ' Both switches are needed to hide the window. Start-minimized alone still shows it in the
         ' taskbar.
@@ -35,9 +35,9 @@ Partial Class fMain
             WindowState = System.Windows.Forms.FormWindowState.Minimized
             ShowInTaskbar = False
         End If
-        ' The startup dialog takes precedence. OnStartClick runs only when the dialog is off and
+        ' The startup update check takes precedence. OnStartClick runs only when the check is off and
         ' the app was started minimized.
-        If AppSettings.PreviewEnabled Then
+        If AppSettings.CheckForUpdatesAtStartup Then
             StartScan(Me, Nothing)
         ElseIf AppLauncher._startMinimized Then
             OnStartClick(Me, Nothing)

@@ -130,9 +130,9 @@ Public Class MainWindowTests
     Public Sub AColumnChoiceShowsTheColumnOnBothListsAndIsSaved()
         Dim shown As Boolean = MainForm.cxmDataPath.Checked
         Raise("ToggleFirstColumnWidths")
-        Assert.Equal(Not shown, AppSettings.ShowSecondColumn)
-        Assert.Equal(If(shown, -1, 1), MainForm.b_alvDetected.Columns.IndexOf(ListViewManager.LeftColumnTwo))
-        Assert.Equal(If(shown, -1, 1), MainForm.r_alvDetected.Columns.IndexOf(ListViewManager.RightColumnTwo))
+        Assert.Equal(Not shown, AppSettings.ShowDataPathColumn)
+        Assert.Equal(If(shown, -1, 1), MainForm.b_alvDetected.Columns.IndexOf(ListViewManager.BackupDataPathColumn))
+        Assert.Equal(If(shown, -1, 1), MainForm.r_alvDetected.Columns.IndexOf(ListViewManager.RestoreDataPathColumn))
         MainForm.cxmDataPath.Checked = shown
         AppState.Config = New IniFile(Path.Combine(_folder, "Settings.ini"))
         AppSettings.LoadMainWindowLayout()
@@ -186,8 +186,8 @@ Public Class MainWindowTests
         For Each name As String In {"Beta", "Alpha", "Gamma"}
             AddEntry(name)
         Next
-        MainForm.b_alvDetected.ListViewItemSorter = AppState.LeftSorter
-        AppState.LeftSorter.SortColumn = 1
+        MainForm.b_alvDetected.ListViewItemSorter = AppState.BackupSorter
+        AppState.BackupSorter.SortColumn = 1
         Raise("OnFirstColumnClick", New ColumnClickEventArgs(0))
         Assert.Equal({"Alpha", "Beta", "Gamma"}, MainForm.b_alvDetected.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
         Raise("OnFirstColumnClick", New ColumnClickEventArgs(0))
@@ -223,7 +223,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub TheItemTooltipShowsTheEntrysNote()
         PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Xi", .Location = _folder, .Summary = "Xi title", .Warning = "A note"}, PageListing.ProjectEntries, MainForm.b_alvDetected)
-        AppSettings.ShowFifthColumn = False
+        AppSettings.ShowNoteColumn = False
         Raise("ShowFirstListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.b_alvDetected.Items(0)))
         Assert.Equal("A note", MainForm.tipNote.GetToolTip(MainForm.b_alvDetected))
         PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Omicron", .Location = _folder}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
