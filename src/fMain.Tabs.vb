@@ -16,14 +16,14 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub StartScan(sender As Object, e As EventArgs) Handles btnUpdate.Click
+    Private Sub StartUpdateCheck(sender As Object, e As EventArgs) Handles btnUpdate.Click
         ' Toolbar controls are disabled before the scan starts. RunWorkerAsync throws if the
         ' worker is still busy.
         MenuStateManager.DisableToolbarControls()
         Me.bwUpdate.RunWorkerAsync()
     End Sub
 
-    Private Sub RefreshControlStates(sender As Object, e As EventArgs) Handles btnSupportedEntries.Click
+    Private Sub WriteSupportedEntriesReport(sender As Object, e As EventArgs) Handles btnSupportedEntries.Click
         ' The three buttons stay disabled while WriteReport runs, so navigation can't happen
         ' during the write.
         Me.b_btnBackup.Enabled = False
@@ -48,7 +48,7 @@ Partial Public Class fMain
         End Select
     End Sub
 
-    Friend Sub ReloadFirstList(sender As Object, e As EventArgs) Handles b_btnRefresh.Click
+    Friend Sub ReloadBackupList(sender As Object, e As EventArgs) Handles b_btnRefresh.Click
         ' The next button stays disabled for the whole reload. It is enabled again only at the
         ' end.
         Me.b_btnRefresh.Enabled = False
@@ -83,7 +83,7 @@ Partial Public Class fMain
         Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub OnStartClick(sender As Object, e As EventArgs) Handles b_btnBackup.Click
+    Private Sub OnBackupClick(sender As Object, e As EventArgs) Handles b_btnBackup.Click
         ' With an invalid path, the message box is skipped in silent mode. The logo shows the
         ' error image, and the path box is reset.
         If Not ArchiveChecker.IsValidPath(Me.txtBackupPath.Text) Then
@@ -137,7 +137,7 @@ Partial Public Class fMain
         Me.bwBackup.RunWorkerAsync()
     End Sub
 
-    Private Sub OnCancelClick(sender As Object, e As EventArgs) Handles b_btnStop.Click
+    Private Sub OnStopBackupClick(sender As Object, e As EventArgs) Handles b_btnStop.Click
         Me.b_btnStop.Enabled = False
         ' Both the shared flag and CancelAsync are set. CancelAsync only records a pending request
         ' that the running work has to poll for.
@@ -146,7 +146,7 @@ Partial Public Class fMain
         Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub CheckAllFirstItems(sender As Object, e As EventArgs) Handles b_btnSelectAll.Click
+    Private Sub CheckAllBackupItems(sender As Object, e As EventArgs) Handles b_btnSelectAll.Click
         Dim itemSeleccionado As ListViewItem
         For Each itemSeleccionado In Me.b_alvDetected.Items
             itemSeleccionado.Checked = True
@@ -155,7 +155,7 @@ Partial Public Class fMain
         Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub UncheckAllFirstItems(sender As Object, e As EventArgs) Handles b_btnSelectNone.Click
+    Private Sub UncheckAllBackupItems(sender As Object, e As EventArgs) Handles b_btnSelectNone.Click
         Dim itemSeleccionado As ListViewItem
         For Each itemSeleccionado In Me.b_alvDetected.Items
             itemSeleccionado.Checked = False
@@ -164,7 +164,7 @@ Partial Public Class fMain
         Me.b_alvDetected.Select()
     End Sub
 
-    Private Sub OnFirstColumnClick(sender As Object, e As ColumnClickEventArgs) Handles b_alvDetected.ColumnClick
+    Private Sub OnBackupColumnClick(sender As Object, e As ColumnClickEventArgs) Handles b_alvDetected.ColumnClick
         Dim ev As ColumnClickEventArgs = e
 
         ' Clicking the current sort column flips the order. A different column starts ascending.
@@ -201,7 +201,7 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub ReloadSecondList(sender As Object, e As EventArgs) Handles r_btnRefresh.Click
+    Private Sub ReloadRestoreList(sender As Object, e As EventArgs) Handles r_btnRefresh.Click
         Me.r_btnRefresh.Enabled = False
         Me.r_lblDetected.Text = Localizer.ItemNameLabel
 
@@ -226,7 +226,7 @@ Partial Public Class fMain
         Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub OnStartSecondClick(sender As Object, e As EventArgs) Handles r_btnRestore.Click
+    Private Sub OnRestoreClick(sender As Object, e As EventArgs) Handles r_btnRestore.Click
         Dim itemSeleccionado As ListViewItem
         AppState.SelectedNames.Clear()
 
@@ -250,9 +250,9 @@ Partial Public Class fMain
         Me.bwRestore.RunWorkerAsync()
     End Sub
 
-    Private Sub OnCancelSecondClick(sender As Object, e As EventArgs) Handles r_btnStop.Click
+    Private Sub OnStopRestoreClick(sender As Object, e As EventArgs) Handles r_btnStop.Click
         Me.r_btnStop.Enabled = False
-        ' The shared flag and CancelAsync are both set, as in OnCancelClick.
+        ' The shared flag and CancelAsync are both set, as in OnStopBackupClick.
         AppState.Cancelled = True
 
         Me.bwRestore.CancelAsync()
@@ -260,7 +260,7 @@ Partial Public Class fMain
         Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub CheckAllSecondItems(sender As Object, e As EventArgs) Handles r_btnSelectAll.Click
+    Private Sub CheckAllRestoreItems(sender As Object, e As EventArgs) Handles r_btnSelectAll.Click
         Dim itemSeleccionado As ListViewItem
         For Each itemSeleccionado In Me.r_alvDetected.Items
             itemSeleccionado.Checked = True
@@ -269,7 +269,7 @@ Partial Public Class fMain
         Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub UncheckAllSecondItems(sender As Object, e As EventArgs) Handles r_btnSelectNone.Click
+    Private Sub UncheckAllRestoreItems(sender As Object, e As EventArgs) Handles r_btnSelectNone.Click
         Dim itemSeleccionado As ListViewItem
         For Each itemSeleccionado In Me.r_alvDetected.Items
             itemSeleccionado.Checked = False
@@ -278,7 +278,7 @@ Partial Public Class fMain
         Me.r_alvDetected.Select()
     End Sub
 
-    Private Sub OnSecondColumnClick(sender As Object, e As ColumnClickEventArgs) Handles r_alvDetected.ColumnClick
+    Private Sub OnRestoreColumnClick(sender As Object, e As ColumnClickEventArgs) Handles r_alvDetected.ColumnClick
         Dim ev As ColumnClickEventArgs = e
 
         If ev.Column = AppState.RestoreSorter.SortColumn Then
@@ -295,7 +295,7 @@ Partial Public Class fMain
         Me.r_alvDetected.Sort()
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load, o_cmbLanguage.SelectedIndexChanged
+    Private Sub OnLanguageSelected(sender As Object, e As EventArgs) Handles MyBase.Load, o_cmbLanguage.SelectedIndexChanged
         Localizer.LoadLanguage()
         Localizer.ApplyLanguage()
 
@@ -315,29 +315,29 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub OnOptionOneChecked(sender As Object, e As EventArgs) Handles o_chkAutoUpdate.CheckedChanged
+    Private Sub OnAutoUpdateChecked(sender As Object, e As EventArgs) Handles o_chkAutoUpdate.CheckedChanged
         AppSettings.CheckForUpdatesAtStartup = Me.o_chkAutoUpdate.Checked
 
         AppState.Config.WriteBoolean(StringResources.LookupString(45761573), StringResources.LookupString(45760695), AppSettings.CheckForUpdatesAtStartup)
     End Sub
 
-    Private Sub OnOptionTwoChecked(sender As Object, e As EventArgs) Handles o_chkNoBackupOverwrite.CheckedChanged
+    Private Sub OnNoBackupOverwriteChecked(sender As Object, e As EventArgs) Handles o_chkNoBackupOverwrite.CheckedChanged
         AppSettings.AppendCounterSuffix = Me.o_chkNoBackupOverwrite.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760710), AppSettings.AppendCounterSuffix)
     End Sub
 
-    Private Sub OnOptionThreeChecked(sender As Object, e As EventArgs) Handles o_chkAddDatestamp.CheckedChanged
+    Private Sub OnAddDatestampChecked(sender As Object, e As EventArgs) Handles o_chkAddDatestamp.CheckedChanged
         AppSettings.AppendDateSuffix = Me.o_chkAddDatestamp.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760750), AppSettings.AppendDateSuffix)
     End Sub
 
-    Private Sub OnOptionFourChecked(sender As Object, e As EventArgs) Handles o_chkDetectCustomDB.CheckedChanged
+    Private Sub OnDetectCustomDBChecked(sender As Object, e As EventArgs) Handles o_chkDetectCustomDB.CheckedChanged
         AppSettings.DetectCustomDB = Me.o_chkDetectCustomDB.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760763), AppSettings.DetectCustomDB)
 
     End Sub
 
-    Private Sub OnAdvancedOptionChecked(sender As Object, e As EventArgs) Handles o_chkDetectStandardDB.CheckedChanged
+    Private Sub OnDetectStandardDBChecked(sender As Object, e As EventArgs) Handles o_chkDetectStandardDB.CheckedChanged
 
         AppSettings.DetectStandardDB = Me.o_chkDetectStandardDB.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760520), AppSettings.DetectStandardDB)
@@ -360,40 +360,40 @@ Partial Public Class fMain
 
     End Sub
 
-    Private Sub OnAdvancedOptionOneChecked(sender As Object, e As EventArgs) Handles o_chkDetectApplications.CheckedChanged
+    Private Sub OnDetectApplicationsChecked(sender As Object, e As EventArgs) Handles o_chkDetectApplications.CheckedChanged
         AppSettings.DetectApplications = Me.o_chkDetectApplications.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768004), AppSettings.DetectApplications)
     End Sub
 
-    Private Sub OnAdvancedOptionTwoChecked(sender As Object, e As EventArgs) Handles o_chkDetectFlash.CheckedChanged
+    Private Sub OnDetectFlashChecked(sender As Object, e As EventArgs) Handles o_chkDetectFlash.CheckedChanged
         AppSettings.DetectFlash = Me.o_chkDetectFlash.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768197), AppSettings.DetectFlash)
     End Sub
 
-    Private Sub OnAdvancedOptionThreeChecked(sender As Object, e As EventArgs) Handles o_chkDetectCache.CheckedChanged
+    Private Sub OnDetectCacheChecked(sender As Object, e As EventArgs) Handles o_chkDetectCache.CheckedChanged
         AppSettings.DetectCache = Me.o_chkDetectCache.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45768074), AppSettings.DetectCache)
     End Sub
 
-    Private Sub OnAdvancedOptionFourChecked(sender As Object, e As EventArgs) Handles o_chkDetectCloud.CheckedChanged
+    Private Sub OnDetectCloudChecked(sender As Object, e As EventArgs) Handles o_chkDetectCloud.CheckedChanged
         AppSettings.DetectCloud = Me.o_chkDetectCloud.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760539), AppSettings.DetectCloud)
     End Sub
 
-    Private Sub OnAdvancedOptionFiveChecked(sender As Object, e As EventArgs) Handles o_chkDetectGames.CheckedChanged
+    Private Sub OnDetectGamesChecked(sender As Object, e As EventArgs) Handles o_chkDetectGames.CheckedChanged
         AppSettings.DetectGames = Me.o_chkDetectGames.Checked
         AppState.Config.WriteBoolean(StringResources.LookupString(45762029), StringResources.LookupString(45760554), AppSettings.DetectGames)
     End Sub
 
-    Private Sub OpenFirstLink(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles a_lnkForum.LinkClicked
+    Private Sub OpenForumLink(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles a_lnkForum.LinkClicked
         Process.Start(StringResources.LookupString(-2049137895))
     End Sub
 
-    Private Sub OpenSecondLink(sender As Object, e As EventArgs) Handles a_pctPayPalDonate.Click
+    Private Sub OpenDonateLink(sender As Object, e As EventArgs) Handles a_pctPayPalDonate.Click
         Process.Start(StringResources.LookupString(-2049137885))
     End Sub
 
-    Private Sub ShowFirstListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs) Handles b_alvDetected.ItemMouseHover
+    Private Sub ShowBackupListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs) Handles b_alvDetected.ItemMouseHover
         ' Item text is the key into ProjectEntries, so every item in the project list needs an
         ' entry.
         Dim strTooltipTitulo As String = PageListing.ProjectEntries(e.Item.Text).Name
@@ -418,7 +418,7 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub ShowSecondListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs) Handles r_alvDetected.ItemMouseHover
+    Private Sub ShowRestoreListTooltip(sender As Object, e As ListViewItemMouseHoverEventArgs) Handles r_alvDetected.ItemMouseHover
         Dim strTooltipTitulo As String = PageListing.ArchivedEntries(e.Item.Text).Name
         Dim strTooltipText As String = PageListing.ArchivedEntries(e.Item.Text).Warning
 
@@ -438,7 +438,7 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub OnFirstMenuOpening(sender As Object, e As CancelEventArgs) Handles b_cxmDetected.Opening
+    Private Sub OnBackupMenuOpening(sender As Object, e As CancelEventArgs) Handles b_cxmDetected.Opening
         ' The menu opens only when exactly one item is selected. The menu handlers below read
         ' SelectedItems(0) and rely on this check.
         If Me.b_alvDetected.SelectedItems.Count <> 1 Then
@@ -450,7 +450,7 @@ Partial Public Class fMain
         Me.b_cxmName.Text = itemSeleccionado.Text
     End Sub
 
-    Private Sub OpenFirstItemFolder(sender As Object, e As EventArgs) Handles b_cxmOpenDataPath.Click
+    Private Sub OpenBackupItemFolder(sender As Object, e As EventArgs) Handles b_cxmOpenDataPath.Click
         Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
 
         Dim t As PageListing.PageEntry = PageListing.ProjectEntries(itemSeleccionado.Text)
@@ -462,7 +462,7 @@ Partial Public Class fMain
 
     End Sub
 
-    Private Sub RemoveFirstListItem(sender As Object, e As EventArgs) Handles b_cxmIgnore.Click
+    Private Sub IgnoreBackupListItem(sender As Object, e As EventArgs) Handles b_cxmIgnore.Click
         Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
 
         ' The name is appended to the list file only when it is not already in LogFile._lines, which
@@ -492,8 +492,8 @@ Partial Public Class fMain
         LogFile.UpdateStatusLabel()
     End Sub
 
-    Private Sub OnSecondMenuOpening(sender As Object, e As CancelEventArgs) Handles r_cxmDetected.Opening
-        ' This is the same single-selection rule as OnFirstMenuOpening, which the archive menu
+    Private Sub OnRestoreMenuOpening(sender As Object, e As CancelEventArgs) Handles r_cxmDetected.Opening
+        ' This is the same single-selection rule as OnBackupMenuOpening, which the archive menu
         ' handlers rely on.
         If Me.r_alvDetected.SelectedItems.Count <> 1 Then
             e.Cancel = True
@@ -504,7 +504,7 @@ Partial Public Class fMain
         Me.r_cxmName.Text = itemSeleccionado.Text
     End Sub
 
-    Private Sub OpenSecondItemFolder(sender As Object, e As EventArgs) Handles r_cxmOpenDataPath.Click
+    Private Sub OpenRestoreItemFolder(sender As Object, e As EventArgs) Handles r_cxmOpenDataPath.Click
         Dim itemSeleccionado As ListViewItem = Me.r_alvDetected.SelectedItems(0)
 
         Dim t As PageListing.PageEntry = PageListing.ArchivedEntries(itemSeleccionado.Text)
@@ -542,7 +542,7 @@ Partial Public Class fMain
         End If
     End Sub
 
-    Private Sub ToggleFirstColumnWidths(sender As Object, e As EventArgs) Handles cxmDataPath.Click
+    Private Sub ToggleDataPathColumn(sender As Object, e As EventArgs) Handles cxmDataPath.Click
         If Me.cxmDataPath.Checked = False Then
             ' When shown, both widths come from the settings file. The default of -1 makes Windows
             ' Forms size the column to its longest item.
@@ -572,7 +572,7 @@ Partial Public Class fMain
         ListViewManager.PopulateRestoreList()
     End Sub
 
-    Private Sub ToggleSecondColumnWidths(sender As Object, e As EventArgs) Handles cxmMask.Click
+    Private Sub ToggleMaskColumn(sender As Object, e As EventArgs) Handles cxmMask.Click
         If Me.cxmMask.Checked = False Then
             ' Same pattern as the data path toggle: restore saved widths on show, defaulting to -1
             ' (auto-size), and save current widths on hide.
@@ -597,7 +597,7 @@ Partial Public Class fMain
         ListViewManager.PopulateRestoreList()
     End Sub
 
-    Private Sub ToggleThirdColumnWidths(sender As Object, e As EventArgs) Handles cxmRegPath.Click
+    Private Sub ToggleRegPathColumn(sender As Object, e As EventArgs) Handles cxmRegPath.Click
         If Me.cxmRegPath.Checked = False Then
             ' Same pattern for the registry path columns of both lists.
             AppSettings.ShowRegPathColumn = True
@@ -621,7 +621,7 @@ Partial Public Class fMain
         ListViewManager.PopulateRestoreList()
     End Sub
 
-    Private Sub ToggleFourthColumnWidths(sender As Object, e As EventArgs) Handles cxmNote.Click
+    Private Sub ToggleNoteColumn(sender As Object, e As EventArgs) Handles cxmNote.Click
         If Me.cxmNote.Checked = False Then
             ' Turning on the note columns also suppresses the item tooltips in both list handlers,
             ' since those check ShowNoteColumn.

@@ -35,12 +35,12 @@ Partial Class fMain
             WindowState = System.Windows.Forms.FormWindowState.Minimized
             ShowInTaskbar = False
         End If
-        ' The startup update check takes precedence. OnStartClick runs only when the check is off and
+        ' The startup update check takes precedence. OnBackupClick runs only when the check is off and
         ' the app was started minimized.
         If AppSettings.CheckForUpdatesAtStartup Then
-            StartScan(Me, Nothing)
+            StartUpdateCheck(Me, Nothing)
         ElseIf AppLauncher._startMinimized Then
-            OnStartClick(Me, Nothing)
+            OnBackupClick(Me, Nothing)
         End If
     End Sub
 

@@ -383,7 +383,7 @@ Partial Public Class fMain
 
 		'If new version
         If _isBackupRunning Then
-            ReloadFirstList(Me, Nothing)
+            ReloadBackupList(Me, Nothing)
         End If
 
 		If _filesUpdated Then
@@ -395,7 +395,7 @@ Partial Public Class fMain
         MenuStateManager.EnableToolbarControls()
 
 		If AppLauncher._startMinimized Then
-            OnStartClick(Me, Nothing)
+            OnBackupClick(Me, Nothing)
         End If
 
 	End Sub

@@ -71,7 +71,7 @@ Public Class MainWindowTests
         AddEntry("Alpha")
         AddEntry("Beta")
         MainForm.b_alvDetected.Items(1).Checked = False
-        Raise("OnStartClick")
+        Raise("OnBackupClick")
         WaitFor(MainForm.bwBackup)
         Dim checkedName As String = MainForm.b_alvDetected.Items(0).Text
         Using zip As ZipFile = ZipFile.Read(ArchivePath(checkedName))
@@ -91,7 +91,7 @@ Public Class MainWindowTests
         End Using
         PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Gamma", .Location = target, .Summary = String.Empty}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
         MainForm.r_alvDetected.Items(0).Checked = True
-        Raise("OnStartSecondClick")
+        Raise("OnRestoreClick")
         WaitFor(MainForm.bwRestore)
         Assert.Equal("gamma", File.ReadAllText(Path.Combine(target, "save.dat")))
         Assert.True(MainForm.r_btnRestore.Enabled)
@@ -105,14 +105,14 @@ Public Class MainWindowTests
         Assert.False(MainForm.b_btnBackup.Enabled)
         AppLauncher._silentMode = True
         Try
-            Raise("OnStartClick")
+            Raise("OnBackupClick")
         Finally
             AppLauncher._silentMode = False
         End Try
         Assert.False(MainForm.bwBackup.IsBusy)
         MainForm.txtBackupPath.Text = _backups
-        Raise("UncheckAllFirstItems")
-        Raise("OnStartClick")
+        Raise("UncheckAllBackupItems")
+        Raise("OnBackupClick")
         Assert.False(MainForm.bwBackup.IsBusy)
         Assert.Empty(Directory.GetFiles(_backups))
     End Sub
@@ -129,7 +129,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AColumnChoiceShowsTheColumnOnBothListsAndIsSaved()
         Dim shown As Boolean = MainForm.cxmDataPath.Checked
-        Raise("ToggleFirstColumnWidths")
+        Raise("ToggleDataPathColumn")
         Assert.Equal(Not shown, AppSettings.ShowDataPathColumn)
         Assert.Equal(If(shown, -1, 1), MainForm.b_alvDetected.Columns.IndexOf(ListViewManager.BackupDataPathColumn))
         Assert.Equal(If(shown, -1, 1), MainForm.r_alvDetected.Columns.IndexOf(ListViewManager.RestoreDataPathColumn))
@@ -146,7 +146,7 @@ Public Class MainWindowTests
         AddEntry("Epsilon")
         MainForm.b_alvDetected.Items(0).Selected = True
         Try
-            Raise("RemoveFirstListItem")
+            Raise("IgnoreBackupListItem")
             Assert.Empty(MainForm.b_alvDetected.Items)
             Assert.False(PageListing.ProjectEntries.ContainsKey("Epsilon"))
             Assert.Equal({"Epsilon"}, File.ReadAllLines(ignoreFile))
@@ -173,8 +173,8 @@ Public Class MainWindowTests
         For Each name As String In {"Eta", "Theta", "Iota"}
             AddEntry(name)
         Next
-        Raise("OnStartClick")
-        Raise("OnCancelClick")
+        Raise("OnBackupClick")
+        Raise("OnStopBackupClick")
         WaitFor(MainForm.bwBackup)
         Assert.True(AppState.Cancelled)
         Assert.True(Directory.GetFiles(_backups).Length < 3)
@@ -188,9 +188,9 @@ Public Class MainWindowTests
         Next
         MainForm.b_alvDetected.ListViewItemSorter = AppState.BackupSorter
         AppState.BackupSorter.SortColumn = 1
-        Raise("OnFirstColumnClick", New ColumnClickEventArgs(0))
+        Raise("OnBackupColumnClick", New ColumnClickEventArgs(0))
         Assert.Equal({"Alpha", "Beta", "Gamma"}, MainForm.b_alvDetected.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
-        Raise("OnFirstColumnClick", New ColumnClickEventArgs(0))
+        Raise("OnBackupColumnClick", New ColumnClickEventArgs(0))
         Assert.Equal({"Gamma", "Beta", "Alpha"}, MainForm.b_alvDetected.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
     End Sub
 
@@ -198,9 +198,9 @@ Public Class MainWindowTests
     Public Sub SelectAllAndNoneSetEveryCheckBox()
         AddEntry("Kappa")
         AddEntry("Lambda")
-        Raise("UncheckAllFirstItems")
+        Raise("UncheckAllBackupItems")
         Assert.Empty(MainForm.b_alvDetected.CheckedItems)
-        Raise("CheckAllFirstItems")
+        Raise("CheckAllBackupItems")
         Assert.Equal(2, MainForm.b_alvDetected.CheckedItems.Count)
     End Sub
 
@@ -224,10 +224,10 @@ Public Class MainWindowTests
     Public Sub TheItemTooltipShowsTheEntrysNote()
         PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Xi", .Location = _folder, .Summary = "Xi title", .Warning = "A note"}, PageListing.ProjectEntries, MainForm.b_alvDetected)
         AppSettings.ShowNoteColumn = False
-        Raise("ShowFirstListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.b_alvDetected.Items(0)))
+        Raise("ShowBackupListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.b_alvDetected.Items(0)))
         Assert.Equal("A note", MainForm.tipNote.GetToolTip(MainForm.b_alvDetected))
         PageListing.AddListItem(New PageListing.PageEntry With {.Name = "Omicron", .Location = _folder}, PageListing.ArchivedEntries, MainForm.r_alvDetected)
-        Raise("ShowSecondListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.r_alvDetected.Items(0)))
+        Raise("ShowRestoreListTooltip", New ListViewItemMouseHoverEventArgs(MainForm.r_alvDetected.Items(0)))
         Assert.Equal(String.Empty, MainForm.tipNote.GetToolTip(MainForm.r_alvDetected))
     End Sub
 
@@ -243,12 +243,12 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub UpdateCheckAndReportGiveTheControlsBack()
-        Raise("StartScan")
+        Raise("StartUpdateCheck")
         Assert.False(MainForm.pnlQuickAccess.Enabled)
         WaitFor(MainForm.bwUpdate)
         Assert.True(MainForm.pnlQuickAccess.Enabled)
         Assert.Equal(Localizer.GroupHeaderSix, MainForm.lblStatus.Text)
-        Raise("RefreshControlStates")
+        Raise("WriteSupportedEntriesReport")
         Assert.True(MainForm.b_btnBackup.Enabled)
     End Sub
 
