@@ -49,7 +49,7 @@ Module AppSettings
     ' Sets the inital main form settings
     Public Sub LoadMainWindowLayout()
 
-        ArchiveChecker.EnsureStorageDirectories()
+        PathChecker.EnsureStorageDirectories()
 
         MainWindowLeft = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770504), 0)
         MainWindowTop = AppState.Config.ReadInteger(StringResources.LookupString(45770722), StringResources.LookupString(45770524), 0)
@@ -92,7 +92,7 @@ Module AppSettings
         LastSavedPath = AppState.Config.ReadString(StringResources.LookupString(45761546), StringResources.LookupString(45760647), Localizer.DefaultPathText)
         ' The text box is filled only when the folder is writable; LastSavedPath still keeps the
         ' stored value either way.
-        If ArchiveChecker.IsValidPath(LastSavedPath) Then My.Forms.fMain.txtBackupPath.Text = ArchiveChecker.NormalizePath(LastSavedPath)
+        If PathChecker.IsValidPath(LastSavedPath) Then My.Forms.fMain.txtBackupPath.Text = PathChecker.NormalizePath(LastSavedPath)
 
         AppendCounterSuffix = AppState.Config.ReadBoolean(StringResources.LookupString(45767213), StringResources.LookupString(45760710), False)
         My.Forms.fMain.o_chkNoBackupOverwrite.Checked = AppendCounterSuffix
@@ -157,7 +157,7 @@ Module AppSettings
     ' Saves the main form settings
     Public Sub SaveMainWindowLayout()
 
-        ArchiveChecker.EnsureStorageDirectories()
+        PathChecker.EnsureStorageDirectories()
 
         ' Position and size are written only in the Normal state, so maximized or minimized bounds
         ' never replace the stored normal bounds. The state itself is always written.

@@ -29,7 +29,7 @@ Module TextHelpers
     End Function
 
     Friend Function NormalizeEntry(ByVal entry As PageListing.PageEntry) As PageListing.PageEntry
-        entry.Location = ArchiveChecker.NormalizePath(entry.Location)
+        entry.Location = PathChecker.NormalizePath(entry.Location)
         Return entry
     End Function
 
@@ -45,7 +45,7 @@ End Module
 ''' <summary>
 ''' Checks and tidies the folder and file names the forms take in.
 ''' </summary>
-Module ArchiveChecker
+Module PathChecker
 
     Friend Function IsValidPath(ByVal path As String) As Boolean
         Return Not String.IsNullOrEmpty(path) AndAlso Directory.Exists(path)
@@ -116,23 +116,23 @@ End Module
 ''' <summary>
 ''' Turns the main window's controls off while a worker runs and on again when it ends.
 ''' </summary>
-Module MenuStateManager
+Module ControlStateManager
 
-    Friend Sub DisableMainControls()
+    Friend Sub DisableBackupControls()
         AppState.Cancelled = False
         SetTabControls(My.Forms.fMain.tabMain_Backup, My.Forms.fMain.b_btnStop, False)
     End Sub
 
-    Friend Sub EnableMainControls()
+    Friend Sub EnableBackupControls()
         SetTabControls(My.Forms.fMain.tabMain_Backup, My.Forms.fMain.b_btnStop, True)
     End Sub
 
-    Friend Sub DisableSecondaryControls()
+    Friend Sub DisableRestoreControls()
         AppState.Cancelled = False
         SetTabControls(My.Forms.fMain.tabMain_Restore, My.Forms.fMain.r_btnStop, False)
     End Sub
 
-    Friend Sub EnableSecondaryControls()
+    Friend Sub EnableRestoreControls()
         SetTabControls(My.Forms.fMain.tabMain_Restore, My.Forms.fMain.r_btnStop, True)
     End Sub
 
@@ -166,9 +166,9 @@ End Module
 ''' <summary>
 ''' Stores the check state of every entry in the backup list, read again when the list is filled.
 ''' </summary>
-Module DataLoader
+Module CheckStateStore
 
-    Friend Sub Reload()
+    Friend Sub Save()
         For Each item As ListViewItem In My.Forms.fMain.b_alvDetected.Items
             ' The list fillers read the states from these two sections: PageListing at start, ListViewManager on a rebuild
             AppState.CheckStates.WriteBoolean(StringResources.LookupString(45770347), item.Text, item.Checked)

@@ -116,7 +116,7 @@ Module ListViewManager
     ' Fills the backup list from the record catalog
     Public Sub PopulateBackupList()
 
-        DataLoader.Reload()
+        CheckStateStore.Save()
         ' The current widths are saved before ConfigureBackupColumns clears the columns, and they
         ' are read back after the items are added. Swapping these steps would store or apply
         ' widths on a rebuilt, empty header set.

@@ -10,7 +10,7 @@ Module LogFile
 
     ' Saves the Ignore list to a text file
     Public Sub ExportLogToFile()
-        ArchiveChecker.EnsureStorageDirectories()
+        PathChecker.EnsureStorageDirectories()
         Try
             ' Opened with append set to False, so each export replaces the whole file rather than
             ' adding to it.

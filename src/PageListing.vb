@@ -324,7 +324,7 @@ Module PageListing
 
     Friend Sub SaveListView()
         If xmlLoadFailed Then Exit Sub
-        ArchiveChecker.EnsureStorageDirectories()
+        PathChecker.EnsureStorageDirectories()
 
         Try
             Using writer = New XmlTextWriter(Application.StartupPath & "", System.Text.Encoding.UTF8)
@@ -381,7 +381,7 @@ Module PageListing
     End Sub
 
     Friend Sub ScanArchives()
-        If Not ArchiveChecker.IsValidPath(My.Forms.fMain.txtBackupPath.Text) Then Exit Sub
+        If Not PathChecker.IsValidPath(My.Forms.fMain.txtBackupPath.Text) Then Exit Sub
 
         Dim archiveFiles As String() = {}
         Try

@@ -16,7 +16,7 @@ Partial Public Class fCustom_AE
     Private Sub txtEntry_TextChanged(sender As Object, e As EventArgs) Handles txtEntry.TextChanged
         ' Assigning Text moves the caret to the start, so the position is saved and restored.
         Dim intPosition As Int32 = txtEntry.SelectionStart
-        Me.txtEntry.Text = ArchiveChecker.ToSafeFileName(txtEntry.Text)
+        Me.txtEntry.Text = PathChecker.ToSafeFileName(txtEntry.Text)
         txtEntry.SelectionStart = intPosition
     End Sub
 
@@ -27,11 +27,11 @@ Partial Public Class fCustom_AE
     Private Sub txtDataPath_LostFocus(sender As Object, e As EventArgs) Handles txtDataPath.LostFocus
         If txtDataPath.Text.Trim = String.Empty Then txtDataPath.Text = Localizer.DefaultPathText
         ' Reformatting runs only when TextChanged marked the path valid.
-        If txtDataPath.ForeColor = Color.Black Then txtDataPath.Text = ArchiveChecker.NormalizePath(txtDataPath.Text)
+        If txtDataPath.ForeColor = Color.Black Then txtDataPath.Text = PathChecker.NormalizePath(txtDataPath.Text)
     End Sub
 
     Private Sub txtDataPath_TextChanged(sender As Object, e As EventArgs) Handles txtDataPath.TextChanged
-        If ArchiveChecker.IsValidPath(txtDataPath.Text) Then
+        If PathChecker.IsValidPath(txtDataPath.Text) Then
             txtDataPath.ForeColor = Color.Black
             pctDLV.Image = My.Resources.GetValidImage()
         Else

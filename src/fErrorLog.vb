@@ -77,7 +77,7 @@ Public Class fErrorLog
                 End If
             Next
             Try
-                Dim TargetNameLog As String = ArchiveChecker.ToSafeFileName(Environment.UserName & "_" & sMac & "_" & DateTime.Now.ToString) & ".log"
+                Dim TargetNameLog As String = PathChecker.ToSafeFileName(Environment.UserName & "_" & sMac & "_" & DateTime.Now.ToString) & ".log"
                 If System.IO.File.Exists(Application.StartupPath & StringResources.LookupString(-2049134068)) AndAlso Not lImportent Then
                     My.Computer.Network.UploadFile(Application.StartupPath & StringResources.LookupString(-2049134068), Server & TargetNameLog, UserName, Password)
                 End If

@@ -19,7 +19,7 @@ Partial Public Class fMain
     Private Sub StartUpdateCheck(sender As Object, e As EventArgs) Handles btnUpdate.Click
         ' Toolbar controls are disabled before the scan starts. RunWorkerAsync throws if the
         ' worker is still busy.
-        MenuStateManager.DisableToolbarControls()
+        ControlStateManager.DisableToolbarControls()
         Me.bwUpdate.RunWorkerAsync()
     End Sub
 
@@ -59,7 +59,7 @@ Partial Public Class fMain
 
         ' Column widths are saved before the columns are rebuilt and resized below.
         ListViewManager.SaveBackupColumnWidths()
-        DataLoader.Reload()
+        CheckStateStore.Save()
 
         Me.b_alvDetected.Items.Clear()
         Application.DoEvents()
@@ -86,7 +86,7 @@ Partial Public Class fMain
     Private Sub OnBackupClick(sender As Object, e As EventArgs) Handles b_btnBackup.Click
         ' With an invalid path, the message box is skipped in silent mode. The logo shows the
         ' error image, and the path box is reset.
-        If Not ArchiveChecker.IsValidPath(Me.txtBackupPath.Text) Then
+        If Not PathChecker.IsValidPath(Me.txtBackupPath.Text) Then
 
             If Not AppLauncher._silentMode Then
                 MessageBox.Show(Localizer.FolderPromptText, Localizer.FilePromptText, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -124,7 +124,7 @@ Partial Public Class fMain
             Exit Sub
         End If
 
-        MenuStateManager.DisableMainControls()
+        ControlStateManager.DisableBackupControls()
 
         ' The target path is captured at start, so the worker uses the path as it was when the
         ' button was clicked.
@@ -241,7 +241,7 @@ Partial Public Class fMain
 
         ' The secondary controls are disabled before the archive worker starts. RunWorkerAsync
         ' throws if the worker is busy.
-        MenuStateManager.DisableSecondaryControls()
+        ControlStateManager.DisableRestoreControls()
 
         AppState.TargetPath = Me.txtBackupPath.Text
 
@@ -469,7 +469,7 @@ Partial Public Class fMain
         ' keeps duplicate lines out.
         If Not LogFile._lines.Contains(itemSeleccionado.Text) Then
             ' The list file is created before the writer opens it in append mode.
-            ArchiveChecker.CreateListFile()
+            PathChecker.CreateListFile()
 
             Try
                 Using sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & StringResources.LookupString(45761012), True)

@@ -28,7 +28,7 @@ Partial Class fMain
         ' Uses the restore list count, so it must run after ScanArchives has filled that list.
         r_lblDetected.Text = Localizer.ItemCountPrefix & StringResources.LookupString(-2049133190) & CStr(r_alvDetected.Items.Count)
         AppSettings.LoadUpdateCheckSetting()
-        ArchiveChecker.EnsureStorageDirectories()
+        PathChecker.EnsureStorageDirectories()
         ' Both switches are needed to hide the window. Start-minimized alone still shows it in the
         ' taskbar.
         If AppLauncher._startMinimized AndAlso AppLauncher._silentMode Then
@@ -46,7 +46,7 @@ Partial Class fMain
 
     Private Sub OnMainFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         AppSettings.SaveMainWindowLayout()
-        DataLoader.Reload()
+        CheckStateStore.Save()
         If bwBackup.IsBusy Then
             bwBackup.CancelAsync()
         End If
@@ -104,12 +104,12 @@ Partial Class fMain
         ' Black text is set by the TextChanged handler only for a valid path, so only valid paths
         ' are normalized. Assigning Text raises TextChanged again.
         If txtBackupPath.ForeColor = System.Drawing.Color.Black Then
-            txtBackupPath.Text = ArchiveChecker.NormalizePath(txtBackupPath.Text)
+            txtBackupPath.Text = PathChecker.NormalizePath(txtBackupPath.Text)
         End If
     End Sub
 
     Private Sub OnPathBoxTextChanged(sender As Object, e As EventArgs) Handles txtBackupPath.TextChanged
-        If ArchiveChecker.IsValidPath(txtBackupPath.Text) Then
+        If PathChecker.IsValidPath(txtBackupPath.Text) Then
             lnkBackupPath.LinkColor = System.Drawing.Color.FromName(StringResources.LookupString(-2049138084))
             txtBackupPath.ForeColor = System.Drawing.Color.Black
             pctSPV.Image = My.Resources.GetValidImage()
@@ -117,7 +117,7 @@ Partial Class fMain
             r_btnRestore.Enabled = True
             ' The setting is saved only for valid paths, so an invalid entry leaves the last good
             ' folder stored.
-            AppState.Config.WriteString(StringResources.LookupString(45761546), StringResources.LookupString(45760647), ArchiveChecker.NormalizePath(txtBackupPath.Text))
+            AppState.Config.WriteString(StringResources.LookupString(45761546), StringResources.LookupString(45760647), PathChecker.NormalizePath(txtBackupPath.Text))
         Else
             lnkBackupPath.LinkColor = System.Drawing.Color.Red
             txtBackupPath.ForeColor = System.Drawing.Color.Red

@@ -150,7 +150,7 @@ Partial Public Class fMain
             Me.lblStatus.Text = Localizer.ButtonCancelText
 		End If
 
-        MenuStateManager.EnableMainControls()
+        ControlStateManager.EnableBackupControls()
         If AppLauncher._startMinimized Then
             Windows.Forms.Application.Exit()
         End If
@@ -243,7 +243,7 @@ Partial Public Class fMain
             Me.lblStatus.Text = Localizer.ButtonCloseText
 		End If
 
-        MenuStateManager.EnableSecondaryControls()
+        ControlStateManager.EnableRestoreControls()
 
 	End Sub
 #End Region
@@ -392,7 +392,7 @@ Partial Public Class fMain
             Me.lblStatus.Text = versionText
 		End If
 
-        MenuStateManager.EnableToolbarControls()
+        ControlStateManager.EnableToolbarControls()
 
 		If AppLauncher._startMinimized Then
             OnBackupClick(Me, Nothing)

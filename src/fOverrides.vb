@@ -28,23 +28,23 @@ Public Class fOverrides
             Case Localizer.OverrideOptionThree
                 ' A missing key falls back to the AppState default. That is how a deleted key
                 ' shows its default again.
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_SearchPaths", AppState.DefaultOverrideThree))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_SearchPaths", AppState.DefaultOverrideThree))
             Case Localizer.OverrideOptionNine
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Auth_Title", AppState.DefaultOverrideNine))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Auth_Title", AppState.DefaultOverrideNine))
             Case Localizer.OverrideOptionTwo
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_User", AppState.DefaultOverrideTwo))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_User", AppState.DefaultOverrideTwo))
             Case Localizer.OverrideOptionFour
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_Url", AppState.DefaultOverrideFour))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_Url", AppState.DefaultOverrideFour))
             Case Localizer.OverrideOptionOne
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_User", AppState.DefaultOverrideOne))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_User", AppState.DefaultOverrideOne))
             Case Localizer.OverrideOptionFive
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Url", AppState.DefaultOverrideFive))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Url", AppState.DefaultOverrideFive))
             Case Localizer.OverrideOptionSix
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Origin", AppState.DefaultOverrideSix))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Origin", AppState.DefaultOverrideSix))
             Case Localizer.OverrideOptionSeven
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Test", AppState.DefaultOverrideSeven))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Test", AppState.DefaultOverrideSeven))
             Case Localizer.OverrideOptionEight
-                txtEV.Text = ArchiveChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Ori_Ver", AppState.DefaultOverrideEight))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Ori_Ver", AppState.DefaultOverrideEight))
         End Select
         ' Filling txtEV fires TextChanged while OldText still holds the previous option's value,
         ' which can enable Set. Recording the loaded text and then disabling Set leaves Set
@@ -133,11 +133,11 @@ Public Class fOverrides
     Private Sub txtEV_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEV.LostFocus
         ' Assigning Text fires TextChanged again, so colour and Set state follow the balanced
         ' value.
-        txtEV.Text = ArchiveChecker.NormalizePath(txtEV.Text)
+        txtEV.Text = PathChecker.NormalizePath(txtEV.Text)
     End Sub
 
 	Private Sub txtEV_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEV.TextChanged
-		If ArchiveChecker.IsValidPath(Me.txtEV.Text) Then
+		If PathChecker.IsValidPath(Me.txtEV.Text) Then
 			txtEV.ForeColor = Color.Black
 		Else
 			txtEV.ForeColor = Color.Red
