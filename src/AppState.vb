@@ -30,15 +30,15 @@ Module AppState
     ' Folder overrides: the key of each in the settings' Overrides section, its default and the
     ' value in force after LoadSettings
     Friend ReadOnly OverrideKeys As String() = {"EVO_Creator_User", "EVO_Arc_User", "EVO_SearchPaths", "EVO_Arc_Url", "EVO_Creator_Url", "EVO_Creator_Origin", "EVO_Creator_Test", "EVO_Ori_Ver", "EVO_Auth_Title"}
-    Friend DefaultOverrideOne As String = String.Empty
-    Friend DefaultOverrideTwo As String = String.Empty
-    Friend DefaultOverrideThree As String = String.Empty
-    Friend DefaultOverrideFour As String = String.Empty
-    Friend DefaultOverrideFive As String = String.Empty
-    Friend DefaultOverrideSix As String = String.Empty
-    Friend DefaultOverrideSeven As String = String.Empty
-    Friend DefaultOverrideEight As String = String.Empty
-    Friend DefaultOverrideNine As String = String.Empty
+    Friend DefaultCreatorUser As String = String.Empty
+    Friend DefaultArcUser As String = String.Empty
+    Friend DefaultSearchPaths As String = String.Empty
+    Friend DefaultArcUrl As String = String.Empty
+    Friend DefaultCreatorUrl As String = String.Empty
+    Friend DefaultCreatorOrigin As String = String.Empty
+    Friend DefaultCreatorTest As String = String.Empty
+    Friend DefaultOriVer As String = String.Empty
+    Friend DefaultAuthTitle As String = String.Empty
     Friend OverrideValues As New Dictionary(Of String, String)
 
     Friend Sub Initialize()
@@ -47,7 +47,7 @@ Module AppState
 
     ' Reads the overrides in force: the stored value of each key, else its default
     Friend Sub LoadSettings()
-        Dim defaults As String() = {DefaultOverrideOne, DefaultOverrideTwo, DefaultOverrideThree, DefaultOverrideFour, DefaultOverrideFive, DefaultOverrideSix, DefaultOverrideSeven, DefaultOverrideEight, DefaultOverrideNine}
+        Dim defaults As String() = {DefaultCreatorUser, DefaultArcUser, DefaultSearchPaths, DefaultArcUrl, DefaultCreatorUrl, DefaultCreatorOrigin, DefaultCreatorTest, DefaultOriVer, DefaultAuthTitle}
         OverrideValues.Clear()
         For index As Integer = 0 To OverrideKeys.Length - 1
             OverrideValues(OverrideKeys(index)) = Config.ReadString("Overrides", OverrideKeys(index), defaults(index))

@@ -143,7 +143,7 @@ Module PageListing
                 singleGameData.Name = d.Attributes.Item(0).InnerText
 
                 If ProjectEntries.ContainsKey(singleGameData.Name) Then Continue For
-                If LogFile._lines.Contains(singleGameData.Name) Then Continue For
+                If IgnoreList._lines.Contains(singleGameData.Name) Then Continue For
 
                 ' Each child must be an element. Any other node fails the cast to XmlElement, and
                 ' the outer Catch then ends the import of the whole node list.
@@ -248,7 +248,7 @@ Module PageListing
                     singleGameData.Location = dirDetail.FullName & "\" & singleGameData.Location
 
                     If Not ProjectEntries.ContainsKey(singleGameData.Name) Then
-                        If LogFile._lines.Contains(singleGameData.Name) Then Continue For
+                        If IgnoreList._lines.Contains(singleGameData.Name) Then Continue For
 
                         If Directory.Exists(singleGameData.Location) AndAlso Directory.EnumerateFileSystemEntries(singleGameData.Location).Any Then
                             singleGameData = TextHelpers.NormalizeEntry(singleGameData)

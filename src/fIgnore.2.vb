@@ -42,8 +42,8 @@ Public Class fIgnore
     Private Sub fIgnore_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Session.SaveIgnoreWindowPosition()
         ' The list is exported before it is reloaded, so the reload reads the file just written.
-        IgnoreStore.ExportLogToFile()
-        IgnoreStore.LoadLogFile()
+        IgnoreStore.SaveIgnoreList()
+        IgnoreStore.LoadIgnoreList()
         ' Each ignored name takes the matching row off the main watchlist and its entry out of
         ' EntryStore, both keyed by the signal text.
         For Each lviLeft As ListViewItem In Me.alvIgnored.Items

@@ -26,7 +26,7 @@ Public Class fIgnore
 
         ' The ignored list is filled first so the loop below can leave out names that are already
         ' ignored.
-        For Each sSearchName As String In LogFile._lines
+        For Each sSearchName As String In IgnoreList._lines
             alvIgnored.Items.Add(sSearchName)
         Next
 
@@ -45,8 +45,8 @@ Public Class fIgnore
     Private Sub Form_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         AppSettings.SaveIgnoreWindowPosition()
-        LogFile.ExportLogToFile()
-        LogFile.LoadLogFile()
+        IgnoreList.SaveIgnoreList()
+        IgnoreList.LoadIgnoreList()
 
         ' Each ignored name is removed from the main window's list only if that list still shows
         ' it.
@@ -72,7 +72,7 @@ Public Class fIgnore
             End If
         Next
 
-        LogFile.UpdateStatusLabel()
+        IgnoreList.UpdateStatusLabel()
         Me.Dispose()
     End Sub
 

@@ -56,7 +56,7 @@ Partial Public Class fMain
         'Setup lists
         AppSettings.LoadMainWindowLayout()
         AppState2.LoadConfiguration()
-        LogFile.LoadLogFile()
+        IgnoreList.LoadIgnoreList()
 
         'Setup ListView controls
         Me.PrimaryListView.BeginUpdate()
@@ -69,7 +69,7 @@ Partial Public Class fMain
         ListViewManager.LoadBackupColumnWidths()
         Me.PrimaryListView.EndUpdate()
 
-        LogFile.UpdateStatusLabel()
+        IgnoreList.UpdateStatusLabel()
 
         Me.SecondaryListView.BeginUpdate()
         Me.SecondaryListView.ListViewItemSorter = AppState2.RestoreComparer

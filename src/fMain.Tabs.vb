@@ -64,7 +64,7 @@ Partial Public Class fMain
         Me.b_alvDetected.Items.Clear()
         Application.DoEvents()
 
-        LogFile.LoadLogFile()
+        IgnoreList.LoadIgnoreList()
         ' ProjectEntries is emptied before LoadSavedState refills it. Item text is the key used by
         ' the tooltip and context menu handlers.
         PageListing.ProjectEntries.Clear()
@@ -77,7 +77,7 @@ Partial Public Class fMain
         ListViewManager.LoadBackupColumnWidths()
         Me.b_alvDetected.EndUpdate()
 
-        LogFile.UpdateStatusLabel()
+        IgnoreList.UpdateStatusLabel()
 
         Me.b_btnRefresh.Enabled = True
         Me.b_alvDetected.Select()
@@ -302,7 +302,7 @@ Partial Public Class fMain
         ' The language selected after loading is written back to the settings file.
         AppState.Config.WriteString(StringResources.LookupString(45761546), StringResources.LookupString(45761607), CStr(Me.o_cmbLanguage.SelectedItem))
 
-        LogFile.UpdateStatusLabel()
+        IgnoreList.UpdateStatusLabel()
 
         ' The labels turn green when the version label matches the running product version, and
         ' red otherwise.
@@ -465,9 +465,9 @@ Partial Public Class fMain
     Private Sub IgnoreBackupListItem(sender As Object, e As EventArgs) Handles b_cxmIgnore.Click
         Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
 
-        ' The name is appended to the list file only when it is not already in LogFile._lines, which
+        ' The name is appended to the list file only when it is not already in IgnoreList._lines, which
         ' keeps duplicate lines out.
-        If Not LogFile._lines.Contains(itemSeleccionado.Text) Then
+        If Not IgnoreList._lines.Contains(itemSeleccionado.Text) Then
             ' The list file is created before the writer opens it in append mode.
             PathChecker.CreateListFile()
 
@@ -487,9 +487,9 @@ Partial Public Class fMain
         PageListing.ProjectEntries.Remove(itemSeleccionado.Text)
         Me.b_alvDetected.Items.Remove(itemSeleccionado)
 
-        ' Lines are reloaded so the next removal's LogFile._lines check sees the name just written.
-        LogFile.LoadLogFile()
-        LogFile.UpdateStatusLabel()
+        ' Lines are reloaded so the next removal's IgnoreList._lines check sees the name just written.
+        IgnoreList.LoadIgnoreList()
+        IgnoreList.UpdateStatusLabel()
     End Sub
 
     Private Sub OnRestoreMenuOpening(sender As Object, e As CancelEventArgs) Handles r_cxmDetected.Opening

@@ -9,7 +9,7 @@ Partial Class fMain
         NativeWindow.SetWindowTheme(r_alvDetected.Handle, StringResources.LookupString(-2049132756), Nothing)
         AppSettings.LoadMainWindowLayout()
         AppState.Initialize()
-        LogFile.LoadLogFile()
+        IgnoreList.LoadIgnoreList()
         ' Sorter and columns are set up inside BeginUpdate/EndUpdate, before loading, so items are
         ' sorted as they are added and the list redraws once.
         b_alvDetected.BeginUpdate()
@@ -18,7 +18,7 @@ Partial Class fMain
         PageListing.LoadSavedState()
         ListViewManager.LoadBackupColumnWidths()
         b_alvDetected.EndUpdate()
-        LogFile.UpdateStatusLabel()
+        IgnoreList.UpdateStatusLabel()
         r_alvDetected.BeginUpdate()
         r_alvDetected.ListViewItemSorter = AppState.RestoreSorter
         ListViewManager.ConfigureRestoreColumns()

@@ -28,23 +28,23 @@ Public Class fOverrides
             Case Localizer.OverrideOptionThree
                 ' A missing key falls back to the AppState default. That is how a deleted key
                 ' shows its default again.
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_SearchPaths", AppState.DefaultOverrideThree))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_SearchPaths", AppState.DefaultSearchPaths))
             Case Localizer.OverrideOptionNine
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Auth_Title", AppState.DefaultOverrideNine))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Auth_Title", AppState.DefaultAuthTitle))
             Case Localizer.OverrideOptionTwo
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_User", AppState.DefaultOverrideTwo))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_User", AppState.DefaultArcUser))
             Case Localizer.OverrideOptionFour
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_Url", AppState.DefaultOverrideFour))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Arc_Url", AppState.DefaultArcUrl))
             Case Localizer.OverrideOptionOne
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_User", AppState.DefaultOverrideOne))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_User", AppState.DefaultCreatorUser))
             Case Localizer.OverrideOptionFive
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Url", AppState.DefaultOverrideFive))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Url", AppState.DefaultCreatorUrl))
             Case Localizer.OverrideOptionSix
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Origin", AppState.DefaultOverrideSix))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Origin", AppState.DefaultCreatorOrigin))
             Case Localizer.OverrideOptionSeven
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Test", AppState.DefaultOverrideSeven))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Creator_Test", AppState.DefaultCreatorTest))
             Case Localizer.OverrideOptionEight
-                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Ori_Ver", AppState.DefaultOverrideEight))
+                txtEV.Text = PathChecker.NormalizePath(AppState.Config.ReadString(iniSection, "EVO_Ori_Ver", AppState.DefaultOriVer))
         End Select
         ' Filling txtEV fires TextChanged while OldText still holds the previous option's value,
         ' which can enable Set. Recording the loaded text and then disabling Set leaves Set

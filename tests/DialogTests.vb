@@ -15,7 +15,7 @@ Public Class DialogTests
         AppState.Config = New IniFile(Path.Combine(_folder, "Settings.ini"))
         PageListing.ListedEntries.Clear()
         PageListing.ProjectEntries.Clear()
-        LogFile._lines.Clear()
+        IgnoreList._lines.Clear()
         ' The program's English language file, put where the program looks for the selected one
         File.Copy(Path.Combine("Languages", "English.ini"), _languageFile, True)
         Forms.fMain.o_cmbLanguage.Items.Clear()
@@ -150,7 +150,7 @@ Public Class DialogTests
         Dim form As fOverrides = Forms.fOverrides
         Raise(form, "fOverrides_Load")
         form.cmbEVSelect.SelectedItem = Localizer.OverrideOptionThree
-        Assert.Equal(AppState.DefaultOverrideThree, form.txtEV.Text)
+        Assert.Equal(AppState.DefaultSearchPaths, form.txtEV.Text)
         form.txtEV.Text = DataFolder("override")
         Assert.True(form.btnSet.Enabled)
         Raise(form, "btnSet_Click")
@@ -158,7 +158,7 @@ Public Class DialogTests
         Assert.Equal(Path.Combine(DataFolder("override"), "save"), TextHelpers.ApplyReplacements(Path.Combine("%EVO_SearchPaths%", "save")))
         Raise(form, "btnReset_Click")
         Assert.Null(AppState.Config.ReadString("Overrides", "EVO_SearchPaths", Nothing))
-        Assert.Equal(AppState.DefaultOverrideThree, form.txtEV.Text)
+        Assert.Equal(AppState.DefaultSearchPaths, form.txtEV.Text)
         Assert.Equal(Path.Combine("%EVO_SearchPaths%", "save"), TextHelpers.ApplyReplacements(Path.Combine("%EVO_SearchPaths%", "save")))
     End Sub
 

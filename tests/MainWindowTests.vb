@@ -18,7 +18,7 @@ Public Class MainWindowTests
         AppState.CheckStates = New IniFile(Path.Combine(_folder, "CheckStates.ini"))
         PageListing.ProjectEntries.Clear()
         PageListing.ArchivedEntries.Clear()
-        LogFile._lines.Clear()
+        IgnoreList._lines.Clear()
         MainForm.b_alvDetected.Items.Clear()
         MainForm.r_alvDetected.Items.Clear()
         MainForm.txtBackupPath.Text = _backups
@@ -150,7 +150,7 @@ Public Class MainWindowTests
             Assert.Empty(MainForm.b_alvDetected.Items)
             Assert.False(PageListing.ProjectEntries.ContainsKey("Epsilon"))
             Assert.Equal({"Epsilon"}, File.ReadAllLines(ignoreFile))
-            Assert.Equal({"Epsilon"}, LogFile._lines.ToArray())
+            Assert.Equal({"Epsilon"}, IgnoreList._lines.ToArray())
         Finally
             File.Delete(ignoreFile)
         End Try
@@ -294,9 +294,9 @@ Public Class MainWindowTests
         quaranex.My.MyProject.Forms.fIgnore.alvIgnored.Items.Clear()
         quaranex.My.MyProject.Forms.fIgnore.alvIgnored.Items.Add("First")
         quaranex.My.MyProject.Forms.fIgnore.alvIgnored.Items.Add("Second")
-        LogFile.ExportLogToFile()
-        LogFile.LoadLogFile()
-        Assert.Equal({"First", "Second"}, LogFile._lines.ToArray())
+        IgnoreList.SaveIgnoreList()
+        IgnoreList.LoadIgnoreList()
+        Assert.Equal({"First", "Second"}, IgnoreList._lines.ToArray())
     End Sub
 
     <Fact>
@@ -328,7 +328,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ImportListsNewEntriesWhoseFolderHoldsFiles()
-        LogFile._lines.Add("Ignored")
+        IgnoreList._lines.Add("Ignored")
         AppState.CheckStates.WriteBoolean("", "Kept", False)
         ImportGames(Game("Kept", DataFolder("kept", True)), Game("Empty", DataFolder("empty", False)), Game("Missing", Path.Combine(_folder, "missing")), Game("Ignored", DataFolder("ignored", True)), Game("Kept", DataFolder("again", True)))
         Assert.Equal({"Kept"}, PageListing.ProjectEntries.Keys.ToArray())

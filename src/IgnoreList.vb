@@ -1,15 +1,15 @@
 Imports System.IO
 
-Module LogFile
+Module IgnoreList
 
     ''' <summary>
-    ''' Holds the ignore list as read by LoadLogFile; UpdateStatusLabel reads its Count for the main
+    ''' Holds the ignore list as read by LoadIgnoreList; UpdateStatusLabel reads its Count for the main
     ''' form status text.
     ''' </summary>
     Friend _lines As New List(Of String)
 
     ' Saves the Ignore list to a text file
-    Public Sub ExportLogToFile()
+    Public Sub SaveIgnoreList()
         PathChecker.EnsureStorageDirectories()
         Try
             ' Opened with append set to False, so each export replaces the whole file rather than
@@ -30,7 +30,7 @@ Module LogFile
     End Sub
 
     ' Populates the Ignore list from a text file
-    Public Sub LoadLogFile()
+    Public Sub LoadIgnoreList()
         Try
             If File.Exists(Application.StartupPath & StringResources.LookupString(45761012)) Then
                 ' Cleared only when the file exists; if it is missing, the entries already held
