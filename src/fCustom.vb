@@ -91,10 +91,9 @@ Public Class fCustom
     End Sub
 
     Private Sub alvCustom_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles alvCustom.ColumnClick
-        Dim clickedCol As ColumnClickEventArgs = CType(e, ColumnClickEventArgs)
         ' Clicking the column already sorted on flips the order; any other column starts
         ' ascending. Sort() uses LVSorter, installed as the sorter on load.
-        If clickedCol.Column = LVSorter.SortColumn Then
+        If e.Column = LVSorter.SortColumn Then
             If LVSorter.Order = SortOrder.Ascending Then
                 LVSorter.Order = SortOrder.Descending
             Else

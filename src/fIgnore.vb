@@ -1,7 +1,7 @@
 Public Class fIgnore
 
-    Private oModule As ListViewColumnSorter = New ListViewColumnSorter()
-    Private oIgnore As ListViewColumnSorter = New ListViewColumnSorter()
+    Private CurrentSorter As ListViewColumnSorter = New ListViewColumnSorter()
+    Private IgnoredSorter As ListViewColumnSorter = New ListViewColumnSorter()
 
     Public Sub New()
 
@@ -18,8 +18,8 @@ Public Class fIgnore
 
         ' Each list has its own sorter, so sorting one never changes the column or direction of
         ' the other.
-        alvCurrent.ListViewItemSorter = oModule
-        alvIgnored.ListViewItemSorter = oIgnore
+        alvCurrent.ListViewItemSorter = CurrentSorter
+        alvIgnored.ListViewItemSorter = IgnoredSorter
 
         Localizer.LoadLanguage()
         AppSettings.LoadIgnoreWindowPosition()
@@ -56,12 +56,12 @@ Public Class fIgnore
 
                 ' This loop variable hides the field of the same name for the rest of the loop, so
                 ' the ignored list's sorter is not touched here.
-                For Each oIgnore As ListViewItem In My.Forms.fMain.b_alvDetected.Items
-                    If oIgnore.Text = oNuke.Text Then
-                        My.Forms.fMain.b_alvDetected.Items.Remove(oIgnore)
+                For Each IgnoredSorter As ListViewItem In My.Forms.fMain.b_alvDetected.Items
+                    If IgnoredSorter.Text = oNuke.Text Then
+                        My.Forms.fMain.b_alvDetected.Items.Remove(IgnoredSorter)
                         ' Removed by text, so this collection stays in step with the main window's
                         ' list.
-                        PageListing.ProjectEntries.Remove(oIgnore.Text)
+                        PageListing.ProjectEntries.Remove(IgnoredSorter.Text)
                         ' Leaving right after the removal keeps the loop from going on over a
                         ' collection it has just changed, and drops only the first entry with that
                         ' text.
@@ -146,17 +146,17 @@ Public Class fIgnore
         With e
             ' Clicking the same column again flips the direction, and a new column always starts
             ' ascending.
-            If .Column = oModule.SortColumn Then
+            If .Column = CurrentSorter.SortColumn Then
                 ' Reverse the current sort direction for this column.
-                If oModule.Order = SortOrder.Ascending Then
-                    oModule.Order = SortOrder.Descending
+                If CurrentSorter.Order = SortOrder.Ascending Then
+                    CurrentSorter.Order = SortOrder.Descending
                 Else
-                    oModule.Order = SortOrder.Ascending
+                    CurrentSorter.Order = SortOrder.Ascending
                 End If
             Else
                 ' Set the column number that is to be sorted; default to ascending.
-                oModule.SortColumn = e.Column
-                oModule.Order = SortOrder.Ascending
+                CurrentSorter.SortColumn = e.Column
+                CurrentSorter.Order = SortOrder.Ascending
             End If
         End With
 
@@ -167,17 +167,17 @@ Public Class fIgnore
     Private Sub alvIgnored_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles alvIgnored.ColumnClick
 
         With e
-            If .Column = oIgnore.SortColumn Then
+            If .Column = IgnoredSorter.SortColumn Then
                 ' Reverse the current sort direction for this column.
-                If oIgnore.Order = SortOrder.Ascending Then
-                    oIgnore.Order = SortOrder.Descending
+                If IgnoredSorter.Order = SortOrder.Ascending Then
+                    IgnoredSorter.Order = SortOrder.Descending
                 Else
-                    oIgnore.Order = SortOrder.Ascending
+                    IgnoredSorter.Order = SortOrder.Ascending
                 End If
             Else
                 ' Set the column number that is to be sorted; default to ascending.
-                oIgnore.SortColumn = e.Column
-                oIgnore.Order = SortOrder.Ascending
+                IgnoredSorter.SortColumn = e.Column
+                IgnoredSorter.Order = SortOrder.Ascending
             End If
         End With
 

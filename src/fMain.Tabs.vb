@@ -453,10 +453,8 @@ Partial Public Class fMain
     Private Sub OpenBackupItemFolder(sender As Object, e As EventArgs) Handles b_cxmOpenDataPath.Click
         Dim itemSeleccionado As ListViewItem = Me.b_alvDetected.SelectedItems(0)
 
-        Dim t As PageListing.PageEntry = PageListing.ProjectEntries(itemSeleccionado.Text)
-
         ' The folder is opened only if it still exists. Otherwise the click does nothing.
-        If Directory.Exists(t.Location) Then
+        If Directory.Exists(PageListing.ProjectEntries(itemSeleccionado.Text).Location) Then
             Process.Start(PageListing.ProjectEntries(itemSeleccionado.Text).Location)
         End If
 
@@ -507,9 +505,7 @@ Partial Public Class fMain
     Private Sub OpenRestoreItemFolder(sender As Object, e As EventArgs) Handles r_cxmOpenDataPath.Click
         Dim itemSeleccionado As ListViewItem = Me.r_alvDetected.SelectedItems(0)
 
-        Dim t As PageListing.PageEntry = PageListing.ArchivedEntries(itemSeleccionado.Text)
-
-        If Directory.Exists(t.Location) Then
+        If Directory.Exists(PageListing.ArchivedEntries(itemSeleccionado.Text).Location) Then
             Process.Start(PageListing.ArchivedEntries(itemSeleccionado.Text).Location)
         End If
     End Sub

@@ -26,7 +26,7 @@ Partial Class fMain
         ListViewManager.LoadRestoreColumnWidths()
         r_alvDetected.EndUpdate()
         ' Uses the restore list count, so it must run after ScanArchives has filled that list.
-        r_lblDetected.Text = Localizer.ItemCountPrefix & StringResources.LookupString(-2049133190) & CStr(r_alvDetected.Items.Count)
+        r_lblDetected.Text = Localizer.ItemCountPrefix & StringResources.LookupString(-2049133190) & r_alvDetected.Items.Count
         AppSettings.LoadUpdateCheckSetting()
         PathChecker.EnsureStorageDirectories()
         ' Both switches are needed to hide the window. Start-minimized alone still shows it in the

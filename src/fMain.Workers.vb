@@ -32,8 +32,7 @@ Partial Public Class fMain
 			'Add first
 			_detectedCount = _detectedCount + 1
 
-			Dim job As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-			If Not Directory.Exists(job.Location) Then
+			If Not Directory.Exists(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location) Then
 
 				'Report error
                 AppendLog(PageListing.ProjectEntries(AppState.SelectedKey).Name + StringResources.LookupString(-2049133190) + Localizer.ButtonOpenText + Environment.NewLine)
@@ -43,10 +42,8 @@ Partial Public Class fMain
 				'Set backup filename (datetime base)
 				AppSettings.BuildOutputFileName() : backupName = AppState.OutputName
 
-				Dim current As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-				If current.Summary <> String.Empty Then
-                    Dim encrypted As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049138551) + Chr(34) + encrypted.Summary + Chr(34) + StringResources.LookupString(-2049133190) + Chr(34) + encrypted.Location + StringResources.LookupString(-2049138501) + Chr(34))
+				If PageListing.ProjectEntries.Item(AppState.SelectedKey).Summary <> String.Empty Then
+                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049138551) + Chr(34) + PageListing.ProjectEntries.Item(AppState.SelectedKey).Summary + Chr(34) + StringResources.LookupString(-2049133190) + Chr(34) + PageListing.ProjectEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501) + Chr(34))
 				End If
 
 				'Making backup
@@ -65,19 +62,15 @@ Partial Public Class fMain
 						    AddHandler .AddProgress, AddressOf OnAddProgress
 
                             'Get object property
-                            Dim entry As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                            Dim mode As String = entry.Notes
-                            If mode = StringResources.LookupString(-2049138520) Then
+                            If PageListing.ProjectEntries.Item(AppState.SelectedKey).Notes = StringResources.LookupString(-2049138520) Then
 
                                 'Zip all file to root backup
-                                Dim root As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                                .UpdateDirectory(root.Location, String.Empty)
+                                .UpdateDirectory(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location, String.Empty)
 
                             Else
 
                                 'Grab the files
-                                Dim source As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                                Dim folder = New DirectoryInfo(source.Location)
+                                Dim folder = New DirectoryInfo(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location)
                                 Dim files As IEnumerable = (From info As FileInfo In folder.GetFiles(StringResources.LookupString(-2049132688), SearchOption.AllDirectories) Where _
                                       Regex.IsMatch(info.FullName, PageListing.ProjectEntries.Item(AppState.SelectedKey).Timestamp, RegexOptions.IgnoreCase) AndAlso _
                                       Not Regex.IsMatch(info.FullName, PageListing.ProjectEntries.Item(AppState.SelectedKey).Source, RegexOptions.IgnoreCase) Select info.FullName)
@@ -85,8 +78,7 @@ Partial Public Class fMain
                                 'Adding updates to an existing zip archive
                                 For Each fileName As String In files
                                     Dim folderName As String = Path.GetDirectoryName(fileName)
-                                    Dim item As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                                    folderName = folderName.Replace(item.Location, String.Empty)
+                                    folderName = folderName.Replace(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location, String.Empty)
                                     If folderName.StartsWith(StringResources.LookupString(-2049138052)) Then
                                         folderName = folderName.Substring(1)
                                     End If
@@ -96,10 +88,8 @@ Partial Public Class fMain
                             End If
 
                             'Add password if any
-                            Dim secured As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                            If secured.Summary <> String.Empty Then
-                                Dim secret As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                                If File.Exists(secret.Location + StringResources.LookupString(-2049138501)) Then
+                            If PageListing.ProjectEntries.Item(AppState.SelectedKey).Summary <> String.Empty Then
+                                If File.Exists(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501)) Then
                                     .UpdateSelectedFiles(StringResources.LookupString(-2049138474), PageListing.ProjectEntries(AppState.SelectedKey).Location, String.Empty, False)
                                 End If
                             End If
@@ -121,10 +111,8 @@ Partial Public Class fMain
 				End Try
 
                 'Remove encrypted file
-                Dim cleanup As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                If cleanup.Summary <> String.Empty Then
-                    Dim target As PageListing.PageEntry = PageListing.ProjectEntries.Item(AppState.SelectedKey)
-                    If File.Exists(target.Location + StringResources.LookupString(-2049138501)) Then
+                If PageListing.ProjectEntries.Item(AppState.SelectedKey).Summary <> String.Empty Then
+                    If File.Exists(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501)) Then
                         File.Delete(PageListing.ProjectEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501))
                     End If
                 End If
