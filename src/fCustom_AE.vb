@@ -60,7 +60,7 @@ Partial Public Class fCustom_AE
                 Case "Add"
 
                     If PageListing.ListedEntries.ContainsKey(txtEntry.Text) Then
-                        MessageBox.Show(Localizer.CustomEighthText & Chr(34) & txtEntry.Text & Chr(34) & Localizer.CustomNinthText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                        MessageBox.Show(Localizer.CustomEighthText & ControlChars.Quote & txtEntry.Text & ControlChars.Quote & Localizer.CustomNinthText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     Else
 
                         Dim pAddEntry As New PageListing.PageEntry
@@ -84,7 +84,7 @@ Partial Public Class fCustom_AE
                         Me.Close()
 
                     Else : If PageListing.ListedEntries.ContainsKey(txtEntry.Text) Then
-                            MessageBox.Show(Localizer.CustomEighthText & Chr(34) & txtEntry.Text & Chr(34) & Localizer.CustomNinthText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                            MessageBox.Show(Localizer.CustomEighthText & ControlChars.Quote & txtEntry.Text & ControlChars.Quote & Localizer.CustomNinthText, Localizer.CustomTenthText, MessageBoxButtons.OK, MessageBoxIcon.Stop)
                         Else
 
                             ' The old key goes before the new one is added. The list row is

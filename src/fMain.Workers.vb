@@ -43,7 +43,7 @@ Partial Public Class fMain
 				AppSettings.BuildOutputFileName() : backupName = AppState.OutputName
 
 				If PageListing.ProjectEntries.Item(AppState.SelectedKey).Summary <> String.Empty Then
-                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049138551) + Chr(34) + PageListing.ProjectEntries.Item(AppState.SelectedKey).Summary + Chr(34) + StringResources.LookupString(-2049133190) + Chr(34) + PageListing.ProjectEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501) + Chr(34))
+                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049138551) + ControlChars.Quote + PageListing.ProjectEntries.Item(AppState.SelectedKey).Summary + ControlChars.Quote + StringResources.LookupString(-2049133190) + ControlChars.Quote + PageListing.ProjectEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501) + ControlChars.Quote)
 				End If
 
 				'Making backup
@@ -203,7 +203,7 @@ Partial Public Class fMain
 
                 'Remove decyrpted obj config file
                 If PageListing.ArchivedEntries.Item(AppState.SelectedKey).Summary <> String.Empty Then
-                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049135057) + Chr(34) + PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501) + Chr(34))
+                    ProcessRunner.invokeCommand(StringResources.LookupString(-2049138557), StringResources.LookupString(-2049135057) + ControlChars.Quote + PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501) + ControlChars.Quote)
                     If File.Exists(PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501)) Then
                         File.Delete(PageListing.ArchivedEntries.Item(AppState.SelectedKey).Location + StringResources.LookupString(-2049138501))
                     End If
