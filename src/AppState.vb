@@ -24,7 +24,7 @@ Module AppState
 
     ' The custom entries form tells its add/edit form what to do and which entry is edited
     Friend AE_FeatureToEdit As String
-    Friend AEName1 As String
+    Friend AE_NameToEdit As String
     Friend ErrorLogSent As Boolean
 
     ' Folder overrides: the key of each in the settings' Overrides section, its default and the

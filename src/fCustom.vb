@@ -35,7 +35,7 @@ Public Class fCustom
         ' Edit is enabled only while an item is selected, and the double-click handler checks
         ' first, so index 0 exists here.
         Dim lvComputer As ListViewItem = alvCustom.SelectedItems(0)
-        AppState.AEName1 = lvComputer.Text
+        AppState.AE_NameToEdit = lvComputer.Text
         ' Entries are keyed by the item's text, so an item and its entry must keep the same name.
         My.Forms.fCustom_AE.txtEntry.Text = PageListing.ListedEntries(lvComputer.Text).Name
         My.Forms.fCustom_AE.txtDataPath.Text = PageListing.ListedEntries(lvComputer.Text).Location

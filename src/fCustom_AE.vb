@@ -74,7 +74,7 @@ Partial Public Class fCustom_AE
 
                     ' The name is unchanged, so the old entry is removed and re-added under the
                     ' same key, and the list item stays as it is.
-                    If AppState.AEName1 = txtEntry.Text Then
+                    If AppState.AE_NameToEdit = txtEntry.Text Then
 
 
                         PageListing.ListedEntries.Remove(txtEntry.Text)
@@ -90,7 +90,7 @@ Partial Public Class fCustom_AE
                             ' The old key goes before the new one is added. The list row is
                             ' replaced through the first selected index, so an item must be
                             ' selected in alvCustom. The renamed entry is appended at the end.
-                            PageListing.ListedEntries.Remove(AppState.AEName1)
+                            PageListing.ListedEntries.Remove(AppState.AE_NameToEdit)
                             Dim pAddEntry As New PageListing.PageEntry
                             pAddEntry = Create_Entry(pAddEntry)
 
@@ -146,7 +146,7 @@ Partial Public Class fCustom_AE
         lblMaskExclude.Location = New Point(58, 107) : lblMaskExclude.Visible = True
     End Sub
 
-    Private Sub txtMaskInclude_LostFocus1(sender As Object, e As EventArgs) Handles txtMaskInclude.LostFocus
+    Private Sub txtMaskInclude_LostFocus(sender As Object, e As EventArgs) Handles txtMaskInclude.LostFocus
         ' The layout is reset only when focus leaves both mask boxes, so moving between them keeps
         ' the widened layout.
         If Not txtMaskExclude.Focused Then
@@ -154,7 +154,7 @@ Partial Public Class fCustom_AE
         End If
     End Sub
 
-    Private Sub txtMaskExclude_LostFocus1(sender As Object, e As EventArgs) Handles txtMaskExclude.LostFocus
+    Private Sub txtMaskExclude_LostFocus(sender As Object, e As EventArgs) Handles txtMaskExclude.LostFocus
         If Not txtMaskInclude.Focused Then
             Lost_Focus()
         End If

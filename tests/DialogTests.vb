@@ -90,7 +90,7 @@ Public Class DialogTests
         AddOrEdit("Add", "Two", DataFolder("two"))
         AddOrEdit("Add", "Taken", DataFolder("taken"))
         Forms.fCustom.alvCustom.FindItemWithText("Two").Selected = True
-        AppState.AEName1 = "Two"
+        AppState.AE_NameToEdit = "Two"
         Assert.Equal(0, AddOrEdit("Edit", "Two", DataFolder("moved")))
         Assert.Equal(DataFolder("moved"), PageListing.ListedEntries("Two").Location)
         Assert.Equal(1, AddOrEdit("Edit", "Taken", DataFolder("moved")))
