@@ -61,29 +61,29 @@ Module MainFormLayout
 
         Dim oForm As quaranex.fMain = My.Forms.fMain
 
-        Dim sngHelp As Single = 0
-        Dim sngClear As Single = 0
-        Dim sngReset As Single = 0
         Dim sngRefresh As Single = 0
+        Dim sngBackup As Single = 0
+        Dim sngRestore As Single = 0
         Dim sngStop As Single = 0
-        Dim sngStart As Single = 0
+        Dim sngSelectAll As Single = 0
+        Dim sngSelectNone As Single = 0
         Dim sngMax As Single = 0
 
         'Grab the string sizes
-        sngHelp = oForm.b_btnRefresh.CreateGraphics().MeasureString(oForm.b_btnRefresh.Text, oForm.b_btnRefresh.Font).Width
-        sngClear = oForm.b_btnBackup.CreateGraphics().MeasureString(oForm.b_btnBackup.Text, oForm.b_btnBackup.Font).Width
-        sngReset = oForm.r_btnRestore.CreateGraphics().MeasureString(oForm.r_btnRestore.Text, oForm.r_btnRestore.Font).Width
-        sngRefresh = oForm.b_btnStop.CreateGraphics().MeasureString(oForm.b_btnStop.Text, oForm.b_btnStop.Font).Width
-        sngStop = oForm.b_btnSelectAll.CreateGraphics().MeasureString(oForm.b_btnSelectAll.Text, oForm.b_btnSelectAll.Font).Width
-        sngStart = oForm.b_btnSelectNone.CreateGraphics().MeasureString(oForm.b_btnSelectNone.Text, oForm.b_btnSelectNone.Font).Width
+        sngRefresh = oForm.b_btnRefresh.CreateGraphics().MeasureString(oForm.b_btnRefresh.Text, oForm.b_btnRefresh.Font).Width
+        sngBackup = oForm.b_btnBackup.CreateGraphics().MeasureString(oForm.b_btnBackup.Text, oForm.b_btnBackup.Font).Width
+        sngRestore = oForm.r_btnRestore.CreateGraphics().MeasureString(oForm.r_btnRestore.Text, oForm.r_btnRestore.Font).Width
+        sngStop = oForm.b_btnStop.CreateGraphics().MeasureString(oForm.b_btnStop.Text, oForm.b_btnStop.Font).Width
+        sngSelectAll = oForm.b_btnSelectAll.CreateGraphics().MeasureString(oForm.b_btnSelectAll.Text, oForm.b_btnSelectAll.Font).Width
+        sngSelectNone = oForm.b_btnSelectNone.CreateGraphics().MeasureString(oForm.b_btnSelectNone.Text, oForm.b_btnSelectNone.Font).Width
 
         'Find the largest string size
-        If sngHelp > sngMax Then sngMax = sngHelp
-        If sngClear > sngMax Then sngMax = sngClear
-        If sngReset > sngMax Then sngMax = sngReset
         If sngRefresh > sngMax Then sngMax = sngRefresh
+        If sngBackup > sngMax Then sngMax = sngBackup
+        If sngRestore > sngMax Then sngMax = sngRestore
         If sngStop > sngMax Then sngMax = sngStop
-        If sngStart > sngMax Then sngMax = sngStart
+        If sngSelectAll > sngMax Then sngMax = sngSelectAll
+        If sngSelectNone > sngMax Then sngMax = sngSelectNone
 
         'Set minimum width size
         If (sngMax < 67) Then
@@ -101,7 +101,7 @@ Module MainFormLayout
         oForm.b_btnSelectAll.Width = sngMax
         oForm.b_btnSelectNone.Width = sngMax
 
-        'Match up the second tab's buttons
+        'Match up the restore tab's buttons
         oForm.r_btnRefresh.Size = oForm.b_btnRefresh.Size
         oForm.r_btnRestore.Size = oForm.b_btnBackup.Size
         oForm.r_btnStop.Size = oForm.b_btnStop.Size
@@ -113,55 +113,55 @@ Module MainFormLayout
     End Sub
 
     ''' <summary>
-    ''' Widens the option groups to their longest caption. The result is capped by the Queue page
+    ''' Widens the option groups to their longest caption. The result is capped by the Options page
     ''' width, so call this after SyncControlSizes.
     ''' </summary>
     Public Sub FitLabelsToForm()
 
         Dim oForm As quaranex.fMain = My.Forms.fMain
 
-        Dim sngIncludeHidden As Single = 0
-        Dim sngRecursive As Single = 0
-        Dim sngReadOnly As Single = 0
-        Dim sngIncludeSubfolders As Single = 0
-        Dim sngSkipEmpty As Single = 0
-        Dim sngPreserveDates As Single = 0
-        Dim sngOverwrite As Single = 0
-        Dim sngNotify As Single = 0
-        Dim sngCompress As Single = 0
-        Dim sngVerify As Single = 0
+        Dim sngDetectCustomDB As Single = 0
+        Dim sngDetectStandardDB As Single = 0
+        Dim sngDetectApplications As Single = 0
+        Dim sngAutoUpdate As Single = 0
+        Dim sngDetectCache As Single = 0
+        Dim sngNoBackupOverwrite As Single = 0
+        Dim sngDetectCloud As Single = 0
+        Dim sngAddDatestamp As Single = 0
+        Dim sngDetectFlash As Single = 0
+        Dim sngDetectGames As Single = 0
         Dim sngMax As Single = 0
 
         'Grab the string sizes
-        sngIncludeHidden = oForm.o_chkDetectCustomDB.CreateGraphics().MeasureString(oForm.o_chkDetectCustomDB.Text, oForm.o_chkDetectCustomDB.Font).Width
-        sngRecursive = oForm.o_chkDetectStandardDB.CreateGraphics().MeasureString(oForm.o_chkDetectStandardDB.Text, oForm.o_chkDetectStandardDB.Font).Width
-        sngReadOnly = oForm.o_chkDetectApplications.CreateGraphics().MeasureString(oForm.o_chkDetectApplications.Text, oForm.o_chkDetectApplications.Font).Width
-        sngIncludeSubfolders = oForm.o_chkAutoUpdate.CreateGraphics().MeasureString(oForm.o_chkAutoUpdate.Text, oForm.o_chkAutoUpdate.Font).Width
-        sngSkipEmpty = oForm.o_chkDetectCache.CreateGraphics().MeasureString(oForm.o_chkDetectCache.Text, oForm.o_chkDetectCache.Font).Width
-        sngPreserveDates = oForm.o_chkNoBackupOverwrite.CreateGraphics().MeasureString(oForm.o_chkNoBackupOverwrite.Text, oForm.o_chkNoBackupOverwrite.Font).Width
-        sngOverwrite = oForm.o_chkDetectCloud.CreateGraphics().MeasureString(oForm.o_chkDetectCloud.Text, oForm.o_chkDetectCloud.Font).Width
-        sngNotify = oForm.o_chkAddDatestamp.CreateGraphics().MeasureString(oForm.o_chkAddDatestamp.Text, oForm.o_chkAddDatestamp.Font).Width
-        sngCompress = oForm.o_chkDetectFlash.CreateGraphics().MeasureString(oForm.o_chkDetectFlash.Text, oForm.o_chkDetectFlash.Font).Width
-        sngVerify = oForm.o_chkDetectGames.CreateGraphics().MeasureString(oForm.o_chkDetectGames.Text, oForm.o_chkDetectGames.Font).Width
+        sngDetectCustomDB = oForm.o_chkDetectCustomDB.CreateGraphics().MeasureString(oForm.o_chkDetectCustomDB.Text, oForm.o_chkDetectCustomDB.Font).Width
+        sngDetectStandardDB = oForm.o_chkDetectStandardDB.CreateGraphics().MeasureString(oForm.o_chkDetectStandardDB.Text, oForm.o_chkDetectStandardDB.Font).Width
+        sngDetectApplications = oForm.o_chkDetectApplications.CreateGraphics().MeasureString(oForm.o_chkDetectApplications.Text, oForm.o_chkDetectApplications.Font).Width
+        sngAutoUpdate = oForm.o_chkAutoUpdate.CreateGraphics().MeasureString(oForm.o_chkAutoUpdate.Text, oForm.o_chkAutoUpdate.Font).Width
+        sngDetectCache = oForm.o_chkDetectCache.CreateGraphics().MeasureString(oForm.o_chkDetectCache.Text, oForm.o_chkDetectCache.Font).Width
+        sngNoBackupOverwrite = oForm.o_chkNoBackupOverwrite.CreateGraphics().MeasureString(oForm.o_chkNoBackupOverwrite.Text, oForm.o_chkNoBackupOverwrite.Font).Width
+        sngDetectCloud = oForm.o_chkDetectCloud.CreateGraphics().MeasureString(oForm.o_chkDetectCloud.Text, oForm.o_chkDetectCloud.Font).Width
+        sngAddDatestamp = oForm.o_chkAddDatestamp.CreateGraphics().MeasureString(oForm.o_chkAddDatestamp.Text, oForm.o_chkAddDatestamp.Font).Width
+        sngDetectFlash = oForm.o_chkDetectFlash.CreateGraphics().MeasureString(oForm.o_chkDetectFlash.Text, oForm.o_chkDetectFlash.Font).Width
+        sngDetectGames = oForm.o_chkDetectGames.CreateGraphics().MeasureString(oForm.o_chkDetectGames.Text, oForm.o_chkDetectGames.Font).Width
 
         'Find the largest string size
-        If sngIncludeHidden > sngMax Then sngMax = sngIncludeHidden
-        If sngRecursive > sngMax Then sngMax = sngRecursive
-        If sngReadOnly > sngMax Then sngMax = sngReadOnly
-        If sngIncludeSubfolders > sngMax Then sngMax = sngIncludeSubfolders
-        If sngSkipEmpty > sngMax Then sngMax = sngSkipEmpty
-        If sngPreserveDates > sngMax Then sngMax = sngPreserveDates
-        If sngOverwrite > sngMax Then sngMax = sngOverwrite
-        If sngNotify > sngMax Then sngMax = sngNotify
-        If sngCompress > sngMax Then sngMax = sngCompress
-        If sngVerify > sngMax Then sngMax = sngVerify
+        If sngDetectCustomDB > sngMax Then sngMax = sngDetectCustomDB
+        If sngDetectStandardDB > sngMax Then sngMax = sngDetectStandardDB
+        If sngDetectApplications > sngMax Then sngMax = sngDetectApplications
+        If sngAutoUpdate > sngMax Then sngMax = sngAutoUpdate
+        If sngDetectCache > sngMax Then sngMax = sngDetectCache
+        If sngNoBackupOverwrite > sngMax Then sngMax = sngNoBackupOverwrite
+        If sngDetectCloud > sngMax Then sngMax = sngDetectCloud
+        If sngAddDatestamp > sngMax Then sngMax = sngAddDatestamp
+        If sngDetectFlash > sngMax Then sngMax = sngDetectFlash
+        If sngDetectGames > sngMax Then sngMax = sngDetectGames
 
         'Add extra padding
         sngMax = sngMax + 28
 
         'Ensure doesn't screw up other buttons
         If (sngMax + oForm.o_grpLanguage.Width + 20) > oForm.tabMain_Options.Width Then
-            ' This cap keeps the groups, the settings group and 20 px inside the Queue page. For
+            ' This cap keeps the groups, the language group and 20 px inside the Options page. For
             ' example, a page 500 wide with a settings group 300 wide caps the width at 180.
             sngMax = oForm.tabMain_Options.Width - oForm.o_grpLanguage.Width - 20
         End If
@@ -204,7 +204,7 @@ Module MainFormLayout
         '   - list width
         '   - 9 px buffer
         oForm.r_btnRefresh.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 22)
-        ' The second list is sized from the Open button, which shares the Help button's width, so
+        ' The restore list is sized from its Refresh button, which shares the backup one's width, so
         ' both tabs lay out identically.
         oForm.r_btnRestore.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 106)
         oForm.r_btnStop.Location = New System.Drawing.Point(oForm.r_alvDetected.Width + 9, 148)
