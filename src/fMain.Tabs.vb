@@ -165,10 +165,8 @@ Partial Public Class fMain
     End Sub
 
     Private Sub OnBackupColumnClick(sender As Object, e As ColumnClickEventArgs) Handles b_alvDetected.ColumnClick
-        Dim ev As ColumnClickEventArgs = e
-
         ' Clicking the current sort column flips the order. A different column starts ascending.
-        If ev.Column = AppState.BackupSorter.SortColumn Then
+        If e.Column = AppState.BackupSorter.SortColumn Then
             If AppState.BackupSorter.Order = SortOrder.Ascending Then
                 AppState.BackupSorter.Order = SortOrder.Descending
             Else
@@ -279,9 +277,7 @@ Partial Public Class fMain
     End Sub
 
     Private Sub OnRestoreColumnClick(sender As Object, e As ColumnClickEventArgs) Handles r_alvDetected.ColumnClick
-        Dim ev As ColumnClickEventArgs = e
-
-        If ev.Column = AppState.RestoreSorter.SortColumn Then
+        If e.Column = AppState.RestoreSorter.SortColumn Then
             If AppState.RestoreSorter.Order = SortOrder.Ascending Then
                 AppState.RestoreSorter.Order = SortOrder.Descending
             Else
